@@ -1,0 +1,4 @@
+Partial Class Process_Add
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,109 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class Process_Add
+    Inherits System.Windows.Forms.Form
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+
+    Friend WithEvents LineX1 As TClass.lineX
+    Friend WithEvents Panel12 As System.Windows.Forms.Panel
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txt_ColorNo As TClass.text
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txt_cuscode As TClass.text
+    Friend WithEvents txt_cusname As TClass.text
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txt_matcode As TClass.text
+    Friend WithEvents txt_matname As TClass.text
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txt_prodcolor As TClass.text
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txt_remarks As TClass.text
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txt_DyeLotNo As TClass.text
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txt_ProdName As TClass.text
+    Friend WithEvents btn_ProdName As System.Windows.Forms.Button
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txt_MachineNo As TClass.text
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents DatePicker As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txt_FormNo As TClass.text
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Grid1 As TClass.grid
+    Friend WithEvents Step0Radio1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Grid2 As TClass.grid
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Step3Radio1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Step3Radio2 As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Step0Radio2 As System.Windows.Forms.RadioButton
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents LineX2 As TClass.lineX
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents btn_Save As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Text13 As TClass.text
+    Friend WithEvents Text14 As TClass.text
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Text11 As TClass.text
+    Friend WithEvents Text12 As TClass.text
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents DyeDb As dyeing.DyeDb
+    Friend WithEvents ProcStep0BindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents ProcStep0TableAdapter As dyeing.DyeDbTableAdapters.ProcStep0TableAdapter
+    Friend WithEvents ProcessBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents ProcessTableAdapter As dyeing.DyeDbTableAdapters.ProcessTableAdapter
+    Friend WithEvents ProcStep12BindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents ProcStep12TableAdapter As dyeing.DyeDbTableAdapters.ProcStep12TableAdapter
+    Friend WithEvents Grid3 As TClass.grid
+    Friend WithEvents ProcStep3BindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents ProcStep3TableAdapter As dyeing.DyeDbTableAdapters.ProcStep3TableAdapter
+    Friend WithEvents btn_SearchColorNo As System.Windows.Forms.Button
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents txt_weight As TClass.text
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Text1 As TClass.text
+    Friend WithEvents Text2 As TClass.text
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txt_pieces As TClass.text
+    Friend WithEvents col_code2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents col_model2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents col_Name2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents col_Units2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Col_ActualQyt2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents col_code3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DyeModel As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DyeNameDataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DyeUnitsDataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ActualQytDataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Button6 As Button
+    Friend WithEvents CheckBox1 As CheckBox
+    Friend WithEvents stepName As DataGridViewTextBoxColumn
+    Friend WithEvents col_DyeCode As DataGridViewTextBoxColumn
+    Friend WithEvents DyeModelDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents DyeNameDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents DyeUnitsDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents BasicQytDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents col_Proportion As DataGridViewTextBoxColumn
+    Friend WithEvents ActualQytDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents col_Step As DataGridViewTextBoxColumn
+    Friend WithEvents col_DyeCategory As DataGridViewTextBoxColumn
+
+End Class
