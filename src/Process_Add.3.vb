@@ -1,11 +1,7 @@
-Imports System.Data.SqlClient
+﻿Imports System.Data.SqlClient
 
 Partial Public Class Process_Add
     Inherits System.Windows.Forms.Form
-
-    Public Property ProcID As Integer
-
-    Private Property OldValue As String
 
     Private Sub Grid2_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid2.CellDoubleClick
         Dim s As String = ""

@@ -1,0 +1,13 @@
+''' <summary>
+''' The process sheets to base a corrective sheet on, with every column of DyeDb.Process, and
+''' CheckBox1 to copy the sheet's lines too.
+''' </summary>
+Public Class Corrective_add_search
+    Protected Overrides ReadOnly Property SelectSql As String = DyeDbTableAdapters.ProcessTableAdapter.ProcessSelect &
+        "WHERE a.FormCategory = 1 AND a.ColorNo + isnull(a.FormNo, '') + isnull(b.CusName, '') like @cxstr ORDER BY a.ProcID DESC"
+    Protected Overrides ReadOnly Property PickSource As BindingSource
+        Get
+            Return ProcessBindingSource
+        End Get
+    End Property
+End Class

@@ -1,0 +1,13 @@
+Namespace My
+
+    Partial Friend Class MyApplication
+
+        ''' <summary>
+        ''' The sign-in comes before the main window; Cancel ends the program.
+        ''' </summary>
+        Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
+            Dim f As New Login
+            If f.ShowDialog() <> DialogResult.OK Then e.Cancel = True
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,51 @@
+Imports System.Data.SqlClient
+
+''' <summary>
+''' What the pick-list dialogs share: the rows that match Text1 anywhere, read again as it
+''' changes, and OK (also a double-click or Enter on a row) closing with the picked row current.
+''' </summary>
+Public Class PickForm
+
+    ''' <summary>The select, with @cxstr for the typed text.</summary>
+    Protected Overridable ReadOnly Property SelectSql As String = ""
+    ''' <summary>The binding source whose current row is the one picked.</summary>
+    Protected Overridable ReadOnly Property PickSource As BindingSource
+
+    Private Sub PickForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        LoadRows()
+        Text1.Select()
+    End Sub
+
+    Private Sub Text1_TextChanged(sender As Object, e As EventArgs) Handles Text1.TextChanged
+        If Created Then LoadRows()
+    End Sub
+
+    Protected Overridable Sub LoadRows()
+        PickSource.DataSource = ReadRows(SelectSql)
+    End Sub
+
+    Protected Function ReadRows(ByVal sql As String) As DataTable
+        Dim dt As New DataTable
+        Using cnn As New SqlConnection(getcnnstr()), da As New SqlDataAdapter(sql, cnn)
+            da.SelectCommand.Parameters.AddWithValue("@cxstr", "%" & Text1.Text.Trim & "%")
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    Private Sub btn_OK_Click(sender As Object, e As EventArgs) Handles btn_OK.Click
+        If PickSource.Position < 0 Then Exit Sub
+        DialogResult = DialogResult.OK
+    End Sub
+
+    Protected Sub Grid_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid1.CellDoubleClick
+        If e.RowIndex >= 0 Then btn_OK.PerformClick()
+    End Sub
+
+    Protected Sub Grid_KeyDown(sender As Object, e As KeyEventArgs) Handles Grid1.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = True
+            btn_OK.PerformClick()
+        End If
+    End Sub
+End Class

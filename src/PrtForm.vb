@@ -1,0 +1,74 @@
+Imports System.Drawing.Printing
+
+''' <summary>
+''' What the print windows share: a print preview of a title, header fields and a table of lines,
+''' printed to the printer of the settings (the default printer when none is set).
+''' </summary>
+Public Class PrtForm
+    Protected Title As String = ""
+    ''' <summary>Pairs of caption and value.</summary>
+    Protected Header As New List(Of String())
+    Protected LineCaptions() As String = {}
+    Protected Lines As New List(Of String())
+    Private nextLine As Integer
+
+    ''' <summary>Fills Title, Header, LineCaptions and Lines, and may set the page.</summary>
+    Protected Overridable Sub LoadContent()
+    End Sub
+
+    Private Sub PrtForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        If isnull(My.Settings.PrintName, "") <> "" Then PrintDocument1.PrinterSettings.PrinterName = My.Settings.PrintName
+        LoadContent()
+        PrintPreviewControl1.Document = PrintDocument1
+    End Sub
+
+    ''' <summary>A number as shown on paper: no trailing zeros.</summary>
+    Protected Shared Function Num(ByVal value As Object) As String
+        If isnull(value, "").ToString = "" Then Return ""
+        Return CDec(value).ToString("0.######")
+    End Function
+
+    Private Sub btn_Print_Click(sender As Object, e As EventArgs) Handles btn_Print.Click
+        PrintDocument1.Print()
+        addlog(Me.Text, "打印", Title)
+    End Sub
+
+    Private Sub PrintDocument1_BeginPrint(sender As Object, e As PrintEventArgs) Handles PrintDocument1.BeginPrint
+        nextLine = 0
+    End Sub
+
+    Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Dim g As Graphics = e.Graphics
+        Dim m As Rectangle = e.MarginBounds
+        Dim y As Single = m.Top
+        Using titleFont As New Font("宋体", 16, FontStyle.Bold), f As New Font("宋体", 10)
+            Dim lh As Single = f.GetHeight(g) + 4
+            g.DrawString(Title, titleFont, Brushes.Black, New RectangleF(m.Left, y, m.Width, titleFont.GetHeight(g)), New StringFormat With {.Alignment = StringAlignment.Center})
+            y += titleFont.GetHeight(g) + 8
+            ' Three fields a row.
+            Dim cw As Single = m.Width / 3.0F
+            For i As Integer = 0 To Header.Count - 1
+                g.DrawString(Header(i)(0) & "：" & Header(i)(1), f, Brushes.Black, New RectangleF(m.Left + (i Mod 3) * cw, y, cw, lh))
+                If i Mod 3 = 2 OrElse i = Header.Count - 1 Then y += lh
+            Next
+            y += 4
+            Dim colW As Single = m.Width / Math.Max(1, LineCaptions.Length)
+            g.DrawLine(Pens.Black, m.Left, y, m.Right, y)
+            For c As Integer = 0 To LineCaptions.Length - 1
+                g.DrawString(LineCaptions(c), f, Brushes.Black, m.Left + c * colW, y + 2)
+            Next
+            y += lh
+            g.DrawLine(Pens.Black, m.Left, y, m.Right, y)
+            Do While nextLine < Lines.Count AndAlso y + lh <= m.Bottom
+                For c As Integer = 0 To LineCaptions.Length - 1
+                    g.DrawString(Lines(nextLine)(c), f, Brushes.Black, New RectangleF(m.Left + c * colW, y + 2, colW, lh))
+                Next
+                y += lh
+                nextLine += 1
+            Loop
+            g.DrawLine(Pens.Black, m.Left, y, m.Right, y)
+        End Using
+        e.HasMorePages = nextLine < Lines.Count
+        If Not e.HasMorePages Then nextLine = 0
+    End Sub
+End Class
