@@ -361,11 +361,11 @@ Public Class Corrective_add
 
     Private Sub Grid2_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles Grid2.CellEnter
         ' OldValue is compared in CellValidated to detect a real change.
-        OldValue = Grid2.CurrentCell.Value.ToString
+        OldValue = Convert.ToString(Grid2.CurrentCell.Value)
     End Sub
 
     Private Sub Grid1_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles Grid1.CellEnter
-        OldValue = Grid1.CurrentCell.Value.ToString
+        OldValue = Convert.ToString(Grid1.CurrentCell.Value)
         ' In proportion mode BasicQyt is locked on dye rows, since their quantity ignores it.
         If (Grid1.RowCount > 0 AndAlso CheckBox2.Checked = False) And Grid1.CurrentCell.OwningColumn.Name = "col_BasicQyt1" And isnull(Grid1.Rows(Grid1.CurrentCell.RowIndex).Cells("col_DyeCategory").Value, 0) = 1 Then
             Grid1.CurrentCell.ReadOnly = True

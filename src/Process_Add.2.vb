@@ -131,10 +131,10 @@ Partial Public Class Process_Add
 
     Private Sub Grid2_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles Grid2.CellEnter
         ' The value is kept so that a failed lookup in CellValidated can restore it.
-        OldValue = Grid2.CurrentCell.Value.ToString
+        OldValue = Convert.ToString(Grid2.CurrentCell.Value)
     End Sub
     Private Sub Grid3_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles Grid3.CellEnter
-        OldValue = Grid3.CurrentCell.Value.ToString
+        OldValue = Convert.ToString(Grid3.CurrentCell.Value)
     End Sub
 
 

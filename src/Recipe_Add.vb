@@ -104,7 +104,7 @@ Public Class Recipe_Add
                     ' Category 1 rows carry no base or actual quantity. Grid1_CellEnter locks
                     ' their base quantity unless option o1 is set.
                     If row1.Item("DyeCategory") = 1 Then
-                        Me.RecStep1BindingSource.Current("BasicQyt") = Nothing
+                        Me.RecStep1BindingSource.Current("BasicQyt") = DBNull.Value
                         Me.RecStep1BindingSource.Current("ActualQyt") = DBNull.Value
                     End If
 
@@ -117,7 +117,7 @@ Public Class Recipe_Add
                     Me.RecStep2BindingSource.Current("DyeCategory") = row1("DyeCategory")
                     If IsDBNull(Me.RecStep2BindingSource.Current("RowNo")) Then Me.RecStep2BindingSource.Current("RowNo") = Me.RecStep2BindingSource.Position + 1
                     If row1.Item("DyeCategory") = 1 Then
-                        Me.RecStep2BindingSource.Current("BasicQyt") = Nothing
+                        Me.RecStep2BindingSource.Current("BasicQyt") = DBNull.Value
                         Me.RecStep2BindingSource.Current("ActualQyt") = DBNull.Value
                     End If
                 End If
@@ -176,7 +176,7 @@ Public Class Recipe_Add
 
     Private Sub Grid1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid1.CellEnter
         ' Captured on entry so CellValidated can tell whether the dye code changed.
-        OldValue = Grid1.CurrentCell.Value.ToString
+        OldValue = Convert.ToString(Grid1.CurrentCell.Value)
         ' Columns 4 and 5 are base quantity and proportion, by their position in the designer's
         ' column list. Reordering the columns breaks these indexes. ReadOnly applies to the whole
         ' column, so it is set again each time a cell is entered.
@@ -358,7 +358,7 @@ Public Class Recipe_Add
         End If
     End Sub
     Private Sub Grid2_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid2.CellEnter
-        OldValue = Grid2.CurrentCell.Value.ToString
+        OldValue = Convert.ToString(Grid2.CurrentCell.Value)
         If isnull(Grid2.CurrentRow.Cells("col_code2").Value, "") = "*" Then
             Grid2.Columns(4).ReadOnly = True
             Grid2.Columns(5).ReadOnly = True

@@ -57,7 +57,7 @@ Namespace Global.TClass
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             Dim d As Decimal
-            If p_RemoveZeros AndAlso Not Focused AndAlso Text.Contains(".") AndAlso Decimal.TryParse(Text, d) Then
+            If p_RemoveZeros AndAlso Not Focused AndAlso Regex.IsMatch(Text, "\.\d*0$") AndAlso Decimal.TryParse(Text, d) Then
                 Dim s As String = Text.TrimEnd("0"c).TrimEnd("."c)
                 If s <> Text Then
                     Text = s

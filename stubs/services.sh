@@ -3,7 +3,7 @@
 #   PostgreSQL (a cluster of its own on port 5433) behind the SQL Server stand-in in stubs/sqlserver,
 #   and the printer stand-in: CUPS with the cups-pdf printer "PDF" (pages land in ~/PDF).
 # Usage: stubs/services.sh up DATABASE PORT   (creates DATABASE from schema.sql when it is missing)
-#        stubs/services.sh down PORT
+#        stubs/services.sh down PORT          (PostgreSQL stops with the last stand-in)
 set -e
 here=$(cd "$(dirname "$0")" && pwd)
 pgdata=/tmp/dyeing-pg
@@ -36,5 +36,7 @@ up)
 down)
     [ -f /tmp/dyeing-standin-$2.pid ] && kill "$(cat /tmp/dyeing-standin-$2.pid)" 2>/dev/null || true
     rm -f /tmp/dyeing-standin-$2.pid
+    # PostgreSQL stops with the last stand-in.
+    ls /tmp/dyeing-standin-*.pid >/dev/null 2>&1 || as_pg "$pgbin/pg_ctl" -D "$pgdata" -m fast stop >/dev/null 2>&1 || true
     ;;
 esac

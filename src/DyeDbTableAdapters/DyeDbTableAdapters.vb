@@ -43,7 +43,7 @@ Namespace DyeDbTableAdapters
 
         Friend Property Connection As SqlConnection
             Get
-                If _connection Is Nothing Then Connection = New SqlConnection(My.Settings.cnnstring)
+                If _connection Is Nothing Then Me.Connection = New SqlConnection(My.Settings.cnnstring)
                 Return _connection
             End Get
             Set(ByVal value As SqlConnection)

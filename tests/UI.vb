@@ -1,0 +1,90 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+
+''' <summary>
+''' Runs a test as a user would: on a thread of its own with the forms, answering each dialog as
+''' it opens (message boxes are noted and closed with OK unless an answer is queued).
+''' </summary>
+Public Module UI
+    Private ReadOnly answers As New Queue(Of Action(Of Form))
+    Private ReadOnly seen As New HashSet(Of Form)
+    ''' <summary>The text of every message box shown in this test.</summary>
+    Public ReadOnly Messages As New List(Of String)
+
+    Public Sub Run(ByVal body As Action)
+        Dim failure As Exception = Nothing
+        answers.Clear()
+        Messages.Clear()
+        Dim t As New Threading.Thread(
+            Sub()
+                Dim timer As New Timer With {.Interval = 40}
+                AddHandler timer.Tick, AddressOf Tick
+                timer.Start()
+                Try
+                    body()
+                Catch ex As Exception
+                    failure = ex
+                End Try
+                timer.Stop()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    f.Dispose()
+                Next
+            End Sub)
+        t.SetApartmentState(Threading.ApartmentState.STA)
+        t.Start()
+        If Not t.Join(120000) Then Throw New TimeoutException("the test's forms did not finish")
+        If failure IsNot Nothing Then Throw New Exception(failure.Message & " (messages: " & String.Join(" | ", Messages) & ")", failure)
+    End Sub
+
+    ''' <summary>The next dialog that opens is handed to the answer.</summary>
+    Public Sub Answer(ByVal handler As Action(Of Form))
+        answers.Enqueue(handler)
+    End Sub
+
+    ''' <summary>The next dialog, of type T, is handed to the answer.</summary>
+    Public Sub Answer(Of T As Form)(ByVal handler As Action(Of T))
+        answers.Enqueue(Sub(f) handler(DirectCast(f, T)))
+    End Sub
+
+    Private Sub Tick(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible OrElse Not f.Modal OrElse seen.Contains(f) Then Continue For
+            seen.Add(f)
+            Dim box As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If box IsNot Nothing Then Messages.Add(CStr(box.GetValue(f)))
+            If answers.Count > 0 Then
+                answers.Dequeue()(f)
+            ElseIf box IsNot Nothing Then
+                f.DialogResult = DialogResult.OK
+            Else
+                f.DialogResult = DialogResult.Cancel
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Signs in as the base user through the sign-in dialog's own check.</summary>
+    Public Sub SignIn()
+        Dim f As New Login
+        Assert.True(f.CheckLogin("admin", "123"))
+    End Sub
+
+    ''' <summary>A value read straight from the test database.</summary>
+    Public Function Scalar(ByVal sql As String, ParamArray values() As Object) As Object
+        Using cnn As New SqlConnection(getcnnstr()), cmd As New SqlCommand(sql, cnn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            cnn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>A new recipe of the colour no with one dye line in step 1; returns its id.</summary>
+    Public Function AddRecipe(ByVal colorNo As String) As Integer
+        Scalar("insert into Recipe (ColorNo, CusID, MatID, ProdColorID, Temp1, Time1, RecRemarks) values (@p0, 1, 1, 1, '60', '40', '测试')", colorNo)
+        Dim id As Integer = Scalar("select max(Recid) from Recipe")
+        Scalar("insert into RecipeDetail (RecID, Step, RowNo, DyeID, BasicQyt, Proportion, ActualQyt) values (@p0, 1, 1, 1, 2, 100, 2)", id)
+        Scalar("insert into RecipeDetail (RecID, Step, RowNo, DyeID, BasicQyt, Proportion, ActualQyt) values (@p0, 2, 1, 5, null, 3, null)", id)
+        Return id
+    End Function
+End Module
