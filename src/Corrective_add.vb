@@ -50,6 +50,7 @@ Public Class Corrective_add
                             ' grid.
                             If dt("step") = 1 Or dt("step") = 2 Then
                                 ProcStep12BindingSource.AddNew()
+                                ProcStep12BindingSource.Position = ProcStep12BindingSource.Count - 1
                                 For Each col As DataColumn In DyeDb.ProcStep12.Columns
 
                                     If col.ColumnName.ToUpper = "STEPNAME" Then
@@ -64,6 +65,7 @@ Public Class Corrective_add
                             End If
                             If dt("step") = 0 Then
                                 ProcStep0BindingSource.AddNew()
+                                ProcStep0BindingSource.Position = ProcStep0BindingSource.Count - 1
                                 ' Columns are taken from ProcStep12, so each of its columns,
                                 ' except StepName, must also exist in ProcStep0 and in the reader.
                                 For Each col As DataColumn In DyeDb.ProcStep12.Columns

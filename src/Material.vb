@@ -1,4 +1,4 @@
-﻿''' <summary>The materials to pick from.</summary>
+''' <summary>The materials to pick from.</summary>
 Public Class Material
     Protected Overrides ReadOnly Property SelectSql As String = "select MatID, MatCode, MatName from Material where MatCode + isnull(MatName, '') like @cxstr order by MatCode"
     Protected Overrides ReadOnly Property PickSource As BindingSource

@@ -11,8 +11,22 @@ Public Class PickForm
     ''' <summary>The binding source whose current row is the one picked.</summary>
     Protected Overridable ReadOnly Property PickSource As BindingSource
 
+    ''' <summary>The grids that show the rows.</summary>
+    Protected Overridable Function Grids() As DataGridView()
+        Return {Grid1}
+    End Function
+
     Private Sub PickForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Each grid is bound again once its rows have columns, since Mono maps a grid's columns
+        ' only when it is bound.
+        Dim sources As Dictionary(Of DataGridView, Object) = Grids().ToDictionary(Function(g) g, Function(g) g.DataSource)
+        For Each g As DataGridView In sources.Keys
+            g.DataSource = Nothing
+        Next
         LoadRows()
+        For Each g As DataGridView In sources.Keys
+            g.DataSource = sources(g)
+        Next
         Text1.Select()
     End Sub
 

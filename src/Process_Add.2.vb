@@ -79,7 +79,7 @@ Partial Public Class Process_Add
             Else
                 ' Worked example: BasicQyt 1, Proportion 2 and weight 50 give 1 * 2 * 50 * 10 /
                 ' 100 = 10, rounded to 3 places.
-                r("ActualQyt") = round(r("BasicQyt") * r("Proportion") * isnull(txt_weight.Text, 0) * 10 / 100, 3)
+                r("ActualQyt") = round(isnull(r("BasicQyt"), 0) * isnull(r("Proportion"), 0) * isnull(txt_weight.Text, 0) * 10 / 100, 3)
                 ' When option o1 is False or null, any row whose DyeCategory is not 0 drops
                 ' BasicQyt and uses Proportion * weight * 10. With the same numbers that is 2 * 50
                 ' * 10 = 1000.

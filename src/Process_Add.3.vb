@@ -1,4 +1,4 @@
-﻿Imports System.Data.SqlClient
+Imports System.Data.SqlClient
 
 Partial Public Class Process_Add
     Inherits System.Windows.Forms.Form

@@ -174,8 +174,10 @@ Partial Public Class Process_Add
 
 
         For Each dr As DataRow In Me.DyeDb.RecDetail.Rows
-            ' AddNew moves Current to the new row, so the With block fills that row.
+            ' Current is moved to the new row (Mono's AddNew leaves it where it was), so the With
+            ' block fills that row.
             Me.ProcStep12BindingSource.AddNew()
+            Me.ProcStep12BindingSource.Position = Me.ProcStep12BindingSource.Count - 1
 
             With Me.ProcStep12BindingSource
                 .Current("DyeID") = dr("DyeID")
@@ -207,5 +209,277 @@ Partial Public Class Process_Add
         recTa.Dispose()
     End Sub
 
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        ShowEntryLine(Grid2)
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        DeleteLine(Grid2, ProcStep0BindingSource, DyeDb.ProcStep0)
+    End Sub
+
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        ShowEntryLine(Grid3)
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        DeleteLine(Grid3, ProcStep3BindingSource, DyeDb.ProcStep3)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the grid's entry line with the cursor in its code cell; a colour no comes first.
+    ''' </summary>
+    Private Sub ShowEntryLine(ByVal g As DataGridView)
+        If txt_ColorNo.Text = "" Then
+            MsgBox("请先选择色号", vbExclamation + vbOKOnly, "提示")
+            Exit Sub
+        End If
+        g.AllowUserToAddRows = True
+        g.Focus()
+        g.CurrentCell = g.Rows(g.Rows.Count - 1).Cells(0)
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the current line and numbers the others from 1; on the entry line, or with no
+    ''' line, the entry line is hidden instead.
+    ''' </summary>
+    Private Sub DeleteLine(ByVal g As DataGridView, ByVal bs As BindingSource, ByVal table As DataTable)
+        If bs.Position = -1 OrElse (g.AllowUserToAddRows AndAlso g.SelectedCells.Count > 0 AndAlso g.RowCount - 1 = g.SelectedCells(0).RowIndex) Then
+            g.AllowUserToAddRows = False
+            Exit Sub
+        End If
+        bs.RemoveCurrent()
+        Dim I As Integer = 1
+        For Each r As DataRow In table.Rows
+            If r.RowState = DataRowState.Deleted Then Continue For
+            r("RowNO") = I
+            I = I + 1
+        Next
+        bs.EndEdit()
+        g.Focus()
+    End Sub
+
+    Private Sub Grid3_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid3.CellDoubleClick
+        Dim s As String = ""
+        Dim f As New Auxiliary
+        ' As Grid2_CellDoubleClick, for the step-3 lines.
+        If (Grid3.AllowUserToAddRows AndAlso Grid3.SelectedCells.Count > 0 AndAlso (Grid3.RowCount - 1) = Grid3.SelectedCells(0).RowIndex) And Grid3.SelectedCells(0).ColumnIndex = 0 Then
+        Else
+            If Grid3.Columns(e.ColumnIndex).Name = "col_code3" Then
+                s = isnull(Grid3.CurrentCell.Value, "")
+            Else
+                Exit Sub
+            End If
+        End If
+
+        f.Text1.Text = s
+
+        If f.ShowDialog <> DialogResult.OK Then Exit Sub
+        With ProcStep3BindingSource
+            .Current("dyeid") = f.DyestuffBindingSource.Current("dyeid")
+            .Current("dyecode") = f.DyestuffBindingSource.Current("dyecode")
+            .Current("dyemodel") = f.DyestuffBindingSource.Current("dyemodel")
+            .Current("dyename") = f.DyestuffBindingSource.Current("dyename")
+            .Current("DyeUnits") = f.DyestuffBindingSource.Current("DyeUnits")
+            .Current("DyeCategory") = f.DyestuffBindingSource.Current("DyeCategory")
+            .Current("step") = 3
+            If IsDBNull(.Current("RowNo")) Then
+                .Current("RowNo") = .Position + 1
+            End If
+
+            OldValue = .Current("dyecode")
+            .EndEdit()
+        End With
+        Grid3.EndEdit()
+        Grid3.Refresh()
+    End Sub
+
+    Private Sub btn_ProdName_Click(sender As Object, e As EventArgs) Handles btn_ProdName.Click
+        Dim f As New Product
+        If f.ShowDialog() = DialogResult.OK Then
+            ProcessBindingSource.Current("ProdID") = f.ProductBindingSource.Current("ProdID")
+            ProcessBindingSource.Current("ProdName") = f.ProductBindingSource.Current("ProdName")
+            ProcessBindingSource.EndEdit()
+        End If
+    End Sub
+
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        '打印预览
+        If CheckData() = -1 Then Exit Sub
+        ' The preview lines in print order: treatment first or last, other auxiliaries after step
+        ' 1 or step 2.
+        Dim lines As DataTable = DyeDb.ProcStep12.Clone()
+        Dim parts As New List(Of DataRow())
+        If Step0Radio1.Checked Then parts.Add(DyeDb.ProcStep0.Select("", "RowNo"))
+        parts.Add(DyeDb.ProcStep12.Select("Step = 1", "RowNo"))
+        If Step3Radio1.Checked Then parts.Add(DyeDb.ProcStep3.Select("", "RowNo"))
+        parts.Add(DyeDb.ProcStep12.Select("Step = 2", "RowNo"))
+        If Step3Radio2.Checked Then parts.Add(DyeDb.ProcStep3.Select("", "RowNo"))
+        If Step0Radio2.Checked Then parts.Add(DyeDb.ProcStep0.Select("", "RowNo"))
+        For Each part As DataRow() In parts
+            For Each r As DataRow In part
+                lines.Rows.Add(r.ItemArray)
+            Next
+        Next
+
+        Dim f As New Prt_Proc()
+        f.ProcTitle = DyeDb.Process
+        f.ProcDetail = lines
+        f.procid = 0
+        f.ShowDialog()
+    End Sub
+
+    Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
+        If CheckData() = -1 Then Exit Sub
+        ' The header and the lines of all steps commit or roll back together.
+        Dim cnn As New SqlConnection(cnnstr)
+        Dim ntxid As Integer
+        cnn.Open()
+        Dim trx As SqlTransaction = cnn.BeginTransaction()
+        Dim cmd As New SqlCommand("", cnn, trx)
+        ProcessTableAdapter.Connection = cnn
+        ProcStep0TableAdapter.Connection = cnn
+        ProcStep12TableAdapter.Connection = cnn
+        ProcStep3TableAdapter.Connection = cnn
+        ProcessTableAdapter.Transaction = trx
+        ProcStep0TableAdapter.Transaction = trx
+        ProcStep12TableAdapter.Transaction = trx
+        ProcStep3TableAdapter.Transaction = trx
+        Try
+            If ProcID = 0 Then
+                cmd.CommandText = "exec getFormNo 'PROCFRM'"
+                Dim formno As String = isnull(cmd.ExecuteScalar(), "")
+                If formno = "" Then
+                    trx.Rollback()
+                    MsgBox("获取单号失败", vbExclamation + vbOKOnly, "提示")
+                    Exit Sub
+                End If
+                ProcessBindingSource.Current("FormNo") = formno
+            End If
+            ProcessBindingSource.EndEdit()
+            ProcessTableAdapter.Update(DyeDb.Process)
+            If ProcID = 0 Then
+                cmd.CommandText = "select IDENT_CURRENT('Process')"
+                ntxid = cmd.ExecuteScalar()
+            Else
+                ntxid = ProcID
+            End If
+            For Each table As DataTable In {DyeDb.ProcStep0, DyeDb.ProcStep12, DyeDb.ProcStep3}
+                For Each r As DataRow In table.Select()
+                    r("ProcID") = ntxid
+                Next
+            Next
+            ProcStep0BindingSource.EndEdit()
+            ProcStep12BindingSource.EndEdit()
+            ProcStep3BindingSource.EndEdit()
+            ProcStep0TableAdapter.Update(DyeDb.ProcStep0)
+            ProcStep12TableAdapter.Update(DyeDb.ProcStep12)
+            ProcStep3TableAdapter.Update(DyeDb.ProcStep3)
+            trx.Commit()
+        Catch ex As Exception
+            trx.Rollback()
+            MsgBox("保存失败" + vbCr + ex.Message)
+            Exit Sub
+        Finally
+            cnn.Close()
+            cmd.Dispose()
+        End Try
+
+        If CheckBox1.Checked Then
+            Dim f As New Prt_Proc()
+            f.procid = ntxid
+            f.ShowDialog()
+        End If
+        addlog(Me.Text, "提交", "保存成功,单号：" + txt_FormNo.Text)
+        Me.DialogResult = DialogResult.OK
+        Close()
+    End Sub
+
+    ''' <summary>
+    ''' Returns 0, or -1 after the message of the first check that fails. The header's user, date
+    ''' and category and the lines' print order are written first.
+    ''' </summary>
+    Public Function CheckData()
+        If ProcID = 0 Then ProcessBindingSource.Current("CreateUser") = LoginUserName
+        ProcessBindingSource.Current("ProcDate") = DatePicker.Value.Date
+        ProcessBindingSource.Current("ModifyUser") = LoginUserName
+        ProcessBindingSource.Current("FormCategory") = 1
+        ProcessBindingSource.EndEdit()
+        ProcStep0BindingSource.EndEdit()
+        ProcStep3BindingSource.EndEdit()
+        ' Step 0 prints first (0) or last (3); step 3 after step 1 (1.1) or after step 2 (2.1).
+        For Each r As DataRow In DyeDb.ProcStep0.Select()
+            r("PrtNo") = If(Step0Radio1.Checked, 0, 3)
+        Next
+        For Each r As DataRow In DyeDb.ProcStep3.Select()
+            r("PrtNo") = If(Step3Radio1.Checked, 1.1, 2.1)
+        Next
+
+        With ProcessBindingSource
+            If isnull(.Current("ColorNo"), "") = "" Then
+                MsgBox("没有输入色号", vbExclamation + vbOKOnly, "提示")
+                txt_ColorNo.Focus()
+                Return -1
+            End If
+            If isnull(.Current("weight"), 0) = 0 Then
+                MsgBox("没有输入重量", vbExclamation + vbOKOnly, "提示")
+                txt_weight.Focus()
+                Return -1
+            End If
+            ' The treatment's temperature and time are given exactly when it has lines.
+            Dim hasTemp As Boolean = isnull(.Current("Temp0"), "").ToString.Trim <> "" And isnull(.Current("Time0"), "").ToString.Trim <> ""
+            Dim anyTemp As Boolean = isnull(.Current("Temp0"), "").ToString.Trim <> "" Or isnull(.Current("Time0"), "").ToString.Trim <> ""
+            If ProcStep0BindingSource.Count > 0 And Not hasTemp Then
+                MsgBox("没有输入" + Label15.Text + "温度或时间", vbExclamation + vbOKOnly, "提示")
+                Return -1
+            End If
+            If ProcStep0BindingSource.Count = 0 And anyTemp Then
+                MsgBox(Label15.Text + "表格内没有数据,请不要输入" + Label15.Text + "温度或时间", vbExclamation + vbOKOnly, "提示")
+                Return -1
+            End If
+        End With
+        If CheckLines(DyeDb.ProcStep0, Label15.Text) = -1 OrElse CheckLines(DyeDb.ProcStep3, Label16.Text) = -1 Then Return -1
+        If SysOptionTB.Rows(0)("MustProdName") And isnull(ProcessBindingSource.Current("ProdID"), 0) = 0 Then
+            MsgBox("没有输入成品名称", vbExclamation + vbOKOnly, "提示")
+            Return -1
+        End If
+
+        For Each table As DataTable In {DyeDb.ProcStep0, DyeDb.ProcStep3}
+            Dim I As Integer = 1
+            For Each r As DataRow In table.Select("", "RowNo")
+                r("RowNo") = I
+                I = I + 1
+            Next
+        Next
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Returns -1 after a message when a line of the table is blank, or has a code without a
+    ''' quantity or a quantity without a code.
+    ''' </summary>
+    Private Function CheckLines(ByVal table As DataTable, ByVal caption As String) As Integer
+        For Each r As DataRow In table.Select()
+            Dim code As String = isnull(r("DyeCode"), "").ToString.Trim
+            Dim qty As Decimal = isnull(r("ActualQyt"), 0)
+            If code = "" And qty = 0 Then
+                MsgBox(caption + "表格内不能有空行", vbExclamation + vbOKOnly, "提示")
+                Return -1
+            End If
+            If code <> "" And qty = 0 Then
+                MsgBox(caption + "表格内未输入完成,必须输入生产用量", vbExclamation + vbOKOnly, "提示")
+                Return -1
+            End If
+            If code = "" And qty <> 0 Then
+                MsgBox(caption + "表格内未输入完成,必须输入助剂", vbExclamation + vbOKOnly, "提示")
+                Return -1
+            End If
+        Next
+        Return 0
+    End Function
+
+    Private Sub Process_Add_Closed(sender As Object, e As EventArgs) Handles Me.Closed
+        addlog(Me.Text, "关闭", "")
+    End Sub
 
 End Class

@@ -9,6 +9,10 @@ Public Class Process_add_Search
         End Get
     End Property
 
+    Protected Overrides Function Grids() As DataGridView()
+        Return {Grid1, Grid2}
+    End Function
+
     Protected Overrides Sub LoadRows()
         RecListBindingSource.DataSource = ReadRows("select a.Recid as RecID, a.ColorNo, b.CusName, c.MatName from Recipe a inner join Customer b on a.CusID = b.CusID " &
             "inner join Material c on a.MatID = c.Matid where a.ColorNo + b.CusName + isnull(c.MatName, '') like @cxstr order by a.ColorNo")

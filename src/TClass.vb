@@ -129,6 +129,12 @@ Namespace Global.TClass
             Return MyBase.ProcessDataGridViewKey(e)
         End Function
 
+        Protected Overrides Sub OnCellEnter(ByVal e As DataGridViewCellEventArgs)
+            ' Mono enters a cell while the form is still being built; as on Windows, no cell is
+            ' entered before the grid is on screen.
+            If IsHandleCreated Then MyBase.OnCellEnter(e)
+        End Sub
+
         Protected Overrides Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
             If p_RemoveZeros AndAlso (TypeOf e.Value Is Decimal OrElse TypeOf e.Value Is Double) Then
                 e.Value = CDec(e.Value).ToString("0.############")

@@ -24,6 +24,7 @@ up)
         createdb -h 127.0.0.1 -p 5433 -U postgres "$db"
         psql -q -h 127.0.0.1 -p 5433 -U postgres -d "$db" -v ON_ERROR_STOP=1 -f "$here/sqlserver/schema.sql" >/dev/null
     fi
+    [ -f /tmp/dyeing-standin-$port.pid ] && kill "$(cat /tmp/dyeing-standin-$port.pid)" 2>/dev/null && sleep 0.5
     dotnet build "$here/sqlserver" -o /tmp/dyeing-standin -v q -nologo >/dev/null
     nohup dotnet /tmp/dyeing-standin/SqlServerStandIn.dll "$port" "Host=127.0.0.1;Port=5433;Username=postgres;Database=$db" >/tmp/dyeing-standin-$port.log 2>&1 &
     echo $! >/tmp/dyeing-standin-$port.pid

@@ -62,6 +62,38 @@ Public Module UI
         Next
     End Sub
 
+    ''' <summary>Types the text into the dialog's text box and presses its OK button.</summary>
+    Public Sub EnterText(ByVal f As Form, ByVal text As String)
+        Dim all As New List(Of Control)
+        Dim add As Action(Of Control) = Sub(c)
+                                            all.Add(c)
+                                            For Each child As Control In c.Controls
+                                                add(child)
+                                            Next
+                                        End Sub
+        add(f)
+        all.OfType(Of TextBox)().First().Text = text
+        all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "").ToUpper() = "OK").PerformClick()
+    End Sub
+
+    ''' <summary>Types the value into the box and leaves it: its bindings take the value.</summary>
+    Public Sub Type(ByVal box As Control, ByVal value As String)
+        box.Text = value
+        For Each b As Binding In box.DataBindings
+            b.WriteValue()
+        Next
+    End Sub
+
+    ''' <summary>Types into the cell of the column on the current line (the entry line when none), then leaves it.</summary>
+    Public Sub TypeInCell(ByVal g As DataGridView, ByVal column As Integer, ByVal value As String)
+        If g.CurrentCell Is Nothing Then g.CurrentCell = g(column, g.RowCount - 1)
+        g.CurrentCell = g(column, g.CurrentCell.RowIndex)
+        g.BeginEdit(True)
+        g.EditingControl.Text = value
+        Dim row As Integer = g.CurrentCell.RowIndex
+        g.CurrentCell = g(If(column = 0, 1, 0), row)
+    End Sub
+
     ''' <summary>Signs in as the base user through the sign-in dialog's own check.</summary>
     Public Sub SignIn()
         Dim f As New Login

@@ -1,0 +1,71 @@
+''' <summary>The process sheet: made from a recipe, saved, reopened, refused.</summary>
+Public Class ProcessTests
+
+    ''' <summary>A new sheet of the recipe's colour no, picked through the search dialog.</summary>
+    Private Shared Function NewSheet(ByVal colorNo As String) As Process_Add
+        Dim f As New Process_Add
+        f.Show()
+        f.txt_ColorNo.Text = colorNo
+        UI.Answer(Of Process_add_Search)(Sub(s) s.btn_OK.PerformClick())
+        f.btn_SearchColorNo.PerformClick()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub SheetFromRecipeSavesHeaderAndAllLinesAndReopensTheSame()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim recid As Integer = UI.AddRecipe("PS-1")
+                   Dim f As Process_Add = NewSheet("PS-1")
+                   Assert.Equal(2, f.DyeDb.RecDetail.Rows.Count)
+                   Assert.Equal(2, f.DyeDb.ProcStep12.Rows.Count)
+                   UI.Type(f.txt_weight, "50")
+                   ' 2 × 100 × 50 × 10 / 100 for the dye; 3 × 50 × 10 for the auxiliary.
+                   Assert.Equal({1000D, 1500D}, f.DyeDb.ProcStep12.Select("", "Step").Select(Function(r) CDec(r("ActualQyt"))).ToArray())
+                   ' A step-0 line printed last and a step-3 line after step 2, each picked.
+                   f.Step0Radio2.Checked = True
+                   f.Step3Radio2.Checked = True
+                   UI.TypeInCell(f.Grid2, 0, "A02")
+                   UI.TypeInCell(f.Grid2, 4, "5")
+                   UI.Type(f.Text2, "80")
+                   UI.Type(f.Text1, "20")
+                   f.Button4.PerformClick()
+                   f.ProcStep3BindingSource.AddNew()
+                   f.ProcStep3BindingSource.Current("DyeCode") = "A03"
+                   f.Grid3.CurrentCell = f.Grid3(0, 0)
+                   f.ProcStep3BindingSource.Current("DyeCode") = ""
+                   Dim loadDeyCode = f.GetType().GetMethod("loadDeyCode")
+                   Assert.Equal(1, loadDeyCode.Invoke(f, {"A03", 3}))
+                   f.ProcStep3BindingSource.Current("ActualQyt") = 7
+                   f.btn_Save.PerformClick()
+                   Assert.Equal(DialogResult.OK, f.DialogResult)
+
+                   Dim procid As Integer = UI.Scalar("select max(ProcID) from Process")
+                   Assert.StartsWith("GY", CStr(UI.Scalar("select FormNo from Process where ProcID = @p0", procid)))
+                   Assert.Equal(recid, UI.Scalar("select RecID from Process where ProcID = @p0", procid))
+                   Assert.Equal(4L, UI.Scalar("select count(*) from ProcessDetail where ProcID = @p0", procid))
+
+                   Dim again As New Process_Add With {.ProcID = procid}
+                   again.Show()
+                   Assert.Equal("PS-1", again.txt_ColorNo.Text)
+                   Assert.Equal(2, again.DyeDb.ProcStep12.Rows.Count)
+                   Assert.Equal("A02", again.DyeDb.ProcStep0.Rows(0)("DyeCode"))
+                   Assert.Equal("A03", again.DyeDb.ProcStep3.Rows(0)("DyeCode"))
+                   Assert.True(again.Step0Radio2.Checked)
+                   Assert.True(again.Step3Radio2.Checked)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SheetWithoutWeightIsRefusedAndNothingSaved()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   UI.AddRecipe("PS-2")
+                   Dim before As Object = UI.Scalar("select count(*) from Process")
+                   Dim f As Process_Add = NewSheet("PS-2")
+                   f.btn_Save.PerformClick()
+                   Assert.Equal({"没有输入重量"}, UI.Messages)
+                   Assert.Equal(before, UI.Scalar("select count(*) from Process"))
+               End Sub)
+    End Sub
+End Class

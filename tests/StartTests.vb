@@ -1,0 +1,42 @@
+''' <summary>The start: sign-in and the main window's sheets by form number.</summary>
+Public Class StartTests
+
+    <Fact>
+    Public Sub WrongPasswordIsRefusedAndTheRightOneSignsIn()
+        UI.Run(Sub()
+                   Dim f As New Login
+                   f.Show()
+                   f.txt_UserName.Text = "admin"
+                   f.txt_Password.Text = "wrong"
+                   f.btn_OK.PerformClick()
+                   Assert.Equal({"用户名或密码错误"}, UI.Messages)
+                   Assert.NotEqual(DialogResult.OK, f.DialogResult)
+                   f.txt_Password.Text = "123"
+                   f.btn_OK.PerformClick()
+                   Assert.Equal(DialogResult.OK, f.DialogResult)
+                   Assert.Equal("admin", LoginUserName)
+                   Assert.True(DBset.Tables("users").Rows(0)("b11"))
+                   Assert.Equal(1, SysOptionTB.Rows.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FormNumberOpensItsSheetAndAnUnknownOneIsRefused()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim id As Integer = UI.Scalar("insert into Process (FormNo, FormCategory, ProcDate, ColorNo, Weight) values ('GYSTART01', 1, GETDATE(), 'S-1', 10); select IDENT_CURRENT('Process')")
+                   Dim main As New Main
+                   UI.Answer(Sub(f) UI.EnterText(f, "NOSUCH"))
+                   main.OpenSavedSheet(1)
+                   Assert.Equal({"没有这个单号：NOSUCH"}, UI.Messages)
+                   Dim opened As Integer = -1
+                   UI.Answer(Sub(f) UI.EnterText(f, "GYSTART01"))
+                   UI.Answer(Of Process_Add)(Sub(f)
+                                                 opened = f.ProcID
+                                                 f.Close()
+                                             End Sub)
+                   main.OpenSavedSheet(1)
+                   Assert.Equal(id, opened)
+               End Sub)
+    End Sub
+End Class
