@@ -27,7 +27,7 @@ Public Class PickForm
         For Each g As DataGridView In sources.Keys
             g.DataSource = sources(g)
         Next
-        Text1.Select()
+        ActiveControl = Text1
     End Sub
 
     Private Sub Text1_TextChanged(sender As Object, e As EventArgs) Handles Text1.TextChanged
@@ -56,10 +56,12 @@ Public Class PickForm
         If e.RowIndex >= 0 Then btn_OK.PerformClick()
     End Sub
 
-    Protected Sub Grid_KeyDown(sender As Object, e As KeyEventArgs) Handles Grid1.KeyDown
-        If e.KeyCode = Keys.Enter Then
-            e.Handled = True
+    ''' <summary>Enter on a grid's row picks it.</summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        If keyData = Keys.Enter AndAlso TypeOf ActiveControl Is DataGridView Then
             btn_OK.PerformClick()
+            Return True
         End If
-    End Sub
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
 End Class

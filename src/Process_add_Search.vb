@@ -22,6 +22,5 @@ Public Class Process_add_Search
 
     Private Sub Process_add_Search_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         AddHandler Grid2.CellDoubleClick, AddressOf Grid_CellDoubleClick
-        AddHandler Grid2.KeyDown, AddressOf Grid_KeyDown
     End Sub
 End Class

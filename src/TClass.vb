@@ -67,6 +67,25 @@ Namespace Global.TClass
             MyBase.OnTextChanged(e)
         End Sub
 
+        ''' <summary>
+        ''' A value written into the bound row shows at once: Mono's bindings show it only when the
+        ''' row is added or the position moves.
+        ''' </summary>
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            For Each b As Binding In DataBindings
+                Dim bs As BindingSource = TryCast(b.DataSource, BindingSource)
+                If bs IsNot Nothing Then AddHandler bs.ListChanged, AddressOf BoundListChanged
+            Next
+        End Sub
+
+        Private Sub BoundListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
+            If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemChanged OrElse Focused OrElse IsDisposed Then Exit Sub
+            For Each b As Binding In DataBindings
+                If b.IsBinding Then b.ReadValue()
+            Next
+        End Sub
+
         Protected Overrides Sub OnEnabledChanged(ByVal e As EventArgs)
             If Enabled Then
                 ForeColor = _enabledForeColor
@@ -84,6 +103,116 @@ Namespace Global.TClass
     ''' </summary>
     Public Class grid
         Inherits DataGridView
+
+        Private _allowUserToAddRows As Boolean = True
+        Private addedRow As Integer = -1
+
+        ''' <summary>
+        ''' The entry line at the end of the grid. Mono adds a bound grid's row twice when its entry line
+        ''' is entered and then loses the row, so a bound grid adds that row itself (OnUserAddedRow) and
+        ''' shows its entry line again once the row has a value or is left.
+        ''' </summary>
+        Public Shadows Property AllowUserToAddRows As Boolean
+            Get
+                Return _allowUserToAddRows
+            End Get
+            Set(ByVal value As Boolean)
+                _allowUserToAddRows = value
+                EndAddedRow()
+            End Set
+        End Property
+
+        Private ReadOnly Property Manager As CurrencyManager
+            Get
+                If DataSource Is Nothing OrElse BindingContext Is Nothing Then Return Nothing
+                Return BindingContext(DataSource, DataMember)
+            End Get
+        End Property
+
+        Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
+            If Manager Is Nothing Then
+                MyBase.OnUserAddedRow(e)
+                Exit Sub
+            End If
+            Dim column As Integer = Math.Max(0, CurrentCellAddress.X)
+            MyBase.AllowUserToAddRows = False
+            Manager.AddNew()
+            addedRow = Manager.Position
+            If CurrentCellAddress.Y <> addedRow Then CurrentCell = Me(column, addedRow)
+        End Sub
+
+        ''' <summary>
+        ''' The added row is done with: dropped while it is still new and blank, else kept, and the
+        ''' entry line shown again when wanted.
+        ''' </summary>
+        Private Sub EndAddedRow()
+            If addedRow >= 0 AndAlso addedRow < Manager.Count Then
+                Dim row As DataRowView = TryCast(Manager.List(addedRow), DataRowView)
+                If row IsNot Nothing AndAlso row.IsNew Then
+                    If row.Row.ItemArray.All(Function(v) IsDBNull(v)) Then row.CancelEdit() Else row.EndEdit()
+                End If
+            End If
+            addedRow = -1
+            MyBase.AllowUserToAddRows = _allowUserToAddRows
+        End Sub
+
+        ''' <summary>The current row is kept when the grid is left, as on Windows.</summary>
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            EndEdit()
+            If addedRow >= 0 AndAlso Not TryCast(Manager.List(addedRow), DataRowView).Row.ItemArray.All(Function(v) IsDBNull(v)) Then EndAddedRow()
+            MyBase.OnLeave(e)
+        End Sub
+
+        Private managerWatched As CurrencyManager
+
+        Protected Overrides Sub OnDataBindingComplete(ByVal e As DataGridViewBindingCompleteEventArgs)
+            MyBase.OnDataBindingComplete(e)
+            If Manager IsNot Nothing AndAlso Manager IsNot managerWatched Then
+                managerWatched = Manager
+                AddHandler managerWatched.ListChanged, AddressOf ManagerListChanged
+            End If
+        End Sub
+
+        Private Sub ManagerListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
+            If e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded AndAlso IsHandleCreated Then
+                BeginInvoke(New MethodInvoker(AddressOf CheckRows))
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' A committed new row is announced as added once more, and Mono then shows it twice: the rows
+        ''' are laid out again from the list.
+        ''' </summary>
+        Private Sub CheckRows()
+            If Not IsDisposed AndAlso RowCount - If(MyBase.AllowUserToAddRows, 1, 0) <> managerWatched.Count Then managerWatched.Refresh()
+        End Sub
+
+        Private validatedCell As DataGridViewCellEventArgs
+
+        Protected Overrides Sub OnCellValidated(ByVal e As DataGridViewCellEventArgs)
+            ' Mono raises this while the edited value is not yet in the cell; it is raised once the
+            ' value is there, as on Windows.
+            If IsCurrentCellInEditMode Then
+                validatedCell = e
+            Else
+                MyBase.OnCellValidated(e)
+            End If
+        End Sub
+
+        Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
+            MyBase.OnCellEndEdit(e)
+            If validatedCell IsNot Nothing Then
+                Dim validated As DataGridViewCellEventArgs = validatedCell
+                validatedCell = Nothing
+                MyBase.OnCellValidated(validated)
+            End If
+            If addedRow >= 0 AndAlso e.RowIndex = addedRow Then EndAddedRow()
+        End Sub
+
+        Protected Overrides Sub OnRowEnter(ByVal e As DataGridViewCellEventArgs)
+            MyBase.OnRowEnter(e)
+            If addedRow >= 0 AndAlso e.RowIndex <> addedRow Then BeginInvoke(New MethodInvoker(AddressOf EndAddedRow))
+        End Sub
 
         Public Property PassEnterToNextCol As Boolean
         Public Property NextColNotReadonly As Boolean

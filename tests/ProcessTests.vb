@@ -25,8 +25,8 @@ Public Class ProcessTests
                    ' A step-0 line printed last and a step-3 line after step 2, each picked.
                    f.Step0Radio2.Checked = True
                    f.Step3Radio2.Checked = True
-                   UI.TypeInCell(f.Grid2, 0, "A02")
-                   UI.TypeInCell(f.Grid2, 4, "5")
+                   UI.TypeInCell(f.Grid2, f.Grid2.RowCount - 1, 0, "A02")
+                   UI.TypeInCell(f.Grid2, f.Grid2.RowCount - 2, 4, "5")
                    UI.Type(f.Text2, "80")
                    UI.Type(f.Text1, "20")
                    f.Button4.PerformClick()

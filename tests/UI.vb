@@ -84,14 +84,13 @@ Public Module UI
         Next
     End Sub
 
-    ''' <summary>Types into the cell of the column on the current line (the entry line when none), then leaves it.</summary>
-    Public Sub TypeInCell(ByVal g As DataGridView, ByVal column As Integer, ByVal value As String)
-        If g.CurrentCell Is Nothing Then g.CurrentCell = g(column, g.RowCount - 1)
-        g.CurrentCell = g(column, g.CurrentCell.RowIndex)
+    ''' <summary>Types into the cell, then leaves it (row -1: the entry line).</summary>
+    Public Sub TypeInCell(ByVal g As DataGridView, ByVal row As Integer, ByVal column As Integer, ByVal value As String)
+        g.CurrentCell = g(column, row)
         g.BeginEdit(True)
         g.EditingControl.Text = value
-        Dim row As Integer = g.CurrentCell.RowIndex
-        g.CurrentCell = g(If(column = 0, 1, 0), row)
+        g.CurrentCell = g(If(column = 0, 1, 0), g.CurrentCellAddress.Y)
+        Application.DoEvents()
     End Sub
 
     ''' <summary>Signs in as the base user through the sign-in dialog's own check.</summary>
