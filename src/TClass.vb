@@ -105,12 +105,16 @@ Namespace Global.TClass
         Inherits DataGridView
 
         Private _allowUserToAddRows As Boolean = True
+        ' The row added from the entry line, while its entry line is not shown again yet.
         Private addedRow As Integer = -1
+        Private managerWatched As CurrencyManager
+        Private validatedCell As DataGridViewCellEventArgs
 
         ''' <summary>
-        ''' The entry line at the end of the grid. Mono adds a bound grid's row twice when its entry line
-        ''' is entered and then loses the row, so a bound grid adds that row itself (OnUserAddedRow) and
-        ''' shows its entry line again once the row has a value or is left.
+        ''' The entry line at the end of the grid. Mono adds a bound grid's row twice when the entry
+        ''' line is entered, and also when the grid is only filled, so a bound grid adds that row
+        ''' itself when the user starts on the entry line (AddEntryRow), and shows the entry line
+        ''' again once the row has a value or is left.
         ''' </summary>
         Public Shadows Property AllowUserToAddRows As Boolean
             Get
@@ -130,16 +134,25 @@ Namespace Global.TClass
         End Property
 
         Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
-            If Manager Is Nothing Then
-                MyBase.OnUserAddedRow(e)
-                Exit Sub
-            End If
-            Dim column As Integer = Math.Max(0, CurrentCellAddress.X)
+            If Manager Is Nothing Then MyBase.OnUserAddedRow(e)
+        End Sub
+
+        ''' <summary>
+        ''' On the entry line of a bound grid, adds the row to the list and makes it current.
+        ''' </summary>
+        Private Function AddEntryRow() As Boolean
+            If Manager Is Nothing OrElse CurrentCell Is Nothing OrElse Not Rows(CurrentCellAddress.Y).IsNewRow Then Return False
+            Dim column As Integer = CurrentCellAddress.X
             MyBase.AllowUserToAddRows = False
             Manager.AddNew()
             addedRow = Manager.Position
-            If CurrentCellAddress.Y <> addedRow Then CurrentCell = Me(column, addedRow)
-        End Sub
+            If CurrentCellAddress <> New Point(column, addedRow) Then CurrentCell = Me(column, addedRow)
+            Return True
+        End Function
+
+        Private Function IsBlank(ByVal row As Integer) As Boolean
+            Return TryCast(Manager.List(row), DataRowView).Row.ItemArray.All(Function(v) IsDBNull(v))
+        End Function
 
         ''' <summary>
         ''' The added row is done with: dropped while it is still new and blank, else kept, and the
@@ -149,21 +162,27 @@ Namespace Global.TClass
             If addedRow >= 0 AndAlso addedRow < Manager.Count Then
                 Dim row As DataRowView = TryCast(Manager.List(addedRow), DataRowView)
                 If row IsNot Nothing AndAlso row.IsNew Then
-                    If row.Row.ItemArray.All(Function(v) IsDBNull(v)) Then row.CancelEdit() Else row.EndEdit()
+                    If IsBlank(addedRow) Then row.CancelEdit() Else row.EndEdit()
                 End If
             End If
             addedRow = -1
             MyBase.AllowUserToAddRows = _allowUserToAddRows
         End Sub
 
-        ''' <summary>The current row is kept when the grid is left, as on Windows.</summary>
-        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
-            EndEdit()
-            If addedRow >= 0 AndAlso Not TryCast(Manager.List(addedRow), DataRowView).Row.ItemArray.All(Function(v) IsDBNull(v)) Then EndAddedRow()
-            MyBase.OnLeave(e)
+        Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
+            If AddEntryRow() Then
+                ' The edit goes on in the added row's cell.
+                e.Cancel = True
+                BeginEdit(True)
+                Exit Sub
+            End If
+            MyBase.OnCellBeginEdit(e)
         End Sub
 
-        Private managerWatched As CurrencyManager
+        Protected Overrides Sub OnCellDoubleClick(ByVal e As DataGridViewCellEventArgs)
+            If AddEntryRow() Then e = New DataGridViewCellEventArgs(e.ColumnIndex, addedRow)
+            MyBase.OnCellDoubleClick(e)
+        End Sub
 
         Protected Overrides Sub OnDataBindingComplete(ByVal e As DataGridViewBindingCompleteEventArgs)
             MyBase.OnDataBindingComplete(e)
@@ -174,8 +193,10 @@ Namespace Global.TClass
         End Sub
 
         Private Sub ManagerListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
-            If e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded AndAlso IsHandleCreated Then
-                BeginInvoke(New MethodInvoker(AddressOf CheckRows))
+            If Not IsHandleCreated Then Exit Sub
+            If e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded Then BeginInvoke(New MethodInvoker(AddressOf CheckRows))
+            If e.ListChangedType = System.ComponentModel.ListChangedType.ItemChanged AndAlso addedRow >= 0 AndAlso e.NewIndex = addedRow Then
+                BeginInvoke(New MethodInvoker(AddressOf EndAddedRow))
             End If
         End Sub
 
@@ -186,8 +207,6 @@ Namespace Global.TClass
         Private Sub CheckRows()
             If Not IsDisposed AndAlso RowCount - If(MyBase.AllowUserToAddRows, 1, 0) <> managerWatched.Count Then managerWatched.Refresh()
         End Sub
-
-        Private validatedCell As DataGridViewCellEventArgs
 
         Protected Overrides Sub OnCellValidated(ByVal e As DataGridViewCellEventArgs)
             ' Mono raises this while the edited value is not yet in the cell; it is raised once the
@@ -212,6 +231,13 @@ Namespace Global.TClass
         Protected Overrides Sub OnRowEnter(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnRowEnter(e)
             If addedRow >= 0 AndAlso e.RowIndex <> addedRow Then BeginInvoke(New MethodInvoker(AddressOf EndAddedRow))
+        End Sub
+
+        ''' <summary>The current row is kept when the grid is left, as on Windows.</summary>
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            EndEdit()
+            If addedRow >= 0 AndAlso addedRow < Manager.Count AndAlso Not IsBlank(addedRow) Then EndAddedRow()
+            MyBase.OnLeave(e)
         End Sub
 
         Public Property PassEnterToNextCol As Boolean

@@ -5,8 +5,11 @@ Public Class ProcessTests
     Private Shared Function NewSheet(ByVal colorNo As String) As Process_Add
         Dim f As New Process_Add
         f.Show()
-        f.txt_ColorNo.Text = colorNo
-        UI.Answer(Of Process_add_Search)(Sub(s) s.btn_OK.PerformClick())
+        UI.Answer(Of Process_add_Search)(Sub(s)
+                                             s.Text1.Text = colorNo
+                                             s.btn_OK.PerformClick()
+                                         End Sub)
+        f.btn_SearchColorNo.Focus()
         f.btn_SearchColorNo.PerformClick()
         Return f
     End Function
@@ -15,8 +18,9 @@ Public Class ProcessTests
     Public Sub SheetFromRecipeSavesHeaderAndAllLinesAndReopensTheSame()
         UI.Run(Sub()
                    UI.SignIn()
-                   Dim recid As Integer = UI.AddRecipe("PS-1")
-                   Dim f As Process_Add = NewSheet("PS-1")
+                   Dim colorNo As String = UI.Unique("PS")
+                   Dim recid As Integer = UI.AddRecipe(colorNo)
+                   Dim f As Process_Add = NewSheet(colorNo)
                    Assert.Equal(2, f.DyeDb.RecDetail.Rows.Count)
                    Assert.Equal(2, f.DyeDb.ProcStep12.Rows.Count)
                    UI.Type(f.txt_weight, "50")
@@ -26,7 +30,7 @@ Public Class ProcessTests
                    f.Step0Radio2.Checked = True
                    f.Step3Radio2.Checked = True
                    UI.TypeInCell(f.Grid2, f.Grid2.RowCount - 1, 0, "A02")
-                   UI.TypeInCell(f.Grid2, f.Grid2.RowCount - 2, 4, "5")
+                   UI.TypeInCell(f.Grid2, f.Grid2.CurrentCellAddress.Y, 4, "5")
                    UI.Type(f.Text2, "80")
                    UI.Type(f.Text1, "20")
                    f.Button4.PerformClick()
@@ -47,7 +51,7 @@ Public Class ProcessTests
 
                    Dim again As New Process_Add With {.ProcID = procid}
                    again.Show()
-                   Assert.Equal("PS-1", again.txt_ColorNo.Text)
+                   Assert.Equal(colorNo, again.txt_ColorNo.Text)
                    Assert.Equal(2, again.DyeDb.ProcStep12.Rows.Count)
                    Assert.Equal("A02", again.DyeDb.ProcStep0.Rows(0)("DyeCode"))
                    Assert.Equal("A03", again.DyeDb.ProcStep3.Rows(0)("DyeCode"))
@@ -60,9 +64,10 @@ Public Class ProcessTests
     Public Sub SheetWithoutWeightIsRefusedAndNothingSaved()
         UI.Run(Sub()
                    UI.SignIn()
-                   UI.AddRecipe("PS-2")
+                   Dim colorNo As String = UI.Unique("PW")
+                   UI.AddRecipe(colorNo)
                    Dim before As Object = UI.Scalar("select count(*) from Process")
-                   Dim f As Process_Add = NewSheet("PS-2")
+                   Dim f As Process_Add = NewSheet(colorNo)
                    f.btn_Save.PerformClick()
                    Assert.Equal({"没有输入重量"}, UI.Messages)
                    Assert.Equal(before, UI.Scalar("select count(*) from Process"))

@@ -24,13 +24,14 @@ Public Class StartTests
     Public Sub FormNumberOpensItsSheetAndAnUnknownOneIsRefused()
         UI.Run(Sub()
                    UI.SignIn()
-                   Dim id As Integer = UI.Scalar("insert into Process (FormNo, FormCategory, ProcDate, ColorNo, Weight) values ('GYSTART01', 1, GETDATE(), 'S-1', 10); select IDENT_CURRENT('Process')")
+                   Dim formNo As String = "GYS" & Now.Ticks Mod 1000000000
+                   Dim id As Integer = UI.Scalar("insert into Process (FormNo, FormCategory, ProcDate, ColorNo, Weight) values (@p0, 1, GETDATE(), 'S-1', 10); select IDENT_CURRENT('Process')", formNo)
                    Dim main As New Main
                    UI.Answer(Sub(f) UI.EnterText(f, "NOSUCH"))
                    main.OpenSavedSheet(1)
                    Assert.Equal({"没有这个单号：NOSUCH"}, UI.Messages)
                    Dim opened As Integer = -1
-                   UI.Answer(Sub(f) UI.EnterText(f, "GYSTART01"))
+                   UI.Answer(Sub(f) UI.EnterText(f, formNo))
                    UI.Answer(Of Process_Add)(Sub(f)
                                                  opened = f.ProcID
                                                  f.Close()

@@ -6,13 +6,18 @@ Imports System.Reflection
 ''' it opens (message boxes are noted and closed with OK unless an answer is queued).
 ''' </summary>
 Public Module UI
-    Private ReadOnly answers As New Queue(Of Action(Of Form))
+    ''' <summary>Queued answers: for a form type, for a message box ("message"), or for any other dialog ("").</summary>
+    Private ReadOnly answers As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
     Private ReadOnly seen As New HashSet(Of Form)
     ''' <summary>The text of every message box shown in this test.</summary>
     Public ReadOnly Messages As New List(Of String)
 
+    ''' <summary>The tests' own database, behind a SQL Server stand-in of their own on port 1434.</summary>
+    Public Const TestDatabase As String = "Data Source=127.0.0.1,1434;Initial Catalog=dyeing_test;User ID=sa;Password=dyeing;Pooling=false"
+
     Public Sub Run(ByVal body As Action)
         Dim failure As Exception = Nothing
+        Global.dyeing.My.MySettings.Default("cnnstring") = TestDatabase
         answers.Clear()
         Messages.Clear()
         Dim t As New Threading.Thread(
@@ -36,14 +41,19 @@ Public Module UI
         If failure IsNot Nothing Then Throw New Exception(failure.Message & " (messages: " & String.Join(" | ", Messages) & ")", failure)
     End Sub
 
-    ''' <summary>The next dialog that opens is handed to the answer.</summary>
+    ''' <summary>The next dialog that is not a message box (an input box) is handed to the answer.</summary>
     Public Sub Answer(ByVal handler As Action(Of Form))
-        answers.Enqueue(handler)
+        answers.Enqueue(New KeyValuePair(Of String, Action(Of Form))("", handler))
     End Sub
 
     ''' <summary>The next dialog, of type T, is handed to the answer.</summary>
     Public Sub Answer(Of T As Form)(ByVal handler As Action(Of T))
-        answers.Enqueue(Sub(f) handler(DirectCast(f, T)))
+        answers.Enqueue(New KeyValuePair(Of String, Action(Of Form))(GetType(T).Name, Sub(f) handler(DirectCast(f, T))))
+    End Sub
+
+    ''' <summary>The next message box is closed with the result (other message boxes get OK).</summary>
+    Public Sub AnswerMessage(ByVal result As DialogResult)
+        answers.Enqueue(New KeyValuePair(Of String, Action(Of Form))("message", Sub(f) f.DialogResult = result))
     End Sub
 
     Private Sub Tick(sender As Object, e As EventArgs)
@@ -51,13 +61,12 @@ Public Module UI
             If Not f.Visible OrElse Not f.Modal OrElse seen.Contains(f) Then Continue For
             seen.Add(f)
             Dim box As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim kind As String = If(box IsNot Nothing, "message", f.GetType().Name)
             If box IsNot Nothing Then Messages.Add(CStr(box.GetValue(f)))
-            If answers.Count > 0 Then
-                answers.Dequeue()(f)
-            ElseIf box IsNot Nothing Then
-                f.DialogResult = DialogResult.OK
+            If answers.Count > 0 AndAlso (answers.Peek().Key = kind OrElse (answers.Peek().Key = "" AndAlso box Is Nothing)) Then
+                answers.Dequeue().Value.Invoke(f)
             Else
-                f.DialogResult = DialogResult.Cancel
+                f.DialogResult = If(box IsNot Nothing, DialogResult.OK, DialogResult.Cancel)
             End If
         Next
     End Sub
@@ -108,6 +117,11 @@ Public Module UI
             cnn.Open()
             Return cmd.ExecuteScalar()
         End Using
+    End Function
+
+    ''' <summary>A colour no of its own for this run.</summary>
+    Public Function Unique(ByVal prefix As String) As String
+        Return prefix & "-" & Now.Ticks Mod 10000000
     End Function
 
     ''' <summary>A new recipe of the colour no with one dye line in step 1; returns its id.</summary>
