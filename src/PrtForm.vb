@@ -11,6 +11,7 @@ Public Class PrtForm
     Protected LineCaptions() As String = {}
     Protected Lines As New List(Of String())
     Private nextLine As Integer
+    Private textScale As Single = 1
 
     ''' <summary>Fills Title, Header, LineCaptions and Lines, and may set the page.</summary>
     Protected Overridable Sub LoadContent()
@@ -35,6 +36,14 @@ Public Class PrtForm
 
     Private Sub PrintDocument1_BeginPrint(sender As Object, e As PrintEventArgs) Handles PrintDocument1.BeginPrint
         nextLine = 0
+        ' Mono draws text on a printer page 100/72 times too large and too far out.
+        textScale = If(Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not PrintDocument1.PrintController.IsPreview, 0.72F, 1.0F)
+    End Sub
+
+    Private Sub DrawText(ByVal g As Graphics, ByVal s As String, ByVal f As Font, ByVal x As Single, ByVal y As Single)
+        Using scaled As New Font(f.FontFamily, f.Size * textScale, f.Style)
+            g.DrawString(s, scaled, Brushes.Black, x * textScale, y * textScale)
+        End Using
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
@@ -42,26 +51,26 @@ Public Class PrtForm
         Dim m As Rectangle = e.MarginBounds
         Dim y As Single = m.Top
         Using titleFont As New Font("宋体", 16, FontStyle.Bold), f As New Font("宋体", 10)
-            Dim lh As Single = f.GetHeight(g) + 4
-            g.DrawString(Title, titleFont, Brushes.Black, New RectangleF(m.Left, y, m.Width, titleFont.GetHeight(g)), New StringFormat With {.Alignment = StringAlignment.Center})
-            y += titleFont.GetHeight(g) + 8
+            Dim lh As Single = f.GetHeight() + 4
+            DrawText(g, Title, titleFont, m.Left + (m.Width - g.MeasureString(Title, titleFont).Width) / 2, y)
+            y += titleFont.GetHeight() + 8
             ' Three fields a row.
             Dim cw As Single = m.Width / 3.0F
             For i As Integer = 0 To Header.Count - 1
-                g.DrawString(Header(i)(0) & "：" & Header(i)(1), f, Brushes.Black, New RectangleF(m.Left + (i Mod 3) * cw, y, cw, lh))
+                If Header(i)(0) <> "" Then DrawText(g, Header(i)(0) & "：" & Header(i)(1), f, m.Left + (i Mod 3) * cw, y)
                 If i Mod 3 = 2 OrElse i = Header.Count - 1 Then y += lh
             Next
             y += 4
             Dim colW As Single = m.Width / Math.Max(1, LineCaptions.Length)
             g.DrawLine(Pens.Black, m.Left, y, m.Right, y)
             For c As Integer = 0 To LineCaptions.Length - 1
-                g.DrawString(LineCaptions(c), f, Brushes.Black, m.Left + c * colW, y + 2)
+                DrawText(g, LineCaptions(c), f, m.Left + c * colW, y + 2)
             Next
             y += lh
             g.DrawLine(Pens.Black, m.Left, y, m.Right, y)
             Do While nextLine < Lines.Count AndAlso y + lh <= m.Bottom
                 For c As Integer = 0 To LineCaptions.Length - 1
-                    g.DrawString(Lines(nextLine)(c), f, Brushes.Black, New RectangleF(m.Left + c * colW, y + 2, colW, lh))
+                    DrawText(g, Lines(nextLine)(c), f, m.Left + c * colW, y + 2)
                 Next
                 y += lh
                 nextLine += 1
