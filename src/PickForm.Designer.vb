@@ -86,8 +86,7 @@ Partial Class PickForm
         '
         'PickForm
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 14.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.CancelButton = Me.btn_Cancel
         Me.ClientSize = New System.Drawing.Size(584, 456)
         Me.Controls.Add(Me.Label1)

@@ -54,6 +54,7 @@ Partial Class Process_add_Search
         'col_procdate
         '
         Me.col_procdate.DataPropertyName = "ProcDate"
+        Me.col_procdate.DefaultCellStyle.Format = "yyyy-MM-dd"
         Me.col_procdate.HeaderText = "日期"
         Me.col_procdate.Name = "col_procdate"
         Me.col_procdate.Width = 90

@@ -30,6 +30,8 @@ Public Class PrtForm
     End Function
 
     Private Sub btn_Print_Click(sender As Object, e As EventArgs) Handles btn_Print.Click
+        ' The preview leaves its own controller on the document; the page goes to the printer.
+        PrintDocument1.PrintController = New StandardPrintController()
         PrintDocument1.Print()
         addlog(Me.Text, "打印", Title)
     End Sub
