@@ -12,7 +12,7 @@ trap 'stubs/services.sh down 1434' EXIT
 rm -rf ~/PDF/*
 set +e
 (cd tests/bin/Debug/net48 && MONO_IOMAP=all xvfb-run -a -s "-screen 0 1600x1000x24" \
-    mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe dyeing.Tests.dll -parallel none -appdomains required -xml /tmp/dyeing-tests.xml)
+    mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe dyeing.Tests.dll -parallel none -appdomains denied -xml /tmp/dyeing-tests.xml)
 python3 - <<'PY'
 import xml.etree.ElementTree as ET, sys
 a = ET.parse('/tmp/dyeing-tests.xml').getroot().find('assembly')

@@ -10,4 +10,9 @@ Public Class Corrective_add_search
             Return ProcessBindingSource
         End Get
     End Property
+
+    Private Sub Corrective_add_search_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' SysConfig's CreateBlankCorrFrm: the sheet's lines are copied when set, else the new sheet starts blank.
+        If SysOptionTB.Rows.Count > 0 Then CheckBox1.Checked = isnull(SysOptionTB.Rows(0)("CreateBlankCorrFrm"), False)
+    End Sub
 End Class

@@ -21,6 +21,8 @@ Public Class Process_add_Search
     End Sub
 
     Private Sub Process_add_Search_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' SysConfig's CreateFromProcFrm: earlier sheets first, else recipes first.
+        If SysOptionTB.Rows.Count > 0 AndAlso isnull(SysOptionTB.Rows(0)("CreateFromProcFrm"), False) Then TabControl1.SelectedIndex = 1
         AddHandler Grid2.CellDoubleClick, AddressOf Grid_CellDoubleClick
     End Sub
 End Class

@@ -31,9 +31,10 @@ Public Module UI
                     failure = ex
                 End Try
                 timer.Stop()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).Concat(seen).ToList()
                     f.Dispose()
                 Next
+                seen.Clear()
             End Sub)
         t.SetApartmentState(Threading.ApartmentState.STA)
         t.Start()
@@ -64,7 +65,11 @@ Public Module UI
             Dim kind As String = If(box IsNot Nothing, "message", f.GetType().Name)
             If box IsNot Nothing Then Messages.Add(CStr(box.GetValue(f)))
             If answers.Count > 0 AndAlso (answers.Peek().Key = kind OrElse (answers.Peek().Key = "" AndAlso box Is Nothing)) Then
-                answers.Dequeue().Value.Invoke(f)
+                ' Run from the dialog's own message loop, not from the timer: a dialog that the answer
+                ' opens gets its timer ticks too.
+                Dim handler As Action(Of Form) = answers.Dequeue().Value
+                Dim dialog As Form = f
+                f.BeginInvoke(New MethodInvoker(Sub() handler(dialog)))
             Else
                 f.DialogResult = If(box IsNot Nothing, DialogResult.OK, DialogResult.Cancel)
             End If

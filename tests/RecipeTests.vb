@@ -1,0 +1,248 @@
+''' <summary>Recipes: the list, a new recipe with its pickers and rules, modify, delete and print.</summary>
+Public Class RecipeTests
+
+    ''' <summary>Opens the recipe list and waits for it to load behind the wait window.</summary>
+    Private Shared Function OpenList() As Recipe
+        Dim f As New Recipe
+        f.Show()
+        Dim deadline As Date = Now.AddSeconds(20)
+        Do Until f.DyeDb.RecList.Rows.Count > 0 OrElse Now > deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub ListFiltersShowsLinesAndFollowsTheRight()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim colorNo As String = UI.Unique("RL")
+                   Dim recid As Integer = UI.AddRecipe(colorNo)
+                   UI.Scalar("insert into RecipeDetail (RecID, Step, RowNo, DyeID, BasicQyt, Proportion, ActualQyt) values (@p0, 1, 2, 2, 1, 100, 1)", recid)
+                   Dim f As Recipe = OpenList()
+                   f.Text1.Text = colorNo
+                   Assert.Equal(1, f.RecListBindingSource.Count)
+                   Assert.Equal({"第一步", "", "第二步"}, f.DyeDb.RecDetail.Rows.Cast(Of DataRow).Select(Function(r) r("StepName").ToString))
+                   f.Text1.Text = "华美纺织"
+                   Assert.True(f.RecListBindingSource.Count >= 1)
+                   f.Text1.Text = "no such recipe"
+                   Assert.Equal(0, f.DyeDb.RecDetail.Rows.Count)
+                   Assert.True(f.btn_add.Enabled)
+
+                   DBset.Tables("users").Rows(0)("b11") = False
+                   Dim g As New Recipe
+                   g.Show()
+                   Assert.False(g.btn_add.Enabled Or g.btn_modify.Enabled Or g.btn_del.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewRecipeIsSavedWithItsLinesAndSelectedInTheList()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim colorNo As String = UI.Unique("new")
+                   Dim logs As Long = UI.Scalar("select count(*) from OperationLog where FormName = '新增配方'")
+                   Dim list As Recipe = OpenList()
+                   UI.Answer(Of Recipe_Add)(
+                       Sub(f)
+                           f.Text2.Focus()
+                           UI.Type(f.Text2, colorNo)
+                           f.Button4.Focus()
+                           UI.Answer(Of Cus)(Sub(c) c.btn_OK.PerformClick())
+                           f.Button4.PerformClick()
+                           UI.Answer(Of Material)(Sub(c) c.btn_OK.PerformClick())
+                           f.Button8.PerformClick()
+                           UI.Answer(Of ProdColor)(Sub(c) c.btn_OK.PerformClick())
+                           f.Button11.PerformClick()
+                           UI.TypeInCell(f.Grid1, f.Grid1.RowCount - 1, 0, "R01")
+                           UI.TypeInCell(f.Grid1, 0, 4, "2.5")
+                           UI.TypeInCell(f.Grid1, 0, 5, "80")
+                           UI.TypeInCell(f.Grid2, f.Grid2.RowCount - 1, 0, "A02")
+                           UI.Type(f.text_temp1, "60")
+                           UI.Type(f.txt_time1, "40")
+                           UI.Type(f.txt_temp2, "80")
+                           UI.Type(f.txt_time2, "20")
+                           f.btn_Cancel.PerformClick()
+                       End Sub)
+                   list.btn_add.PerformClick()
+                   Assert.Contains("配方已成功保存", UI.Messages)
+                   Dim recid As Integer = UI.Scalar("select Recid from Recipe where ColorNo = @p0", colorNo.ToUpper)
+                   Assert.Equal(2L, UI.Scalar("select count(*) from RecipeDetail where RecID = @p0", recid))
+                   Assert.Equal(2D, CDec(UI.Scalar("select ActualQyt from RecipeDetail where RecID = @p0 and Step = 1", recid)))
+                   Assert.Equal("admin", UI.Scalar("select CreateUser from Recipe where Recid = @p0", recid))
+                   Assert.Equal(colorNo.ToUpper, list.RecListBindingSource.Current("ColorNo"))
+                   Assert.Equal(logs + 3, UI.Scalar("select count(*) from OperationLog where FormName = '新增配方'"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PickersFillTheRecipeAndItsLines()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim f As New Recipe_Add(0)
+                   f.Show()
+                   UI.Answer(Of Cus)(Sub(c)
+                                         c.Text1.Text = "永丰"
+                                         c.btn_OK.PerformClick()
+                                     End Sub)
+                   f.Button4.PerformClick()
+                   Assert.Equal({2, "C002", "永丰制衣"}, {f.RecipeBindingSource.Current("cusID"), f.RecipeBindingSource.Current("cuscode"), f.RecipeBindingSource.Current("cusname")})
+
+                   ' "R0" matches two dyes: DyeStuff2 opens with it, and the picked dye fills the line.
+                   UI.Answer(Of DyeStuff2)(Sub(d)
+                                               Assert.Equal("R0", d.Text1.Text)
+                                               Assert.Equal(2, d.DyestuffBindingSource.Count)
+                                               d.DyestuffBindingSource.Position = d.DyestuffBindingSource.Find("DyeCode", "R02")
+                                               d.btn_OK.PerformClick()
+                                           End Sub)
+                   UI.TypeInCell(f.Grid1, f.Grid1.RowCount - 1, 0, "R0")
+                   Dim line As DataRow = f.DyeDb.RecStep1.Rows(0)
+                   Assert.Equal({"R02", "活性艳红", "B-2BF"}, {line("DyeCode"), line("DyeName"), line("DyeModel")})
+
+                   ' Cancel leaves the line's old code.
+                   UI.Answer(Of DyeStuff2)(Sub(d) d.btn_Cancel.PerformClick())
+                   UI.TypeInCell(f.Grid1, 0, 0, "A0")
+                   Assert.Equal("R02", f.DyeDb.RecStep1.Rows(0)("DyeCode"))
+                   Assert.Equal("R02", f.Grid1(0, 0).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExactAuxiliaryCodeLeavesBasicAndActualQuantityEmpty()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim f As New Recipe_Add(0)
+                   f.Show()
+                   UI.TypeInCell(f.Grid1, f.Grid1.RowCount - 1, 0, "A03")
+                   Dim line As DataRow = f.DyeDb.RecStep1.Rows(0)
+                   Assert.Equal({"A03", "匀染剂", "1"}, {line("DyeCode"), line("DyeName"), line("DyeCategory").ToString})
+                   Assert.True(IsDBNull(line("BasicQyt")) AndAlso IsDBNull(line("ActualQyt")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveIsRefusedByEachCheckInTurn()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim f As New Recipe_Add(0)
+                   f.Show()
+                   Dim save = Function() As String
+                                  UI.Messages.Clear()
+                                  f.btn_Cancel.PerformClick()
+                                  Return UI.Messages.Single()
+                              End Function
+                   Assert.Equal("没有输入客户！", save())
+                   UI.Answer(Of Cus)(Sub(c) c.btn_OK.PerformClick())
+                   f.Button4.PerformClick()
+                   Assert.Equal("没有输入原材料！", save())
+                   UI.Answer(Of Material)(Sub(c) c.btn_OK.PerformClick())
+                   f.Button8.PerformClick()
+                   Assert.Equal("没有输入色号！", save())
+                   UI.Type(f.Text2, UI.Unique("CK"))
+                   Assert.Equal("第一步 染色配方 没有内容", save())
+                   f.Grid1.AllowUserToAddRows = True
+                   UI.TypeInCell(f.Grid1, f.Grid1.RowCount - 1, 0, "R01")
+                   Assert.Equal("第一步 温度没有输入", save())
+                   UI.Type(f.text_temp1, "60")
+                   UI.Type(f.txt_time1, "40")
+                   UI.Type(f.txt_temp2, "80")
+                   Assert.Equal("第二步没有内容，请不要输入第二步的温度和时间", save())
+                   UI.Type(f.txt_temp2, "")
+                   Assert.Equal("第一步 染色配方内，第1行实际用量为0", save())
+                   Assert.Equal(0L, UI.Scalar("select count(*) from Recipe where ColorNo = @p0", f.Text2.Text))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ModifiedRecipeIsSavedAndCancelReloadsIt()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim recid As Integer = UI.AddRecipe(UI.Unique("MD"))
+                   Dim f As New Recipe_Add(recid)
+                   f.Show()
+                   Assert.Equal("修改配方", f.Text)
+                   UI.Type(f.text_temp1, "99")
+                   UI.AnswerMessage(DialogResult.Yes)
+                   f.btn_refresh.PerformClick()
+                   Assert.Equal("60", f.text_temp1.Text)
+                   UI.TypeInCell(f.Grid1, 0, 5, "50")
+                   UI.Type(f.txt_temp2, "70")
+                   UI.Type(f.txt_time2, "30")
+                   f.btn_Cancel.PerformClick()
+                   Assert.Equal(DialogResult.OK, f.DialogResult)
+                   Assert.Equal(1D, CDec(UI.Scalar("select ActualQyt from RecipeDetail where RecID = @p0 and Step = 1", recid)))
+                   Assert.Equal("admin", UI.Scalar("select ModifyUser from Recipe where Recid = @p0", recid))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RecipeInUseIsKeptAndAnotherIsDeletedWithItsLines()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim used As String = UI.Unique("DU")
+                   Dim usedId As Integer = UI.AddRecipe(used)
+                   UI.Scalar("insert into Process (FormNo, FormCategory, RecID, ColorNo) values ('x', 1, @p0, 'x')", usedId)
+                   Dim free As String = UI.Unique("DF")
+                   Dim freeId As Integer = UI.AddRecipe(free)
+                   Dim f As Recipe = OpenList()
+                   f.Text1.Text = used
+                   f.btn_del.PerformClick()
+                   Assert.Equal("色号：" & used & vbCr & "已在工艺单或加修单中使用，不能删除配方", UI.Messages.Single())
+                   Assert.Equal(1L, UI.Scalar("select count(*) from Recipe where Recid = @p0", usedId))
+
+                   f.Text1.Text = free
+                   UI.AnswerMessage(DialogResult.Yes)
+                   f.btn_del.PerformClick()
+                   Assert.Equal("配方已成功删除", UI.Messages.Last())
+                   Assert.Equal(0L, UI.Scalar("select count(*) from Recipe where Recid = @p0", freeId))
+                   Assert.Equal(0L, UI.Scalar("select count(*) from RecipeDetail where RecID = @p0", freeId))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FailingSaveLeavesNoHalfWrittenRecipe()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim colorNo As String = UI.Unique("RB")
+                   Dim f As New Recipe_Add(0)
+                   f.Show()
+                   UI.Type(f.Text2, colorNo)
+                   UI.Answer(Of Cus)(Sub(c) c.btn_OK.PerformClick())
+                   f.Button4.PerformClick()
+                   UI.Answer(Of Material)(Sub(c) c.btn_OK.PerformClick())
+                   f.Button8.PerformClick()
+                   UI.TypeInCell(f.Grid1, f.Grid1.RowCount - 1, 0, "A01")
+                   UI.Type(f.text_temp1, "60")
+                   UI.Type(f.txt_time1, "40")
+                   ' The line's dyestuff is gone by the time of the save: its insert fails after the recipe's.
+                   f.DyeDb.RecStep1.Rows(0)("DyeID") = 99999
+                   f.btn_Cancel.PerformClick()
+                   Assert.StartsWith("配方保存失败", UI.Messages.Last())
+                   Assert.Equal(0L, UI.Scalar("select count(*) from Recipe where ColorNo = @p0", colorNo))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RecipePrintShowsItsHeaderAndLines()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim colorNo As String = UI.Unique("PR")
+                   Dim f As Recipe = OpenList()
+                   UI.AddRecipe(colorNo)
+                   f.btn_Refresh.PerformClick()
+                   f.Text1.Text = colorNo
+                   Dim printed As Prt_Rec = Nothing
+                   UI.Answer(Of Prt_Rec)(Sub(p)
+                                             printed = p
+                                             p.Close()
+                                         End Sub)
+                   f.btn_prt.PerformClick()
+                   Dim fields As List(Of String()) = GetType(PrtForm).GetField("Header", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(printed)
+                   Dim lines As List(Of String()) = GetType(PrtForm).GetField("Lines", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(printed)
+                   Assert.Contains(fields, Function(h) h(0) = "色号" AndAlso h(1) = colorNo)
+                   Assert.Equal({"第一步", "R01"}, lines(0).Take(2))
+                   Assert.Equal({"第二步", "A01"}, lines(1).Take(2))
+               End Sub)
+    End Sub
+End Class
