@@ -229,7 +229,7 @@ Partial Public Class Process_Add
     ''' <summary>
     ''' Shows the grid's entry line with the cursor in its code cell; a colour no comes first.
     ''' </summary>
-    Private Sub ShowEntryLine(ByVal g As DataGridView)
+    Private Sub ShowEntryLine(ByVal g As TClass.grid)
         If txt_ColorNo.Text = "" Then
             MsgBox("请先选择色号", vbExclamation + vbOKOnly, "提示")
             Exit Sub
@@ -243,7 +243,7 @@ Partial Public Class Process_Add
     ''' Deletes the current line and numbers the others from 1; on the entry line, or with no
     ''' line, the entry line is hidden instead.
     ''' </summary>
-    Private Sub DeleteLine(ByVal g As DataGridView, ByVal bs As BindingSource, ByVal table As DataTable)
+    Private Sub DeleteLine(ByVal g As TClass.grid, ByVal bs As BindingSource, ByVal table As DataTable)
         If bs.Position = -1 OrElse (g.AllowUserToAddRows AndAlso g.SelectedCells.Count > 0 AndAlso g.RowCount - 1 = g.SelectedCells(0).RowIndex) Then
             g.AllowUserToAddRows = False
             Exit Sub

@@ -708,7 +708,6 @@ Public Class Recipe_Add
     ''' </summary>
     Private Sub Text2_Validated(sender As Object, e As EventArgs) Handles Text2.Validated
         Me.Text2.Text = Me.Text2.Text.ToUpper
-        Me.Text2.DataBindings("Text").WriteValue()
     End Sub
     Private Sub Grid1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid1.CellDoubleClick
 

@@ -65,22 +65,57 @@ Namespace Global.TClass
                 End If
             End If
             MyBase.OnTextChanged(e)
+            If Not Focused Then PushChangedValue()
+        End Sub
+
+        Protected Overrides Sub OnValidated(ByVal e As EventArgs)
+            MyBase.OnValidated(e)
+            PushChangedValue()
         End Sub
 
         ''' <summary>
-        ''' A value written into the bound row shows at once: Mono's bindings show it only when the
-        ''' row is added or the position moves.
+        ''' A value set by code reaches the bound row, as the row's EndEdit does on Windows.
+        ''' </summary>
+        Private Sub PushChangedValue()
+            For Each b As Binding In DataBindings
+                If Not b.IsBinding OrElse b.PropertyName <> "Text" OrElse b.BindingManagerBase.Position < 0 Then Continue For
+                Dim field As System.ComponentModel.PropertyDescriptor = b.BindingManagerBase.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
+                If field Is Nothing Then Continue For
+                Dim value As Object = field.GetValue(b.BindingManagerBase.Current)
+                Dim d As Decimal
+                If IsDBNull(value) OrElse value Is Nothing Then
+                    If Text = "" Then Continue For
+                ElseIf IsNumeric(value) AndAlso Decimal.TryParse(Text, d) Then
+                    If CDec(value) = d Then Continue For
+                ElseIf value.ToString = Text Then
+                    Continue For
+                End If
+                b.WriteValue()
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' The bindings as on Windows: a value written into the bound row shows at once (Mono shows
+        ''' it only when the row is added or the position moves), and an empty box is no value.
         ''' </summary>
         Protected Overrides Sub OnCreateControl()
             MyBase.OnCreateControl()
             For Each b As Binding In DataBindings
                 Dim bs As BindingSource = TryCast(b.DataSource, BindingSource)
                 If bs IsNot Nothing Then AddHandler bs.ListChanged, AddressOf BoundListChanged
+                AddHandler b.Parse, AddressOf ParseEmpty
             Next
+        End Sub
+
+        Private Sub ParseEmpty(ByVal sender As Object, ByVal e As ConvertEventArgs)
+            If TypeOf e.Value Is String AndAlso CStr(e.Value) = "" AndAlso e.DesiredType IsNot GetType(String) Then e.Value = DBNull.Value
         End Sub
 
         Private Sub BoundListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
             If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemChanged OrElse Focused OrElse IsDisposed Then Exit Sub
+            ' A row in edit tells of its change when the edit ends, as on Windows.
+            Dim row As DataRowView = TryCast(DirectCast(sender, BindingSource).Current, DataRowView)
+            If row IsNot Nothing AndAlso row.IsEdit Then Exit Sub
             For Each b As Binding In DataBindings
                 If b.IsBinding Then b.ReadValue()
             Next

@@ -73,4 +73,50 @@ Public Class ProcessTests
                    Assert.Equal(before, UI.Scalar("select count(*) from Process"))
                End Sub)
     End Sub
+    <Fact>
+    Public Sub LinesAreAddedAndDeletedAndTheProductIsPickedWhenRequired()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim empty As New Process_Add
+                   empty.Show()
+                   empty.Button4.PerformClick()
+                   Assert.Equal("请先选择色号", UI.Messages.Single())
+
+                   Dim colorNo As String = UI.Unique("PL")
+                   UI.AddRecipe(colorNo)
+                   Dim f As Process_Add = NewSheet(colorNo)
+                   UI.Type(f.txt_weight, "10")
+                   For Each code As String In {"A03", "A04"}
+                       f.Button4.PerformClick()
+                       UI.Answer(Of Auxiliary)(Sub(a)
+                                                   a.Text1.Text = code
+                                                   a.btn_OK.PerformClick()
+                                               End Sub)
+                       GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid3, {New DataGridViewCellEventArgs(0, f.Grid3.CurrentCellAddress.Y)})
+                       UI.TypeInCell(f.Grid3, f.Grid3.CurrentCellAddress.Y, 4, "3")
+                   Next
+                   Assert.Equal({"A03", "A04"}, f.DyeDb.ProcStep3.Select("", "RowNo").Select(Function(r) r("DyeCode")))
+                   Assert.Equal(3, CInt(f.DyeDb.ProcStep3.Rows(0)("Step")))
+                   f.Grid3.CurrentCell = f.Grid3(0, 0)
+                   f.Button2.PerformClick()
+                   Assert.Equal({"A04:1"}, f.DyeDb.ProcStep3.Select().Select(Function(r) r("DyeCode") & ":" & r("RowNo")))
+                   f.Grid3.CurrentCell = f.Grid3(0, f.Grid3.RowCount - 1)
+                   f.Button2.PerformClick()
+                   Assert.False(f.Grid3.AllowUserToAddRows)
+                   Assert.Equal(1, f.DyeDb.ProcStep3.Select().Length)
+
+                   SysOptionTB.Rows(0)("MustProdName") = True
+                   f.btn_Save.PerformClick()
+                   Assert.Equal("没有输入成品名称", UI.Messages.Last())
+                   UI.Answer(Of Product)(Sub(p)
+                                             p.Text1.Text = "衬衫"
+                                             p.btn_OK.PerformClick()
+                                         End Sub)
+                   f.btn_ProdName.PerformClick()
+                   Assert.Equal("衬衫面料", f.txt_ProdName.Text)
+                   f.btn_Save.PerformClick()
+                   Assert.Equal(DialogResult.OK, f.DialogResult)
+                   Assert.Equal(2, UI.Scalar("select ProdID from Process where ColorNo = @p0", colorNo))
+               End Sub)
+    End Sub
 End Class

@@ -295,7 +295,7 @@ Class Session
         For i = 0 To n - 1
             types(i) = r.GetFieldType(i)
             w.Write(0UI)
-            w.Write(CUShort(1)) ' nullable
+            w.Write(CUShort(9)) ' nullable, updatable
             Select Case Type.GetTypeCode(types(i))
                 Case TypeCode.Int16, TypeCode.Int32, TypeCode.Int64
                     w.Write(TypeInt) : w.Write(CByte(Runtime.InteropServices.Marshal.SizeOf(types(i))))

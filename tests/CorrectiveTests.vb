@@ -1,0 +1,57 @@
+''' <summary>The corrective sheet: made from a process sheet, saved, printed and edited.</summary>
+Public Class CorrectiveTests
+
+    <Fact>
+    Public Sub CorrectiveFromSheetSavesItsOwnNumberPrintsAndReopens()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim colorNo As String = UI.Unique("CR")
+                   Dim sheetNo As String = UI.Unique("GYC")
+                   Dim sheet As Integer = UI.Scalar("insert into Process (FormNo, FormCategory, ProcDate, ColorNo, CusID, MatID, Weight, Temp0, Time0, Temp1, Time1) values (@p0, 1, GETDATE(), @p1, 1, 1, 20, '80', '20', '60', '40'); select IDENT_CURRENT('Process')", sheetNo, colorNo)
+                   UI.Scalar("insert into ProcessDetail (ProcID, Step, RowNo, PrtNo, DyeID, DyeCode, DyeName, DyeCategory, BasicQyt, Proportion, ActualQyt) values (@p0, 1, 1, 1, 1, 'R01', '活性红', 0, 2, 100, 400)", sheet)
+                   UI.Scalar("insert into ProcessDetail (ProcID, Step, RowNo, PrtNo, DyeID, DyeCode, DyeName, DyeCategory, BasicQyt, Proportion, ActualQyt) values (@p0, 0, 1, 3, 6, 'A02', '元明粉', 1, null, null, 5)", sheet)
+                   Dim f As New Corrective_add
+                   f.Show()
+                   f.btn_SearchColorNo.Focus()
+                   UI.Answer(Of Corrective_add_search)(Sub(s)
+                                                           s.Text1.Text = sheetNo
+                                                           s.CheckBox1.Checked = True
+                                                           s.btn_OK.PerformClick()
+                                                       End Sub)
+                   f.btn_SearchColorNo.PerformClick()
+                   Assert.Equal(colorNo, f.txt_ColorNo.Text)
+                   Assert.Equal(1, f.DyeDb.ProcStep12.Rows.Count)
+                   Assert.Equal(1, f.DyeDb.ProcStep0.Rows.Count)
+                   ' 2 × 100 × 20 × 10 / 100, then a quantity of its own in direct mode.
+                   Assert.Equal(400D, CDec(f.DyeDb.ProcStep12.Rows(0)("ActualQyt")))
+                   f.CheckBox2.Checked = True
+                   f.CheckBox2.DataBindings(0).WriteValue()
+                   UI.TypeInCell(f.Grid1, 0, 6, "30")
+                   f.CheckBox1.Checked = True
+                   Dim printed As Integer = -1
+                   UI.Answer(Of Prt_Proc)(Sub(p)
+                                              printed = p.procid
+                                              p.Close()
+                                          End Sub)
+                   f.btn_Save.PerformClick()
+                   Assert.Equal(DialogResult.OK, f.DialogResult)
+
+                   Dim id As Integer = UI.Scalar("select max(ProcID) from Process where FormCategory = 2")
+                   Assert.Equal(id, printed)
+                   Assert.StartsWith("JX", CStr(UI.Scalar("select FormNo from Process where ProcID = @p0", id)))
+                   Assert.Equal(sheetNo, UI.Scalar("select ProcFormNo from Process where ProcID = @p0", id))
+                   Assert.Equal(True, UI.Scalar("select isNotProportion from Process where ProcID = @p0", id))
+                   Assert.Equal(30D, CDec(UI.Scalar("select ActualQyt from ProcessDetail where ProcID = @p0 and PrtNo = 0.5 and Step = 1", id)))
+                   Assert.Equal(0D, CDec(UI.Scalar("select PrtNo from ProcessDetail where ProcID = @p0 and Step = 0", id)))
+
+                   Dim again As New Corrective_add With {.ProcID = id}
+                   again.Show()
+                   Assert.Equal("修改加修单", again.Text)
+                   Assert.False(again.txt_ColorNo.Enabled)
+                   Assert.Equal("第一步", again.DyeDb.ProcStep12.Rows(0)("StepName"))
+                   UI.Type(again.txt_weight, "")
+                   again.btn_Save.PerformClick()
+                   Assert.Equal("没有输入重量", UI.Messages.Last())
+               End Sub)
+    End Sub
+End Class

@@ -1,0 +1,43 @@
+Imports System.Reflection
+
+''' <summary>System settings: the o1 confirmation, a preset report layout, the saved and reloaded options.</summary>
+Public Class SysConfigTests
+
+    <Fact>
+    Public Sub SettingsAreSavedAndTheSharedOptionsReloaded()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   UI.AddRecipe(UI.Unique("SC"))
+                   Try
+                       Dim f As New SysConfig
+                       f.Show()
+                       f.txt_printerName.Text = "PDF"
+                       ' Changing o1 while recipes exist asks first; No saves nothing.
+                       f.CheckBox1.Checked = Not f.CheckBox1.Checked
+                       f.CheckBox1.DataBindings(0).WriteValue()
+                       UI.AnswerMessage(DialogResult.No)
+                       f.Button2.PerformClick()
+                       Assert.StartsWith("系统内已输入配方", UI.Messages.Last())
+                       Assert.Equal(False, UI.Scalar("select o1 from SysConfig"))
+                       f.CheckBox1.Checked = False
+                       f.CheckBox1.DataBindings(0).WriteValue()
+
+                       f.TabControl1.SelectedIndex = 1
+                       f.ComboBox1.Focus()
+                       f.ComboBox1.SelectedItem = "Report01.rdlc"
+                       GetType(ComboBox).GetMethod("OnDropDownClosed", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.ComboBox1, {EventArgs.Empty})
+                       f.ComboBox1.DataBindings(0).WriteValue()
+                       Assert.Equal("21.5", f.txt_PageWidth.Text)
+                       f.RadioButton1.Checked = True
+                       f.check1.Checked = True
+                       f.check1.DataBindings(0).WriteValue()
+                       f.Button2.PerformClick()
+                       Assert.Equal({"Custom", "True", "True", "Report01.rdlc"}, {SysOptionTB.Rows(0)("PageName"), SysOptionTB.Rows(0)("Landscape"), SysOptionTB.Rows(0)("MustProdColor"), SysOptionTB.Rows(0)("ReportName")}.Select(Function(v) v.ToString))
+                       Assert.Equal(21.5D, CDec(UI.Scalar("select PageWidth from SysConfig")))
+                       Assert.Equal("PDF", Global.dyeing.My.MySettings.Default.PrintName)
+                   Finally
+                       UI.Scalar("update SysConfig set MustProdColor = false, Landscape = false, ReportName = 'Report04.rdlc', PageName = 'A4', PageWidth = 21, PageHeight = 29.7")
+                   End Try
+               End Sub)
+    End Sub
+End Class
