@@ -12,7 +12,7 @@ Namespace DyeDbTableAdapters
 
         Private ReadOnly _adapter As New SqlDataAdapter
         Private ReadOnly _select As New SqlCommand
-        Private _connection As SqlConnection
+        Private _connection As New SqlConnection(My.Settings.cnnstring)
         Private _transaction As SqlTransaction
         Private Shared ReadOnly SqlTypes As New Dictionary(Of Type, SqlDbType) From {{GetType(Integer), SqlDbType.Int}, {GetType(String), SqlDbType.NVarChar},
             {GetType(Decimal), SqlDbType.Decimal}, {GetType(Boolean), SqlDbType.Bit}, {GetType(Date), SqlDbType.DateTime}}
@@ -23,15 +23,16 @@ Namespace DyeDbTableAdapters
         ''' </summary>
         Protected Sub New(ByVal selectSql As String, ByVal saveTable As String, ByVal key As String, ByVal columns As String)
             _select.CommandText = selectSql
+            _select.Connection = _connection
             If selectSql.Contains("@id") Then _select.Parameters.Add("@id", SqlDbType.Int)
             _adapter.SelectCommand = _select
             If saveTable = "" Then Exit Sub
             Dim cols() As String = columns.Split(","c)
-            _adapter.InsertCommand = New SqlCommand(String.Format("INSERT INTO {0} ({1}) VALUES (@{2})", saveTable, columns, String.Join(",@", cols)))
-            _adapter.UpdateCommand = New SqlCommand(String.Format("UPDATE {0} SET {1}", saveTable, String.Join(", ", cols.Select(Function(c) c & " = @" & c))))
+            _adapter.InsertCommand = New SqlCommand(String.Format("INSERT INTO {0} ({1}) VALUES (@{2})", saveTable, columns, String.Join(",@", cols)), _connection)
+            _adapter.UpdateCommand = New SqlCommand(String.Format("UPDATE {0} SET {1}", saveTable, String.Join(", ", cols.Select(Function(c) c & " = @" & c))), _connection)
             If key <> "" Then
                 _adapter.UpdateCommand.CommandText &= String.Format(" WHERE {0} = @Original_{0}", key)
-                _adapter.DeleteCommand = New SqlCommand(String.Format("DELETE FROM {0} WHERE {1} = @Original_{1}", saveTable, key))
+                _adapter.DeleteCommand = New SqlCommand(String.Format("DELETE FROM {0} WHERE {1} = @Original_{1}", saveTable, key), _connection)
                 _adapter.UpdateCommand.Parameters.Add("@Original_" & key, SqlDbType.Int, 4, key).SourceVersion = DataRowVersion.Original
                 _adapter.DeleteCommand.Parameters.Add("@Original_" & key, SqlDbType.Int, 4, key).SourceVersion = DataRowVersion.Original
             End If
@@ -43,7 +44,6 @@ Namespace DyeDbTableAdapters
 
         Friend Property Connection As SqlConnection
             Get
-                If _connection Is Nothing Then Me.Connection = New SqlConnection(My.Settings.cnnstring)
                 Return _connection
             End Get
             Set(ByVal value As SqlConnection)
@@ -71,14 +71,12 @@ Namespace DyeDbTableAdapters
         End Function
 
         Protected Function FillWith(ByVal table As DataTable, Optional ByVal id As Integer = 0) As Integer
-            If _connection Is Nothing Then Connection = New SqlConnection(My.Settings.cnnstring)
             If _select.Parameters.Count > 0 Then _select.Parameters(0).Value = id
             If ClearBeforeFill Then table.Clear()
             Return _adapter.Fill(table)
         End Function
 
         Public Function Update(ByVal table As DataTable) As Integer
-            If _connection Is Nothing Then Connection = New SqlConnection(My.Settings.cnnstring)
             ' Each column's type gives its parameter's SQL type.
             For Each cmd As SqlCommand In Commands()
                 For Each p As SqlParameter In cmd.Parameters
