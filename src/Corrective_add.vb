@@ -43,6 +43,7 @@ Public Class Corrective_add
                         ' exit also skips CalculateQty and SetEditModal.
                         If dt.HasRows = False Then
                             MsgBox("工艺单没有内容", vbExclamation + vbOKOnly, "提示")
+                            f.Dispose()
                             Exit Sub
                         End If
                         Do While dt.Read
@@ -94,6 +95,7 @@ Public Class Corrective_add
         End If
 
 
+        f.Dispose()
     End Sub
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
@@ -247,6 +249,7 @@ Public Class Corrective_add
                         Else
                             DeyID = -1
                         End If
+                        f.Dispose()
                     Else
                         '染料
                         Dim f As New DyeStuff2
@@ -256,6 +259,7 @@ Public Class Corrective_add
                         Else
                             DeyID = -1
                         End If
+                        f.Dispose()
 
                     End If
                 End If
@@ -573,6 +577,7 @@ Public Class Corrective_add
         f.ProcDetail = ProcStep12
         f.procid = 0
         f.ShowDialog()
+        f.Dispose()
 
     End Sub
 
@@ -679,6 +684,7 @@ Public Class Corrective_add
             Dim f As New Prt_Proc()
             f.procid = ntxid
             f.ShowDialog()
+            f.Dispose()
         End If
         addlog(Me.Text, "提交", "保存成功,单号：" + txt_FormNo.Text)
         Me.DialogResult = DialogResult.OK
@@ -855,6 +861,7 @@ Public Class Corrective_add
             Grid2.Refresh()
         End If
 
+        f.Dispose()
     End Sub
 
     Private Sub Grid1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid1.CellDoubleClick
@@ -894,6 +901,7 @@ Public Class Corrective_add
             Grid1.Refresh()
         End If
 
+        f.Dispose()
     End Sub
 
     Private Sub Grid1_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles Grid1.RowPostPaint

@@ -8,16 +8,19 @@ Public Class Main
     Private Sub mnu_Recipe_Click(sender As Object, e As EventArgs) Handles mnu_Recipe.Click
         Dim f As New Recipe
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub mnu_NewProcess_Click(sender As Object, e As EventArgs) Handles mnu_NewProcess.Click
         Dim f As New Process_Add With {.ProcID = 0}
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub mnu_NewCorrective_Click(sender As Object, e As EventArgs) Handles mnu_NewCorrective.Click
         Dim f As New Corrective_add With {.ProcID = 0}
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub mnu_EditProcess_Click(sender As Object, e As EventArgs) Handles mnu_EditProcess.Click
@@ -50,15 +53,18 @@ Public Class Main
         If FormCategory = 1 Then
             Dim f As New Process_Add With {.ProcID = id}
             f.ShowDialog()
+            f.Dispose()
         Else
             Dim f As New Corrective_add With {.ProcID = id}
             f.ShowDialog()
+            f.Dispose()
         End If
     End Sub
 
     Private Sub mnu_SysConfig_Click(sender As Object, e As EventArgs) Handles mnu_SysConfig.Click
         Dim f As New SysConfig
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub mnu_Exit_Click(sender As Object, e As EventArgs) Handles mnu_Exit.Click

@@ -205,6 +205,7 @@ Partial Public Class Process_Add
                             ' previous code.
                             DyeID = -1
                         End If
+                        DyeStuff.Dispose()
                     End If
                 End Using
             End Using

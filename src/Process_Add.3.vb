@@ -20,7 +20,10 @@ Partial Public Class Process_Add
 
         f.Text1.Text = s
 
-        If f.ShowDialog <> DialogResult.OK Then Exit Sub
+        If f.ShowDialog <> DialogResult.OK Then
+            f.Dispose()
+            Exit Sub
+        End If
         With ProcStep0BindingSource
             .Current("dyeid") = f.DyestuffBindingSource.Current("dyeid")
             .Current("dyecode") = f.DyestuffBindingSource.Current("dyecode")
@@ -38,6 +41,7 @@ Partial Public Class Process_Add
             OldValue = .Current("dyecode")
             .EndEdit()
         End With
+        f.Dispose()
         Grid2.EndEdit()
         Grid2.Refresh()
     End Sub

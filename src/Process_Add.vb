@@ -110,6 +110,7 @@ Partial Public Class Process_Add
             SetEditModal()
             CalculateQty()
         End If
+        frm.Dispose()
     End Sub
     ''' <summary>
     ''' This only ever enables controls, so the colour number stays locked when editing.
@@ -274,7 +275,10 @@ Partial Public Class Process_Add
 
         f.Text1.Text = s
 
-        If f.ShowDialog <> DialogResult.OK Then Exit Sub
+        If f.ShowDialog <> DialogResult.OK Then
+            f.Dispose()
+            Exit Sub
+        End If
         With ProcStep3BindingSource
             .Current("dyeid") = f.DyestuffBindingSource.Current("dyeid")
             .Current("dyecode") = f.DyestuffBindingSource.Current("dyecode")
@@ -290,6 +294,7 @@ Partial Public Class Process_Add
             OldValue = .Current("dyecode")
             .EndEdit()
         End With
+        f.Dispose()
         Grid3.EndEdit()
         Grid3.Refresh()
     End Sub
@@ -301,6 +306,7 @@ Partial Public Class Process_Add
             ProcessBindingSource.Current("ProdName") = f.ProductBindingSource.Current("ProdName")
             ProcessBindingSource.EndEdit()
         End If
+        f.Dispose()
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
@@ -327,6 +333,7 @@ Partial Public Class Process_Add
         f.ProcDetail = lines
         f.procid = 0
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
@@ -389,6 +396,7 @@ Partial Public Class Process_Add
             Dim f As New Prt_Proc()
             f.procid = ntxid
             f.ShowDialog()
+            f.Dispose()
         End If
         addlog(Me.Text, "提交", "保存成功,单号：" + txt_FormNo.Text)
         Me.DialogResult = DialogResult.OK

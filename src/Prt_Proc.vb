@@ -45,9 +45,18 @@ Public Class Prt_Proc
         Next
         With SysOptionTB
             If .Rows.Count > 0 Then
-                If isnull(.Rows(0)("PageName"), "") = "Custom" Then
-                    PrintDocument1.DefaultPageSettings.PaperSize = New PaperSize("Custom", CInt(isnull(.Rows(0)("PageWidth"), 21) / 2.54 * 100), CInt(isnull(.Rows(0)("PageHeight"), 29.7) / 2.54 * 100))
-                End If
+                ' Report04 is laid out for A4 paper, Report05 and Report06 for A5; the others take
+                ' the stored size.
+                Select Case isnull(.Rows(0)("ReportName"), "")
+                    Case "Report04.rdlc"
+                        PrintDocument1.DefaultPageSettings.PaperSize = New PaperSize("A4", 827, 1169)
+                    Case "Report05.rdlc", "Report06.rdlc"
+                        PrintDocument1.DefaultPageSettings.PaperSize = New PaperSize("A5", 583, 827)
+                    Case Else
+                        If isnull(.Rows(0)("PageName"), "") = "Custom" Then
+                            PrintDocument1.DefaultPageSettings.PaperSize = New PaperSize("Custom", CInt(isnull(.Rows(0)("PageWidth"), 21) / 2.54 * 100), CInt(isnull(.Rows(0)("PageHeight"), 29.7) / 2.54 * 100))
+                        End If
+                End Select
                 PrintDocument1.DefaultPageSettings.Landscape = isnull(.Rows(0)("Landscape"), False)
             End If
         End With

@@ -79,6 +79,7 @@ Public Class Recipe
             RecListBindingSource.Position = RecListBindingSource.Find("ColorNo", isadd.RecipeBindingSource.Current("ColorNo"))
             Grid1.Focus()
         End If
+        isadd.Dispose()
     End Sub
 
     Private Sub btn_modify_Click(sender As Object, e As EventArgs) Handles btn_modify.Click
@@ -92,6 +93,7 @@ Public Class Recipe
             Grid1.Focus()
         End If
 
+        isadd.Dispose()
     End Sub
 
     Private Sub btn_del_Click(sender As Object, e As EventArgs) Handles btn_del.Click
@@ -143,6 +145,7 @@ Public Class Recipe
         Dim printfrm As Prt_Rec = New Prt_Rec
         printfrm.recid = RecListBindingSource.Current("Recid")
         printfrm.ShowDialog()
+        printfrm.Dispose()
     End Sub
 
     Private Sub Grid2_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles Grid2.RowPostPaint

@@ -80,6 +80,7 @@ Public Class Recipe_Add
                 Else
                     DyeID = -1
                 End If
+                fm4.Dispose()
             End If
         End Using
 
@@ -429,6 +430,7 @@ Public Class Recipe_Add
             Me.RecipeBindingSource.Current("cusID") = f.CustomerBindingSource.Current("cusID")
             Me.RecipeBindingSource.EndEdit()
         End If
+        f.Dispose()
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
@@ -441,6 +443,7 @@ Public Class Recipe_Add
             Me.RecipeBindingSource.Current("MatID") = f.MaterialBindingSource.Current("MatID")
             Me.RecipeBindingSource.EndEdit()
         End If
+        f.Dispose()
     End Sub
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
@@ -451,6 +454,7 @@ Public Class Recipe_Add
             Me.RecipeBindingSource.Current("prodcolorID") = f.ProdColorBindingSource.Current("ID")
             Me.RecipeBindingSource.EndEdit()
         End If
+        f.Dispose()
     End Sub
 
     ''' <summary>
@@ -758,6 +762,7 @@ Public Class Recipe_Add
             Grid1.EndEdit()
             Grid1.Refresh()
         End If
+        f.Dispose()
     End Sub
 
     Private Sub Grid2_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid2.CellDoubleClick
@@ -794,6 +799,7 @@ Public Class Recipe_Add
             Grid2.EndEdit()
             Grid2.Refresh()
         End If
+        f.Dispose()
     End Sub
 
     Private Sub Grid1_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles Grid1.RowPostPaint

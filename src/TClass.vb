@@ -74,6 +74,15 @@ Namespace Global.TClass
         End Sub
 
         ''' <summary>
+        ''' Mono never validates a box that causes no validation: its value reaches the row when it
+        ''' is left, as on Windows when focus moves on.
+        ''' </summary>
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            MyBase.OnLeave(e)
+            If Not CausesValidation Then PushChangedValue()
+        End Sub
+
+        ''' <summary>
         ''' A value set by code reaches the bound row, as the row's EndEdit does on Windows.
         ''' </summary>
         Private Sub PushChangedValue()
@@ -144,6 +153,8 @@ Namespace Global.TClass
         Private addedRow As Integer = -1
         Private managerWatched As CurrencyManager
         Private validatedCell As DataGridViewCellEventArgs
+        ' When the grid was last clicked: a click in the editing box soon after completes a double-click.
+        Private lastMouseDown As Date
 
         ''' <summary>
         ''' The entry line at the end of the grid. Mono adds a bound grid's row twice when the entry
@@ -214,9 +225,31 @@ Namespace Global.TClass
             MyBase.OnCellBeginEdit(e)
         End Sub
 
+        ''' <summary>
+        ''' A double-click raises CellDoubleClick with no cell edit left open. Mono starts an edit on
+        ''' a click of the current cell, so the second click of a double-click starts one too or,
+        ''' on the current cell, lands in the editing box.
+        ''' </summary>
         Protected Overrides Sub OnCellDoubleClick(ByVal e As DataGridViewCellEventArgs)
+            If IsCurrentCellInEditMode Then CancelEdit()
             If AddEntryRow() Then e = New DataGridViewCellEventArgs(e.ColumnIndex, addedRow)
             MyBase.OnCellDoubleClick(e)
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            lastMouseDown = Now
+            MyBase.OnMouseDown(e)
+        End Sub
+
+        Protected Overrides Sub OnEditingControlShowing(ByVal e As DataGridViewEditingControlShowingEventArgs)
+            MyBase.OnEditingControlShowing(e)
+            RemoveHandler e.Control.MouseDown, AddressOf EditingControlMouseDown
+            AddHandler e.Control.MouseDown, AddressOf EditingControlMouseDown
+        End Sub
+
+        Private Sub EditingControlMouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+            If (Now - lastMouseDown).TotalMilliseconds > SystemInformation.DoubleClickTime Then Exit Sub
+            BeginInvoke(New MethodInvoker(Sub() OnCellDoubleClick(New DataGridViewCellEventArgs(CurrentCellAddress.X, CurrentCellAddress.Y))))
         End Sub
 
         Protected Overrides Sub OnDataBindingComplete(ByVal e As DataGridViewBindingCompleteEventArgs)

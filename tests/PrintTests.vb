@@ -26,4 +26,26 @@ Public Class PrintTests
                    Assert.Contains("Y01", text)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TheLayoutBringsItsOwnPaperElseTheStoredSize()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim row As DataRow = SysOptionTB.Rows(0)
+                   row("PageName") = "Custom"
+                   row("PageWidth") = 21.5
+                   row("PageHeight") = 29.5
+                   Dim paper = Function(report As String) As String
+                                   row("ReportName") = report
+                                   Dim f As New Prt_Proc With {.ProcTitle = New DyeDb().Process, .ProcDetail = New DataTable}
+                                   f.ProcTitle.Rows.Add(f.ProcTitle.NewRow())
+                                   f.Show()
+                                   Dim size As Printing.PaperSize = f.PrintDocument1.DefaultPageSettings.PaperSize
+                                   Return size.Width & "x" & size.Height
+                               End Function
+                   Assert.Equal("827x1169", paper("Report04.rdlc"))
+                   Assert.Equal("583x827", paper("Report06.rdlc"))
+                   Assert.Equal("846x1161", paper("Report01.rdlc"))
+               End Sub)
+    End Sub
 End Class

@@ -119,4 +119,28 @@ Public Class ProcessTests
                    Assert.Equal(2, UI.Scalar("select ProdID from Process where ColorNo = @p0", colorNo))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub BoxesThatCauseNoValidationKeepWhatIsTypedIntoThem()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim colorNo As String = UI.Unique("PB")
+                   UI.AddRecipe(colorNo)
+                   Dim f As Process_Add = NewSheet(colorNo)
+                   UI.Type(f.txt_weight, "10")
+                   Dim typed As New Dictionary(Of TextBox, String) From {{f.txt_pieces, "4"}, {f.txt_MachineNo, "M7"}, {f.txt_DyeLotNo, "LOT1"}, {f.txt_remarks, "轻柔"}}
+                   For Each box As TextBox In typed.Keys
+                       box.Focus()
+                       box.Text = typed(box)
+                   Next
+                   f.Grid1.Focus()
+                   f.btn_Save.PerformClick()
+                   Assert.Equal(DialogResult.OK, f.DialogResult)
+                   Dim procid As Integer = UI.Scalar("select max(ProcID) from Process")
+                   Assert.Equal("4|M7|LOT1|轻柔", UI.Scalar("select concat_ws('|', Pieces, MachineNo, DyeLotNo, Remarks) from Process where ProcID = @p0", procid))
+                   Dim again As New Process_Add With {.ProcID = procid}
+                   again.Show()
+                   Assert.Equal(typed.Values, {again.txt_pieces.Text, again.txt_MachineNo.Text, again.txt_DyeLotNo.Text, again.txt_remarks.Text})
+               End Sub)
+    End Sub
 End Class

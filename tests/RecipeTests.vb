@@ -245,4 +245,33 @@ Public Class RecipeTests
                    Assert.Equal({"第二步", "A01"}, lines(1).Take(2))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub DoubleClickedCodeCellTakesTheDyestuffPickedForIt()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim recid As Integer = UI.AddRecipe(UI.Unique("DC"))
+                   Dim f As New Recipe_Add(recid)
+                   f.Show()
+                   ' A double-click on the current code cell: Mono starts an edit on the first click,
+                   ' and the second lands in the editing box.
+                   f.Grid1.CurrentCell = f.Grid1(0, 0)
+                   Dim cell As Rectangle = f.Grid1.GetCellDisplayRectangle(0, 0, False)
+                   Dim press As New MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0)
+                   Dim onMouseDown As Reflection.MethodInfo = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   onMouseDown.Invoke(f.Grid1, {press})
+                   Assert.True(f.Grid1.IsCurrentCellInEditMode)
+                   UI.Answer(Of DyeStuff2)(Sub(d)
+                                               d.Text1.Text = "R02"
+                                               d.btn_OK.PerformClick()
+                                           End Sub)
+                   onMouseDown.Invoke(f.Grid1.EditingControl, {press})
+                   Application.DoEvents()
+                   Assert.False(f.Grid1.IsCurrentCellInEditMode)
+                   UI.Type(f.txt_temp2, "70")
+                   UI.Type(f.txt_time2, "30")
+                   f.btn_Cancel.PerformClick()
+                   Assert.Equal("R02", UI.Scalar("select d.DyeCode from RecipeDetail r join Dyestuff d on d.DyeID = r.DyeID where r.RecID = @p0 and r.Step = 1", recid))
+               End Sub)
+    End Sub
 End Class

@@ -40,4 +40,50 @@ Public Class StartTests
                    Assert.Equal(id, opened)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ClosedDialogsAreDisposedAndLeaveNothingForTheFinalizer()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim dialogs As List(Of Form) = OpenAndCloseDialogs()
+                   Assert.All(dialogs, Sub(f) Assert.True(f.IsDisposed, f.Name & " is left undisposed"))
+                   dialogs.Clear()
+                   For i As Integer = 1 To 2
+                       GC.Collect()
+                       GC.WaitForPendingFinalizers()
+                   Next
+                   Dim list As New Recipe
+                   list.Show()
+                   Assert.True(list.Visible)
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' As the main window opens them: the recipe list, from it a new recipe with a check message
+    ''' and a picker; all closed. Returns them.
+    ''' </summary>
+    Private Shared Function OpenAndCloseDialogs() As List(Of Form)
+        Dim dialogs As New List(Of Form)
+        Dim main As New Main
+        main.Show()
+        UI.Answer(Of Recipe)(Sub(list)
+                                 dialogs.Add(list)
+                                 UI.Answer(Of Recipe_Add)(Sub(f)
+                                                              dialogs.Add(f)
+                                                              UI.Answer(Of Cus)(Sub(c)
+                                                                                    dialogs.Add(c)
+                                                                                    c.btn_OK.PerformClick()
+                                                                                End Sub)
+                                                              f.Button4.PerformClick()
+                                                              f.btn_Cancel.PerformClick()
+                                                              f.Close()
+                                                          End Sub)
+                                 list.btn_add.PerformClick()
+                                 list.Close()
+                             End Sub)
+        main.mnu_Recipe.PerformClick()
+        main.Close()
+        dialogs.Add(main)
+        Return dialogs
+    End Function
 End Class

@@ -40,4 +40,20 @@ Public Class SysConfigTests
                    End Try
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ThePrinterIsKeptWhenTheProgramEnds()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Global.dyeing.My.MySettings.Default.PrintName = ""
+                   Global.dyeing.My.MySettings.Default.Save()
+                   Dim f As New SysConfig
+                   f.Show()
+                   f.txt_printerName.Text = "PDF"
+                   f.Button2.PerformClick()
+                   GetType(ApplicationServices.WindowsFormsApplicationBase).GetMethod("OnShutdown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New Global.dyeing.My.MyApplication, Nothing)
+                   Global.dyeing.My.MySettings.Default.Reload()
+                   Assert.Equal("PDF", Global.dyeing.My.MySettings.Default.PrintName)
+               End Sub)
+    End Sub
 End Class

@@ -58,6 +58,8 @@ Public Module UI
     End Sub
 
     Private Sub Tick(sender As Object, e As EventArgs)
+        ' A closed dialog is its opener's to dispose.
+        seen.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible OrElse Not f.Modal OrElse seen.Contains(f) Then Continue For
             seen.Add(f)
