@@ -6,8 +6,7 @@ set -e
 cd "$(dirname "$0")"
 bash setup.sh
 dotnet build tests -v q -nologo
-dropdb -h 127.0.0.1 -p 5433 -U postgres --if-exists dyeing_test 2>/dev/null || true
-stubs/services.sh up dyeing_test 1434
+stubs/services.sh up dyeing_test 1434 new
 trap 'stubs/services.sh down 1434' EXIT
 rm -rf ~/PDF/*
 set +e

@@ -23,9 +23,14 @@ Public Class Recipe
     End Sub
 
     Private Sub Text1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Text1.TextChanged
+        ' Mono leaves the position past the last row when the list gets shorter: with the bindings
+        ' suspended the position moves into the list, as on Windows, before the boxes read the row.
+        RecListBindingSource.SuspendBinding()
         ' Single quotes are doubled so the search text stays inside the filter literal. The same
         ' text is matched anywhere in colour number, customer or material name.
         RecListBindingSource.Filter = String.Format(" ColorNo like '*{0}*' or cusName like '*{0}*' or Matname like '*{0}*'", Text1.Text.ToString.Trim.Replace("'", "''"))
+        RecListBindingSource.ResumeBinding()
+        RecListBindingSource.ResetCurrentItem()
         ' With no rows left, details are refilled for recid 0 so the detail grid does not keep
         ' showing the previous recipe's steps.
         If Grid1.RowCount = 0 Then RecDetailTableAdapter.Fill(Me.DyeDb.RecDetail, 0)

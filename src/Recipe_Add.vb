@@ -324,10 +324,10 @@ Public Class Recipe_Add
                 MsgBox("请先在表格内选定一行", MsgBoxStyle.Exclamation, "提示")
             Else
                 Me.RecStep1BindingSource.RemoveCurrent()
-                ' The remaining lines are renumbered 1..n so UpAndDown always finds a neighbour at
-                ' RowNo ± 1.
+                ' The remaining lines are renumbered 1..n in the order shown, so UpAndDown always
+                ' finds a neighbour at RowNo ± 1.
                 Dim i As Integer = 1
-                For Each da As DataRow In Me.DyeDb.RecStep1.Rows
+                For Each da As DataRow In Me.DyeDb.RecStep1.Select("", "RowNo")
                     If Not da.RowState = DataRowState.Deleted Then
                         da("RowNO") = i
                         i += 1
@@ -348,7 +348,7 @@ Public Class Recipe_Add
             Else
                 Me.RecStep2BindingSource.RemoveCurrent()
                 Dim i As Integer = 1
-                For Each da As DataRow In Me.DyeDb.RecStep2.Rows
+                For Each da As DataRow In Me.DyeDb.RecStep2.Select("", "RowNo")
                     If Not da.RowState = DataRowState.Deleted Then
                         da("RowNO") = i
                         i += 1
@@ -747,9 +747,11 @@ Public Class Recipe_Add
                 .Current("dyename") = f.DyestuffBindingSource.Current("dyename")
                 .Current("DyeUnits") = f.DyestuffBindingSource.Current("DyeUnits")
                 .Current("DyeCategory") = f.DyestuffBindingSource.Current("DyeCategory")
-                ' A "*" line keeps its proportion. Any other dye defaults to 100%.
+                ' A "*" line keeps its proportion. Any other dye defaults to 100%, and its actual
+                ' quantity follows as base quantity × proportion / 100.
                 If isnull(f.DyestuffBindingSource.Current("dyecode"), "") <> "*" Then
                     .Current("Proportion") = 100
+                    If Not IsDBNull(.Current("BasicQyt")) Then .Current("ActualQyt") = .Current("BasicQyt") * .Current("Proportion") / 100
                 End If
                 If IsDBNull(.Current("RowNo")) Then .Current("RowNo") = .Position + 1
 
@@ -789,6 +791,7 @@ Public Class Recipe_Add
                 .Current("DyeCategory") = f.DyestuffBindingSource.Current("DyeCategory")
                 If isnull(f.DyestuffBindingSource.Current("dyecode"), "") <> "*" Then
                     .Current("Proportion") = 100
+                    If Not IsDBNull(.Current("BasicQyt")) Then .Current("ActualQyt") = .Current("BasicQyt") * .Current("Proportion") / 100
                 End If
                 If IsDBNull(.Current("RowNo")) Then .Current("RowNo") = .Position + 1
                 OldValue = .Current("dyecode")

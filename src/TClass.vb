@@ -19,6 +19,8 @@ Namespace Global.TClass
         Public Property p_RemoveZeros As Boolean
         Public Property p_AutoTab As Boolean
         Public Property p_oldtext As String = ""
+        ' A value typed into the box that has not reached the bound row yet.
+        Private typed As Boolean
 
         ''' <summary>
         ''' Whether the text would still be a valid value of P_ValueType once typing is done.
@@ -65,7 +67,7 @@ Namespace Global.TClass
                 End If
             End If
             MyBase.OnTextChanged(e)
-            If Not Focused Then PushChangedValue()
+            If Focused Then typed = True Else PushChangedValue()
         End Sub
 
         Protected Overrides Sub OnValidated(ByVal e As EventArgs)
@@ -86,6 +88,7 @@ Namespace Global.TClass
         ''' A value set by code reaches the bound row, as the row's EndEdit does on Windows.
         ''' </summary>
         Private Sub PushChangedValue()
+            typed = False
             For Each b As Binding In DataBindings
                 If Not b.IsBinding OrElse b.PropertyName <> "Text" OrElse b.BindingManagerBase.Position < 0 Then Continue For
                 Dim field As System.ComponentModel.PropertyDescriptor = b.BindingManagerBase.GetItemProperties().Find(b.BindingMemberInfo.BindingField, True)
@@ -125,6 +128,12 @@ Namespace Global.TClass
             ' A row in edit tells of its change when the edit ends, as on Windows.
             Dim row As DataRowView = TryCast(DirectCast(sender, BindingSource).Current, DataRowView)
             If row IsNot Nothing AndAlso row.IsEdit Then Exit Sub
+            ' A typed value is not read over but goes to the row, as Windows validates the box once
+            ' focus reaches a control that causes validation.
+            If typed Then
+                PushChangedValue()
+                Exit Sub
+            End If
             For Each b As Binding In DataBindings
                 If b.IsBinding Then b.ReadValue()
             Next
@@ -234,7 +243,19 @@ Namespace Global.TClass
             If IsCurrentCellInEditMode Then CancelEdit()
             If AddEntryRow() Then e = New DataGridViewCellEventArgs(e.ColumnIndex, addedRow)
             MyBase.OnCellDoubleClick(e)
+            ' A row that the handler left blank (its picker cancelled) is dropped, as on Windows.
+            If addedRow >= 0 AndAlso addedRow < Manager.Count AndAlso IsBlank(addedRow) Then EndAddedRow()
         End Sub
+
+        ''' <summary>
+        ''' Mono moves the list's position with the current cell, onto the last row for the entry
+        ''' line, and the current cell follows a position that changes; so the position is on the
+        ''' last row before the entry line is entered.
+        ''' </summary>
+        Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            If Manager IsNot Nothing AndAlso Manager.Count > 0 AndAlso rowIndex = Manager.Count AndAlso rowIndex = NewRowIndex Then Manager.Position = Manager.Count - 1
+            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        End Function
 
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             lastMouseDown = Now
@@ -263,6 +284,14 @@ Namespace Global.TClass
         Private Sub ManagerListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
             If Not IsHandleCreated Then Exit Sub
             If e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded Then BeginInvoke(New MethodInvoker(AddressOf CheckRows))
+            ' Mono's position stays when its row moves in a sorted list; it follows the row, as on Windows.
+            If e.ListChangedType = System.ComponentModel.ListChangedType.ItemMoved Then
+                If e.OldIndex = managerWatched.Position Then
+                    managerWatched.Position = e.NewIndex
+                ElseIf e.NewIndex = managerWatched.Position Then
+                    managerWatched.Position = e.OldIndex
+                End If
+            End If
             If e.ListChangedType = System.ComponentModel.ListChangedType.ItemChanged AndAlso addedRow >= 0 AndAlso e.NewIndex = addedRow Then
                 BeginInvoke(New MethodInvoker(AddressOf EndAddedRow))
             End If

@@ -2,7 +2,8 @@
 # Starts and stops the stand-ins the program needs here:
 #   PostgreSQL (a cluster of its own on port 5433) behind the SQL Server stand-in in stubs/sqlserver,
 #   and the printer stand-in: CUPS with the cups-pdf printer "PDF" (pages land in ~/PDF).
-# Usage: stubs/services.sh up DATABASE PORT   (creates DATABASE from schema.sql when it is missing)
+# Usage: stubs/services.sh up DATABASE PORT [new]   (creates DATABASE from schema.sql when it is
+#        missing; "new" drops it first)
 #        stubs/services.sh down PORT          (PostgreSQL stops with the last stand-in)
 set -e
 here=$(cd "$(dirname "$0")" && pwd)
@@ -20,6 +21,7 @@ up)
     if ! as_pg "$pgbin/pg_ctl" -D "$pgdata" status >/dev/null 2>&1; then
         as_pg "$pgbin/pg_ctl" -D "$pgdata" -l /tmp/dyeing-pg.log -o "-p 5433 -k /tmp -c listen_addresses=127.0.0.1" -w start >/dev/null
     fi
+    [ "$4" = new ] && dropdb -h 127.0.0.1 -p 5433 -U postgres --if-exists --force "$db"
     if ! psql -h 127.0.0.1 -p 5433 -U postgres -lqt | cut -d'|' -f1 | grep -qw "$db"; then
         createdb -h 127.0.0.1 -p 5433 -U postgres "$db"
         psql -q -h 127.0.0.1 -p 5433 -U postgres -d "$db" -v ON_ERROR_STOP=1 -f "$here/sqlserver/schema.sql" >/dev/null

@@ -143,4 +143,72 @@ Public Class ProcessTests
                    Assert.Equal(typed.Values, {again.txt_pieces.Text, again.txt_MachineNo.Text, again.txt_DyeLotNo.Text, again.txt_remarks.Text})
                End Sub)
     End Sub
+    <Fact>
+    Public Sub WeightTypedBeforeBoxesThatCauseNoValidationIsKept()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim colorNo As String = UI.Unique("PT")
+                   UI.AddRecipe(colorNo)
+                   Dim f As Process_Add = NewSheet(colorNo)
+                   f.txt_weight.Focus()
+                   f.txt_weight.Text = "40"
+                   f.txt_pieces.Focus()
+                   f.txt_pieces.Text = "5"
+                   f.txt_MachineNo.Focus()
+                   f.txt_MachineNo.Text = "M3"
+                   Assert.Equal("40", f.txt_weight.Text)
+                   f.Grid1.Focus()
+                   f.btn_Save.PerformClick()
+                   Assert.Equal(DialogResult.OK, f.DialogResult)
+                   Dim procid As Integer = UI.Scalar("select max(ProcID) from Process")
+                   Assert.Equal(40D, CDec(UI.Scalar("select Weight from Process where ProcID = @p0", procid)))
+                   Assert.Equal("5|M3", UI.Scalar("select concat_ws('|', Pieces, MachineNo) from Process where ProcID = @p0", procid))
+                   Assert.Equal(800D, CDec(UI.Scalar("select ActualQyt from ProcessDetail where ProcID = @p0 and Step = 1", procid)))
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub NewLineOnASavedSheetIsANewLineAndACancelledPickerAddsNone()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim colorNo As String = UI.Unique("PE")
+                   UI.Scalar("insert into Process (FormNo, FormCategory, ProcDate, RecID, ColorNo, Weight) values ('GYE', 1, getdate(), @p0, @p1, 10)", UI.AddRecipe(colorNo), colorNo)
+                   Dim procid As Integer = UI.Scalar("select max(ProcID) from Process")
+                   For Each code As String In {"A03", "A04"}
+                       UI.Scalar("insert into ProcessDetail (ProcID, Step, RowNo, PrtNo, DyeID, DyeCode, DyeName, DyeCategory, ActualQyt) select @p0, 3, @p1, 1.1, DyeID, DyeCode, DyeName, DyeCategory, 5 from Dyestuff where DyeCode = @p2", procid, If(code = "A03", 1, 2), code)
+                   Next
+                   Dim f As New Process_Add With {.ProcID = procid}
+                   f.Show()
+                   f.Button4.PerformClick()
+                   UI.TypeInCell(f.Grid3, f.Grid3.CurrentCellAddress.Y, 0, "A01")
+                   Assert.Equal({"A03", "A04", "A01"}, f.DyeDb.ProcStep3.Select("", "RowNo").Select(Function(r) r("DyeCode")))
+
+                   f.Button4.PerformClick()
+                   UI.Answer(Of Auxiliary)(Sub(a) a.btn_Cancel.PerformClick())
+                   GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid3, {New DataGridViewCellEventArgs(0, f.Grid3.CurrentCellAddress.Y)})
+                   Application.DoEvents()
+                   Assert.Equal(3, f.ProcStep3BindingSource.Count)
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub LowerCaseColourNoAndCodeFindTheirRecipeAndAuxiliaries()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim colorNo As String = UI.Unique("LC")
+                   UI.AddRecipe(colorNo)
+                   Dim f As New Process_Add
+                   f.Show()
+                   f.txt_ColorNo.Focus()
+                   f.txt_ColorNo.Text = colorNo.ToLower()
+                   f.SelectNextControl(f.txt_ColorNo, True, True, True, True)
+                   Assert.Empty(UI.Messages)
+                   Assert.Equal(2, f.ProcStep12BindingSource.Count)
+                   Dim found As Integer = 0
+                   UI.Answer(Of Auxiliary)(Sub(a)
+                                               found = a.DyestuffBindingSource.Count
+                                               a.btn_Cancel.PerformClick()
+                                           End Sub)
+                   UI.TypeInCell(f.Grid2, f.Grid2.RowCount - 1, 0, "a0")
+                   Assert.Equal(4, found)
+               End Sub)
+    End Sub
 End Class

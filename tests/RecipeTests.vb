@@ -38,6 +38,29 @@ Public Class RecipeTests
     End Sub
 
     <Fact>
+    Public Sub FilterThatLeavesOutTheSelectedRecipeMovesToOneShown()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim first As String = UI.Unique("FA")
+                   UI.AddRecipe(first)
+                   UI.AddRecipe(UI.Unique("FB"))
+                   Dim f As Recipe = OpenList()
+                   f.RecListBindingSource.Position = f.RecListBindingSource.Count - 1
+                   f.Text1.Text = first
+                   Assert.Equal(1, f.Grid1.RowCount)
+                   Assert.Equal(first, f.RecListBindingSource.Current("ColorNo"))
+                   Assert.Equal(first, f.Text2.Text)
+                   Dim printed As Prt_Rec = Nothing
+                   UI.Answer(Of Prt_Rec)(Sub(p)
+                                             printed = p
+                                             p.Close()
+                                         End Sub)
+                   f.btn_prt.PerformClick()
+                   Assert.Equal(f.RecListBindingSource.Current("Recid"), printed.recid)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub NewRecipeIsSavedWithItsLinesAndSelectedInTheList()
         UI.Run(Sub()
                    UI.SignIn()
@@ -173,6 +196,33 @@ Public Class RecipeTests
                    Assert.Equal(DialogResult.OK, f.DialogResult)
                    Assert.Equal(1D, CDec(UI.Scalar("select ActualQyt from RecipeDetail where RecID = @p0 and Step = 1", recid)))
                    Assert.Equal("admin", UI.Scalar("select ModifyUser from Recipe where Recid = @p0", recid))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LinesKeepTheOrderShownAndAPickedDyestuffTakesTheProportionsQuantity()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim recid As Integer = UI.AddRecipe(UI.Unique("RO"))
+                   UI.Scalar("insert into RecipeDetail (RecID, Step, RowNo, DyeID, BasicQyt, Proportion, ActualQyt) values (@p0, 1, 2, 2, 0.8, 90, 0.72), (@p0, 1, 3, 4, 1, 100, 1), (@p0, 1, 4, 3, 1, 100, 1)", recid)
+                   Dim f As New Recipe_Add(recid)
+                   f.Show()
+                   f.RecStep1BindingSource.Position = 2
+                   f.Button1.PerformClick()
+                   f.Button1.PerformClick()
+                   f.RecStep1BindingSource.Position = 3
+                   f.Button9.PerformClick()
+                   Dim row As Integer = f.RecStep1BindingSource.Find("DyeCode", "R02")
+                   f.Grid1.CurrentCell = f.Grid1(0, row)
+                   UI.Answer(Of DyeStuff2)(Sub(d)
+                                               d.Text1.Text = "Y01"
+                                               d.btn_OK.PerformClick()
+                                           End Sub)
+                   GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, {New DataGridViewCellEventArgs(0, row)})
+                   UI.Type(f.txt_temp2, "70")
+                   UI.Type(f.txt_time2, "30")
+                   f.btn_Cancel.PerformClick()
+                   Assert.Equal("B01 1|R01 2|Y01 0.8", UI.Scalar("select string_agg(d.DyeCode || ' ' || round(r.ActualQyt, 3)::float8, '|' order by r.RowNo) from RecipeDetail r join Dyestuff d on d.DyeID = r.DyeID where r.RecID = @p0 and r.Step = 1", recid))
                End Sub)
     End Sub
 

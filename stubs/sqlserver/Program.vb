@@ -238,12 +238,14 @@ Class Session
     ' ---------- T-SQL that PostgreSQL writes otherwise ----------
 
     ''' <summary>
-    ''' Rewrites only what differs in syntax: "exec NAME args" becomes a select of the function, and
-    ''' a delete without "from" gets one.
+    ''' Rewrites only what differs in syntax: "exec NAME args" becomes a select of the function, a
+    ''' delete without "from" gets one, and LIKE becomes ILIKE, as SQL Server's default collation
+    ''' matches text without regard to case.
     ''' </summary>
     Public Shared Function Rewrite(sql As String) As String
         Dim m = Regex.Match(sql, "^\s*exec(?:ute)?\s+(\w+)\s*(.*?)\s*;?\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
         If m.Success Then Return "select " & m.Groups(1).Value & "(" & m.Groups(2).Value & ")"
+        sql = Regex.Replace(sql, "\blike\b", "ilike", RegexOptions.IgnoreCase)
         Return Regex.Replace(sql, "\bdelete\s+(?!from\b)(\w+)", "delete from $1", RegexOptions.IgnoreCase)
     End Function
 

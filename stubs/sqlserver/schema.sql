@@ -3,41 +3,47 @@
 -- user needs: one user who may edit recipes (admin / 123), the SysConfig row and a few customers,
 -- materials, colours, products and dyestuffs.
 
-create table Customer (CusID serial primary key, CusCode varchar(20) not null, CusName varchar(100));
-create table Material (Matid serial primary key, MatCode varchar(20) not null, MatName varchar(100));
-create table ProdColor (ID serial primary key, ProdColor varchar(50) not null);
-create table Product (ProdID serial primary key, ProdName varchar(100) not null);
--- DyeCategory 0 dye, 1 auxiliary; a '*' code is a text line without quantities.
-create table Dyestuff (DyeID serial primary key, DyeCode varchar(20) not null, DyeName varchar(100) not null,
-    DyeModel varchar(50), DyeUnits varchar(10), DyeCategory int not null default 0);
+-- Text compares without regard to case, as under SQL Server's default collation: the text columns
+-- are citext, and a text parameter compares with them as citext too (citext = text would not).
+create extension citext;
+create function citext_eq_text(citext, text) returns boolean language sql immutable as 'select $1 = $2::citext';
+create operator = (leftarg = citext, rightarg = text, function = citext_eq_text);
 
-create table Recipe (Recid serial primary key, ColorNo varchar(20) not null, CusID int not null references Customer,
-    MatID int not null references Material, ProdID int, ProdColorID int references ProdColor, RecRemarks varchar(200),
-    Temp0 varchar(10), Temp1 varchar(10), Temp2 varchar(10), Time0 varchar(10), Time1 varchar(10), Time2 varchar(10),
-    CreateUser varchar(30), ModifyUser varchar(30), ModifyDate timestamp);
+create table Customer (CusID serial primary key, CusCode citext not null, CusName citext);
+create table Material (Matid serial primary key, MatCode citext not null, MatName citext);
+create table ProdColor (ID serial primary key, ProdColor citext not null);
+create table Product (ProdID serial primary key, ProdName citext not null);
+-- DyeCategory 0 dye, 1 auxiliary; a '*' code is a text line without quantities.
+create table Dyestuff (DyeID serial primary key, DyeCode citext not null, DyeName citext not null,
+    DyeModel citext, DyeUnits citext, DyeCategory int not null default 0);
+
+create table Recipe (Recid serial primary key, ColorNo citext not null, CusID int not null references Customer,
+    MatID int not null references Material, ProdID int, ProdColorID int references ProdColor, RecRemarks citext,
+    Temp0 citext, Temp1 citext, Temp2 citext, Time0 citext, Time1 citext, Time2 citext,
+    CreateUser citext, ModifyUser citext, ModifyDate timestamp);
 create table RecipeDetail (RecDetailID serial primary key, RecID int not null references Recipe, Step int not null,
     RowNo int not null, DyeID int not null references Dyestuff, BasicQyt numeric(18,6), Proportion numeric(18,6), ActualQyt numeric(18,6));
 
 -- FormCategory 1 process sheet, 2 corrective sheet.
-create table Process (ProcID serial primary key, FormNo varchar(20) not null, FormCategory int not null, ProcFormNo varchar(20),
-    ProcDate timestamp, RecID int references Recipe, ColorNo varchar(20), CusID int, MatID int, ProdID int, Weight numeric(18,3),
-    Pieces int, Shift varchar(10), MachineNo varchar(20), DyeLotNo varchar(30), Remarks varchar(200),
-    Temp0 varchar(10), Temp1 varchar(10), Temp2 varchar(10), Time0 varchar(10), Time1 varchar(10), Time2 varchar(10),
-    isNotProportion boolean not null default false, CreateUser varchar(30), ModifyUser varchar(30));
+create table Process (ProcID serial primary key, FormNo citext not null, FormCategory int not null, ProcFormNo citext,
+    ProcDate timestamp, RecID int references Recipe, ColorNo citext, CusID int, MatID int, ProdID int, Weight numeric(18,3),
+    Pieces int, Shift citext, MachineNo citext, DyeLotNo citext, Remarks citext,
+    Temp0 citext, Temp1 citext, Temp2 citext, Time0 citext, Time1 citext, Time2 citext,
+    isNotProportion boolean not null default false, CreateUser citext, ModifyUser citext);
 -- Step 0 treatment, 1 and 2 the recipe's steps, 3 other auxiliaries; PrtNo is the print order.
 create table ProcessDetail (ProcDetailID serial primary key, ProcID int not null references Process, Step int not null,
-    RowNo int, PrtNo numeric(4,1), DyeID int references Dyestuff, DyeCode varchar(20), DyeModel varchar(50), DyeName varchar(100),
-    DyeUnits varchar(10), DyeCategory int, BasicQyt numeric(18,6), Proportion numeric(18,6), ActualQyt numeric(18,3));
+    RowNo int, PrtNo numeric(4,1), DyeID int references Dyestuff, DyeCode citext, DyeModel citext, DyeName citext,
+    DyeUnits citext, DyeCategory int, BasicQyt numeric(18,6), Proportion numeric(18,6), ActualQyt numeric(18,3));
 
 create table SysConfig (o1 boolean not null default false, AutoPrint boolean not null default false,
     MustProdColor boolean not null default false, MustProdName boolean not null default false,
     CreateFromProcFrm boolean not null default false, CreateBlankCorrFrm boolean not null default false,
-    ReportName varchar(50), PageName varchar(20), PageWidth numeric(8,2), PageHeight numeric(8,2), Landscape boolean not null default false);
+    ReportName citext, PageName citext, PageWidth numeric(8,2), PageHeight numeric(8,2), Landscape boolean not null default false);
 -- b11: may add, modify and delete recipes.
-create table users (UserID serial primary key, UserName varchar(30) not null unique, Password varchar(30), b11 boolean not null default false);
-create table OperationLog (LogID serial primary key, UserName varchar(30), LogTime timestamp, FormName varchar(50),
-    Action varchar(20), Content varchar(400));
-create table FormNoSeq (Category varchar(20) primary key, Prefix varchar(10) not null, LastNo int not null);
+create table users (UserID serial primary key, UserName citext not null unique, Password citext, b11 boolean not null default false);
+create table OperationLog (LogID serial primary key, UserName citext, LogTime timestamp, FormName citext,
+    Action citext, Content citext);
+create table FormNoSeq (Category citext primary key, Prefix citext not null, LastNo int not null);
 
 create function isnull(anyelement, anyelement) returns anyelement language sql immutable as 'select coalesce($1, $2)';
 create function getdate() returns timestamp language sql as 'select localtimestamp(3)::timestamp';
