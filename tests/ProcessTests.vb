@@ -143,6 +143,7 @@ Public Class ProcessTests
                    Assert.Equal(typed.Values, {again.txt_pieces.Text, again.txt_MachineNo.Text, again.txt_DyeLotNo.Text, again.txt_remarks.Text})
                End Sub)
     End Sub
+
     <Fact>
     Public Sub WeightTypedBeforeBoxesThatCauseNoValidationIsKept()
         UI.Run(Sub()
@@ -166,6 +167,7 @@ Public Class ProcessTests
                    Assert.Equal(800D, CDec(UI.Scalar("select ActualQyt from ProcessDetail where ProcID = @p0 and Step = 1", procid)))
                End Sub)
     End Sub
+
     <Fact>
     Public Sub NewLineOnASavedSheetIsANewLineAndACancelledPickerAddsNone()
         UI.Run(Sub()
@@ -189,6 +191,7 @@ Public Class ProcessTests
                    Assert.Equal(3, f.ProcStep3BindingSource.Count)
                End Sub)
     End Sub
+
     <Fact>
     Public Sub LowerCaseColourNoAndCodeFindTheirRecipeAndAuxiliaries()
         UI.Run(Sub()
