@@ -13,6 +13,17 @@ Public Class RecipeTests
         Return f
     End Function
 
+    ''' <summary>Presses the list's 打印 and returns the print window it opened (closed again).</summary>
+    Private Shared Function PrintWindow(ByVal f As Recipe) As Prt_Rec
+        Dim printed As Prt_Rec = Nothing
+        UI.Answer(Of Prt_Rec)(Sub(p)
+                                  printed = p
+                                  p.Close()
+                              End Sub)
+        f.btn_prt.PerformClick()
+        Return printed
+    End Function
+
     <Fact>
     Public Sub ListFiltersShowsLinesAndFollowsTheRight()
         UI.Run(Sub()
@@ -50,13 +61,7 @@ Public Class RecipeTests
                    Assert.Equal(1, f.Grid1.RowCount)
                    Assert.Equal(first, f.RecListBindingSource.Current("ColorNo"))
                    Assert.Equal(first, f.Text2.Text)
-                   Dim printed As Prt_Rec = Nothing
-                   UI.Answer(Of Prt_Rec)(Sub(p)
-                                             printed = p
-                                             p.Close()
-                                         End Sub)
-                   f.btn_prt.PerformClick()
-                   Assert.Equal(f.RecListBindingSource.Current("Recid"), printed.recid)
+                   Assert.Equal(f.RecListBindingSource.Current("Recid"), PrintWindow(f).recid)
                End Sub)
     End Sub
 
@@ -282,12 +287,7 @@ Public Class RecipeTests
                    UI.AddRecipe(colorNo)
                    f.btn_Refresh.PerformClick()
                    f.Text1.Text = colorNo
-                   Dim printed As Prt_Rec = Nothing
-                   UI.Answer(Of Prt_Rec)(Sub(p)
-                                             printed = p
-                                             p.Close()
-                                         End Sub)
-                   f.btn_prt.PerformClick()
+                   Dim printed As Prt_Rec = PrintWindow(f)
                    Dim fields As List(Of String()) = GetType(PrtForm).GetField("Header", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(printed)
                    Dim lines As List(Of String()) = GetType(PrtForm).GetField("Lines", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(printed)
                    Assert.Contains(fields, Function(h) h(0) = "色号" AndAlso h(1) = colorNo)
