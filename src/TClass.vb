@@ -158,12 +158,18 @@ Namespace Global.TClass
         Inherits DataGridView
 
         Private _allowUserToAddRows As Boolean = True
-        ' The row added from the entry line, while its entry line is not shown again yet.
+        ' The row added from the entry line, while its entry line is not shown again yet, and the
+        ' column it was begun in.
         Private addedRow As Integer = -1
+        Private addedColumn As Integer
         Private managerWatched As CurrencyManager
         Private validatedCell As DataGridViewCellEventArgs
         ' When the grid was last clicked: a click in the editing box soon after completes a double-click.
         Private lastMouseDown As Date
+        ' Moves of the current cell and validations of its value under way, and the queued work
+        ' that waits for them to end.
+        Private busy As Integer
+        Private ReadOnly afterBusy As New List(Of MethodInvoker)
 
         ''' <summary>
         ''' The entry line at the end of the grid. Mono adds a bound grid's row twice when the entry
@@ -197,11 +203,11 @@ Namespace Global.TClass
         ''' </summary>
         Private Function AddEntryRow() As Boolean
             If Manager Is Nothing OrElse CurrentCell Is Nothing OrElse Not Rows(CurrentCellAddress.Y).IsNewRow Then Return False
-            Dim column As Integer = CurrentCellAddress.X
+            addedColumn = CurrentCellAddress.X
             MyBase.AllowUserToAddRows = False
             Manager.AddNew()
             addedRow = Manager.Position
-            If CurrentCellAddress <> New Point(column, addedRow) Then CurrentCell = Me(column, addedRow)
+            If CurrentCellAddress <> New Point(addedColumn, addedRow) Then CurrentCell = Me(addedColumn, addedRow)
             Return True
         End Function
 
@@ -217,7 +223,8 @@ Namespace Global.TClass
             If addedRow >= 0 AndAlso addedRow < Manager.Count Then
                 Dim row As DataRowView = TryCast(Manager.List(addedRow), DataRowView)
                 If row IsNot Nothing AndAlso row.IsNew Then
-                    If IsBlank(addedRow) Then row.CancelEdit() Else row.EndEdit()
+                    ' A row whose first value was put back (its picker cancelled) is blank too.
+                    If IsBlank(addedRow) OrElse Convert.ToString(Me(addedColumn, addedRow).Value) = "" Then row.CancelEdit() Else row.EndEdit()
                 End If
             End If
             addedRow = -1
@@ -254,8 +261,30 @@ Namespace Global.TClass
         ''' </summary>
         Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
             If Manager IsNot Nothing AndAlso Manager.Count > 0 AndAlso rowIndex = Manager.Count AndAlso rowIndex = NewRowIndex Then Manager.Position = Manager.Count - 1
-            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+            busy += 1
+            Try
+                Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+            Finally
+                EndBusy()
+            End Try
         End Function
+
+        ''' <summary>
+        ''' Runs the work once the queued messages are handled, as BeginInvoke does, but not while the
+        ''' current cell moves or its value is validated: Mono goes on with the cells it had when it
+        ''' began, and a dialog that a handler opens meanwhile runs the queue in its own message loop.
+        ''' </summary>
+        Private Sub Later(ByVal work As MethodInvoker)
+            BeginInvoke(New MethodInvoker(Sub() If busy > 0 Then afterBusy.Add(work) Else work()))
+        End Sub
+
+        Private Sub EndBusy()
+            busy -= 1
+            If busy > 0 Then Exit Sub
+            Dim work As MethodInvoker() = afterBusy.ToArray()
+            afterBusy.Clear()
+            Array.ForEach(work, AddressOf Later)
+        End Sub
 
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             lastMouseDown = Now
@@ -283,7 +312,7 @@ Namespace Global.TClass
 
         Private Sub ManagerListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
             If Not IsHandleCreated Then Exit Sub
-            If e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded Then BeginInvoke(New MethodInvoker(AddressOf CheckRows))
+            If e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded Then Later(AddressOf CheckRows)
             ' Mono's position stays when its row moves in a sorted list; it follows the row, as on Windows.
             If e.ListChangedType = System.ComponentModel.ListChangedType.ItemMoved Then
                 If e.OldIndex = managerWatched.Position Then
@@ -293,7 +322,7 @@ Namespace Global.TClass
                 End If
             End If
             If e.ListChangedType = System.ComponentModel.ListChangedType.ItemChanged AndAlso addedRow >= 0 AndAlso e.NewIndex = addedRow Then
-                BeginInvoke(New MethodInvoker(AddressOf EndAddedRow))
+                Later(AddressOf EndAddedRow)
             End If
         End Sub
 
@@ -320,14 +349,22 @@ Namespace Global.TClass
             If validatedCell IsNot Nothing Then
                 Dim validated As DataGridViewCellEventArgs = validatedCell
                 validatedCell = Nothing
-                MyBase.OnCellValidated(validated)
+                busy += 1
+                Try
+                    MyBase.OnCellValidated(validated)
+                Finally
+                    EndBusy()
+                End Try
             End If
-            If addedRow >= 0 AndAlso e.RowIndex = addedRow Then EndAddedRow()
+            ' Within a move of the current cell, the row is done with once the move is.
+            If addedRow >= 0 AndAlso e.RowIndex = addedRow Then
+                If busy > 0 Then Later(AddressOf EndAddedRow) Else EndAddedRow()
+            End If
         End Sub
 
         Protected Overrides Sub OnRowEnter(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnRowEnter(e)
-            If addedRow >= 0 AndAlso e.RowIndex <> addedRow Then BeginInvoke(New MethodInvoker(AddressOf EndAddedRow))
+            If addedRow >= 0 AndAlso e.RowIndex <> addedRow Then Later(AddressOf EndAddedRow)
         End Sub
 
         ''' <summary>The current row is kept when the grid is left, as on Windows.</summary>

@@ -324,4 +324,40 @@ Public Class RecipeTests
                    Assert.Equal("R02", UI.Scalar("select d.DyeCode from RecipeDetail r join Dyestuff d on d.DyeID = r.DyeID where r.RecID = @p0 and r.Step = 1", recid))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub CancelledPickerOnATabbedEntryLineKeepsTheFormAndItsLines()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim colorNo As String = UI.Unique("TP")
+                   Dim list As Recipe = OpenList()
+                   UI.Answer(Of Recipe_Add)(
+                       Sub(f)
+                           UI.TypeInCell(f.Grid1, f.Grid1.RowCount - 1, 0, "R01")
+                           UI.TypeInCell(f.Grid1, 0, 4, "2")
+                           ' "A0" matches several auxiliaries: the grid's Tab leaves the cell and the picker is cancelled.
+                           f.Grid1.CurrentCell = f.Grid1(0, f.Grid1.RowCount - 1)
+                           f.Grid1.BeginEdit(True)
+                           f.Grid1.EditingControl.Text = "A0"
+                           UI.Answer(Of DyeStuff2)(Sub(d) d.btn_Cancel.PerformClick())
+                           GetType(Control).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, {Keys.Tab})
+                           Application.DoEvents()
+                           Assert.True(f.Visible)
+                           Assert.Equal("R01", f.Grid1(0, 0).Value)
+                           Assert.Equal(1, f.RecStep1BindingSource.Count)
+                           UI.TypeInCell(f.Grid1, f.Grid1.RowCount - 1, 0, "A01")
+                           UI.Type(f.Text2, colorNo)
+                           UI.Answer(Of Cus)(Sub(c) c.btn_OK.PerformClick())
+                           f.Button4.PerformClick()
+                           UI.Answer(Of Material)(Sub(c) c.btn_OK.PerformClick())
+                           f.Button8.PerformClick()
+                           UI.Type(f.text_temp1, "60")
+                           UI.Type(f.txt_time1, "40")
+                           f.btn_Cancel.PerformClick()
+                       End Sub)
+                   list.btn_add.PerformClick()
+                   Assert.Contains("配方已成功保存", UI.Messages)
+                   Assert.Equal("R01 1|A01 2", UI.Scalar("select string_agg(d.DyeCode || ' ' || r.RowNo, '|' order by r.RowNo) from RecipeDetail r join Recipe c on c.Recid = r.RecID join Dyestuff d on d.DyeID = r.DyeID where c.ColorNo = @p0", colorNo.ToUpper))
+               End Sub)
+    End Sub
 End Class
