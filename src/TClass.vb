@@ -418,6 +418,17 @@ Namespace Global.TClass
             Return MyBase.ProcessDataGridViewKey(e)
         End Function
 
+        ''' <summary>
+        ''' As on Windows, the current cell is entered when the grid gets the focus, so that its handlers
+        ''' see the value the user starts from. Mono enters a cell only when the current cell moves, and
+        ''' passes the focus to the next control for a moment when an edit ends: the cell is entered if
+        ''' the grid still has the focus once the queued messages are handled.
+        ''' </summary>
+        Protected Overrides Sub OnEnter(ByVal e As EventArgs)
+            MyBase.OnEnter(e)
+            Later(Sub() If ContainsFocus AndAlso CurrentCell IsNot Nothing Then OnCellEnter(New DataGridViewCellEventArgs(CurrentCellAddress.X, CurrentCellAddress.Y)))
+        End Sub
+
         Protected Overrides Sub OnCellEnter(ByVal e As DataGridViewCellEventArgs)
             ' Mono enters a cell while the form is still being built; as on Windows, no cell is
             ' entered before the grid is on screen.

@@ -336,15 +336,27 @@ Public Class RecipeTests
                            UI.TypeInCell(f.Grid1, f.Grid1.RowCount - 1, 0, "R01")
                            UI.TypeInCell(f.Grid1, 0, 4, "2")
                            ' "A0" matches several auxiliaries: the grid's Tab leaves the cell and the picker is cancelled.
+                           Dim cancelTyped As Action =
+                               Sub()
+                                   f.Grid1.BeginEdit(True)
+                                   f.Grid1.EditingControl.Text = "A0"
+                                   UI.Answer(Of DyeStuff2)(Sub(d) d.btn_Cancel.PerformClick())
+                                   GetType(Control).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, {Keys.Tab})
+                                   Application.DoEvents()
+                               End Sub
                            f.Grid1.CurrentCell = f.Grid1(0, f.Grid1.RowCount - 1)
-                           f.Grid1.BeginEdit(True)
-                           f.Grid1.EditingControl.Text = "A0"
-                           UI.Answer(Of DyeStuff2)(Sub(d) d.btn_Cancel.PerformClick())
-                           GetType(Control).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, {Keys.Tab})
-                           Application.DoEvents()
+                           cancelTyped()
                            Assert.True(f.Visible)
                            Assert.Equal("R01", f.Grid1(0, 0).Value)
                            Assert.Equal(1, f.RecStep1BindingSource.Count)
+                           ' A cell of step 2 is entered, then step 1 gets the focus back on line 1: its own code is put back.
+                           f.Grid1.CurrentCell = f.Grid1(0, 0)
+                           f.Grid2.Focus()
+                           f.Grid2.CurrentCell = f.Grid2(1, 0)
+                           f.Grid1.Focus()
+                           Application.DoEvents()
+                           cancelTyped()
+                           Assert.Equal("R01", f.Grid1(0, 0).Value)
                            UI.TypeInCell(f.Grid1, f.Grid1.RowCount - 1, 0, "A01")
                            UI.Type(f.Text2, colorNo)
                            UI.Answer(Of Cus)(Sub(c) c.btn_OK.PerformClick())
