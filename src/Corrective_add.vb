@@ -627,11 +627,11 @@ Public Class Corrective_add
             End If
             ProcessBindingSource.EndEdit()
             ProcessTableAdapter.Update(DyeDb.Process)
-            ' The new header's ID is read only after it is inserted; detail rows need it before
-            ' their own update.
+            ' The new header's ID, the identity this session gave out, is read only after it is
+            ' inserted; detail rows need it before their own update.
             If Me.ProcID = 0 Then
                 '新增
-                cmd.CommandText = "select IDENT_CURRENT('Process') "
+                cmd.CommandText = "select @@IDENTITY "
                 ntxid = cmd.ExecuteScalar() ''获得新的单号ID
                 If Not ntxid > 0 Then
                     trx.Rollback()
@@ -667,6 +667,7 @@ Public Class Corrective_add
             Me.ProcStep0TableAdapter.Update(DyeDb.ProcStep0)
             Me.ProcStep12TableAdapter.Update(DyeDb.ProcStep12)
             trx.Commit()
+            DyeDb.AcceptChanges()
         Catch ex As Exception
             ' Any failure in the updates undoes the header as well.
             trx.Rollback()
@@ -829,7 +830,7 @@ Public Class Corrective_add
         Dim f As New Auxiliary
         ' A double-click on the code cell of the blank entry row starts an empty search.
         If Grid2.AllowUserToAddRows AndAlso Grid2.SelectedCells.Count > 0 AndAlso Grid2.RowCount - 1 = Grid2.SelectedCells(0).RowIndex And Grid2.SelectedCells(0).ColumnIndex = 0 Then
-        ElseIf Grid2.Columns(e.ColumnIndex).Name = "col_code2" Then
+        ElseIf e.ColumnIndex >= 0 AndAlso Grid2.Columns(e.ColumnIndex).Name = "col_code2" Then
             Str = isnull(Grid2.CurrentCell.Value, "")
         Else
             Exit Sub
@@ -870,7 +871,7 @@ Public Class Corrective_add
         Dim f As New Auxiliary
         ' The recipe grid also uses the Auxiliary picker here, and Proportion is not set.
         If Grid1.AllowUserToAddRows AndAlso Grid1.SelectedCells.Count > 0 AndAlso Grid1.RowCount - 1 = Grid1.SelectedCells(0).RowIndex And Grid1.SelectedCells(0).ColumnIndex = 0 Then
-        ElseIf Grid1.Columns(e.ColumnIndex).Name = "col_code1" Then
+        ElseIf e.ColumnIndex >= 0 AndAlso Grid1.Columns(e.ColumnIndex).Name = "col_code1" Then
             Str = isnull(Grid1.CurrentCell.Value, "")
         Else
             Exit Sub

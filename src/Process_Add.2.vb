@@ -73,7 +73,7 @@ Partial Public Class Process_Add
         ProcStep12BindingSource.Position = -1
         For Each r As DataRow In DyeDb.ProcStep12.Rows
             If r.RowState = DataRowState.Deleted Then
-                r("Proportion") = DBNull.Value
+                Continue For
             ElseIf r("DyeCode") = "*" Then
                 Continue For
             Else
@@ -119,7 +119,7 @@ Partial Public Class Process_Add
                 ' Proportion-only formula.
                 ElseIf .Current("DyeCategory") = 0 Then
                     '调整百分... 
-                    .Current("ActualQyt") = round(.Current("BasicQyt") * .Current("Proportion") * isnull(txt_weight.Text, 0) * 10 / 100, 2)
+                    .Current("ActualQyt") = round(isnull(.Current("BasicQyt"), 0) * isnull(.Current("Proportion"), 0) * isnull(txt_weight.Text, 0) * 10 / 100, 2)
                 Else
                     '填加剂
                     .Current("ActualQyt") = round(isnull(.Current("Proportion"), 0) * isnull(txt_weight.Text, 0) * 10, 2)

@@ -11,7 +11,7 @@ Partial Public Class Process_Add
         ' code.
         If (Grid2.AllowUserToAddRows AndAlso Grid2.SelectedCells.Count > 0 AndAlso (Grid2.RowCount - 1) = Grid2.SelectedCells(0).RowIndex) And Grid2.SelectedCells(0).ColumnIndex = 0 Then
         Else
-            If Grid2.Columns(e.ColumnIndex).Name = "col_code2" Then
+            If e.ColumnIndex >= 0 AndAlso Grid2.Columns(e.ColumnIndex).Name = "col_code2" Then
                 s = isnull(Grid2.CurrentCell.Value, "")
             Else
                 Exit Sub

@@ -113,7 +113,8 @@ Partial Public Class Process_Add
         frm.Dispose()
     End Sub
     ''' <summary>
-    ''' This only ever enables controls, so the colour number stays locked when editing.
+    ''' Enables the sheet's boxes; the colour number is not among them, so it stays locked when
+    ''' editing, and the dye lot number is enabled only for a new sheet.
     ''' </summary>
     Sub SetEditModal()
         Me.btn_ProdName.Enabled = True
@@ -121,7 +122,7 @@ Partial Public Class Process_Add
         Me.txt_MachineNo.Enabled = True
         Me.txt_weight.Enabled = True
         Me.txt_pieces.Enabled = True
-        Me.txt_DyeLotNo.Enabled = True
+        Me.txt_DyeLotNo.Enabled = (ProcID = 0)
         Me.ComboBox1.Enabled = True
     End Sub
     ''' <summary>
@@ -266,7 +267,7 @@ Partial Public Class Process_Add
         ' As Grid2_CellDoubleClick, for the step-3 lines.
         If (Grid3.AllowUserToAddRows AndAlso Grid3.SelectedCells.Count > 0 AndAlso (Grid3.RowCount - 1) = Grid3.SelectedCells(0).RowIndex) And Grid3.SelectedCells(0).ColumnIndex = 0 Then
         Else
-            If Grid3.Columns(e.ColumnIndex).Name = "col_code3" Then
+            If e.ColumnIndex >= 0 AndAlso Grid3.Columns(e.ColumnIndex).Name = "col_code3" Then
                 s = isnull(Grid3.CurrentCell.Value, "")
             Else
                 Exit Sub
@@ -366,7 +367,7 @@ Partial Public Class Process_Add
             ProcessBindingSource.EndEdit()
             ProcessTableAdapter.Update(DyeDb.Process)
             If ProcID = 0 Then
-                cmd.CommandText = "select IDENT_CURRENT('Process')"
+                cmd.CommandText = "select @@IDENTITY"
                 ntxid = cmd.ExecuteScalar()
             Else
                 ntxid = ProcID
@@ -383,6 +384,7 @@ Partial Public Class Process_Add
             ProcStep12TableAdapter.Update(DyeDb.ProcStep12)
             ProcStep3TableAdapter.Update(DyeDb.ProcStep3)
             trx.Commit()
+            DyeDb.AcceptChanges()
         Catch ex As Exception
             trx.Rollback()
             MsgBox("保存失败" + vbCr + ex.Message)

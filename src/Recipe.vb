@@ -26,9 +26,10 @@ Public Class Recipe
         ' Mono leaves the position past the last row when the list gets shorter: with the bindings
         ' suspended the position moves into the list, as on Windows, before the boxes read the row.
         RecListBindingSource.SuspendBinding()
-        ' Single quotes are doubled so the search text stays inside the filter literal. The same
-        ' text is matched anywhere in colour number, customer or material name.
-        RecListBindingSource.Filter = String.Format(" ColorNo like '*{0}*' or cusName like '*{0}*' or Matname like '*{0}*'", Text1.Text.ToString.Trim.Replace("'", "''"))
+        ' Single quotes are doubled, and the wildcards * and % and the brackets are each put in
+        ' brackets, so the search text stays a plain literal. The same text is matched anywhere in
+        ' colour number, customer or material name.
+        RecListBindingSource.Filter = String.Format(" ColorNo like '*{0}*' or cusName like '*{0}*' or Matname like '*{0}*'", System.Text.RegularExpressions.Regex.Replace(Text1.Text.ToString.Trim.Replace("'", "''"), "[*%\[\]]", "[$0]"))
         RecListBindingSource.ResumeBinding()
         RecListBindingSource.ResetCurrentItem()
         ' With no rows left, details are refilled for recid 0 so the detail grid does not keep

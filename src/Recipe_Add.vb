@@ -516,8 +516,12 @@ Public Class Recipe_Add
         tran = cnn.BeginTransaction
         With Me.RecipeTableAdapter
             ' All three adapters share one connection and one transaction, so a failure in any
-            ' Update is rolled back together with the others by the Catch below.
+            ' Update is rolled back together with the others by the Catch below. The rows, an
+            ' inserted one too, are accepted only after the commit, so a save tried again after a
+            ' rollback writes them all.
             .Connection = cnn
+            .Adapter.AcceptChangesDuringUpdate = False
+            .Adapter.InsertCommand.UpdatedRowSource = UpdateRowSource.None
             Me.RecStep1TableAdapter.Connection = cnn
             Me.RecStep2TableAdapter.Connection = cnn
             Me.RecipeTableAdapter.Transaction = tran
@@ -534,9 +538,9 @@ Public Class Recipe_Add
 
                 If RecID = 0 Then
                     ' A new recipe has no RecID until the Recipe update above has inserted it, so
-                    ' the identity is read here, on the same connection and transaction, before
-                    ' any step row is stamped with it.
-                    cmd = New SqlCommand("select IDENT_CURRENT('Recipe')", cnn, tran)
+                    ' the identity this session gave out is read here, on the same connection and
+                    ' transaction, before any step row is stamped with it.
+                    cmd = New SqlCommand("select @@IDENTITY", cnn, tran)
                     savedRecID = cmd.ExecuteScalar()
                 Else
                     savedRecID = RecID
@@ -560,6 +564,7 @@ Public Class Recipe_Add
                 Me.RecStep1TableAdapter.Update(Me.DyeDb.RecStep1)
                 Me.RecStep2TableAdapter.Update(Me.DyeDb.RecStep2)
                 tran.Commit()
+                Me.DyeDb.AcceptChanges()
 
 
                 MsgBox("配方已成功保存", MsgBoxStyle.Information, "已保存")
@@ -669,13 +674,14 @@ Public Class Recipe_Add
                 Return -1
             End If
             If isnull(SysOptionTB.Rows(0)("o1"), False) = False Then
-                If isnull(r.Cells("col_ActualQyt2").Value, 0) = 0 And Not r.IsNewRow _
+                If isnull(r.Cells("col_code2").Value, "") <> "*" _
+                    And isnull(r.Cells("col_ActualQyt2").Value, 0) = 0 And Not r.IsNewRow _
                     And r.Cells("col_DyeCategory2").Value = 0 Then
                     MsgBox("第二步 染色配方内，第" & r.Cells("col_rowno2").Value.ToString & "行实际用量为0", MsgBoxStyle.Exclamation, "提示")
                     Return -1
                 End If
             Else
-                If isnull(r.Cells("col_ActualQyt2").Value, 0) = 0 Then
+                If isnull(r.Cells("col_code2").Value, "") <> "*" And isnull(r.Cells("col_ActualQyt2").Value, 0) = 0 Then
                     MsgBox("第二步 染色配方内，第" & r.Cells("col_rowno2").Value.ToString & "行实际用量为0", MsgBoxStyle.Exclamation, "提示")
                     Return -1
                 End If
@@ -722,10 +728,10 @@ Public Class Recipe_Add
         ' code column opens it filtered by the current code. On a locked base quantity of a
         ' category 1 row, a message explains the lock. Every other cell is ignored.
         If Grid1.AllowUserToAddRows = True AndAlso Grid1.SelectedCells.Count > 0 AndAlso Grid1.RowCount - 1 = Grid1.SelectedCells(0).RowIndex And Grid1.SelectedCells(0).ColumnIndex = 0 Then
-        ElseIf Grid1.Columns(e.ColumnIndex).Name = "col_code1" Then
+        ElseIf e.ColumnIndex >= 0 AndAlso Grid1.Columns(e.ColumnIndex).Name = "col_code1" Then
             cx = Grid1.CurrentCell.Value
 
-        ElseIf Grid1.Columns(e.ColumnIndex).Name = "col_BasicQyt1" Then
+        ElseIf e.ColumnIndex >= 0 AndAlso Grid1.Columns(e.ColumnIndex).Name = "col_BasicQyt1" Then
 
             If Grid1(e.ColumnIndex, e.RowIndex).ReadOnly = True _
             And Grid1.Rows(e.RowIndex).Cells("col_DyeCategory1").Value = 1 Then
@@ -774,7 +780,7 @@ Public Class Recipe_Add
 
         ' Same rules as Grid1_CellDoubleClick, without the base-quantity message.
         If Grid2.AllowUserToAddRows = True AndAlso Grid2.SelectedCells.Count > 0 AndAlso Grid2.RowCount - 1 = Grid2.SelectedCells(0).RowIndex And Grid2.SelectedCells(0).ColumnIndex = 0 Then
-        ElseIf Grid2.Columns(e.ColumnIndex).Name = "col_code2" Then
+        ElseIf e.ColumnIndex >= 0 AndAlso Grid2.Columns(e.ColumnIndex).Name = "col_code2" Then
             cx = isnull(Grid2.CurrentCell.Value, "")
         Else
             Exit Sub

@@ -170,8 +170,8 @@ Public Class SysConfig
             Case "Report01.rdlc"
                 lab_report.Text = "使用80列二等份打印纸，分2列，针式打印机"
                 PictureBox1.Image = My.Resources.report01
-                ' Report01 to Report03 get a fixed custom size in cm and portrait orientation.
-                ' Report04 to Report06 hide the size panel.
+                ' Report01 to Report03 and Report07 get a fixed custom size in cm and portrait
+                ' orientation. Report04 to Report06 hide the size panel.
                 Me.txt_PageWidth.Text = 21.5
                 Me.txt_PageHeight.Text = 13.94
                 Me.SysConfigBindingSource.Current("PageName") = "Custom"
@@ -208,7 +208,11 @@ Public Class SysConfig
             Case "Report07.rdlc"
                 lab_report.Text = "80列二等份，分2列，针式打印机,详细内容"
                 PictureBox1.Image = My.Resources.report07
-                Me.Panel1.Visible = False
+                Me.txt_PageWidth.Text = 21.5
+                Me.txt_PageHeight.Text = 13.94
+                Me.SysConfigBindingSource.Current("PageName") = "Custom"
+                Me.RadioButton2.Checked = True
+                Me.Panel1.Visible = True
             Case Else
         End Select
     End Sub

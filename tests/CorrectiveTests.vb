@@ -33,7 +33,7 @@ Public Class CorrectiveTests
                                               printed = p.procid
                                               p.Close()
                                           End Sub)
-                   f.btn_Save.PerformClick()
+                   UI.SaveSheetAgainAfterAFailure(f.btn_Save, f.DyeDb.ProcStep0.Rows(0), colorNo)
                    Assert.Equal(DialogResult.OK, f.DialogResult)
 
                    Dim id As Integer = UI.Scalar("select max(ProcID) from Process where FormCategory = 2")
@@ -48,6 +48,8 @@ Public Class CorrectiveTests
                    again.Show()
                    Assert.Equal("修改加修单", again.Text)
                    Assert.False(again.txt_ColorNo.Enabled)
+                   ' A double-clicked row header opens nothing.
+                   UI.DoubleClickRowHeader(again, "Grid1", "Grid2")
                    Assert.Equal("第一步", again.DyeDb.ProcStep12.Rows(0)("StepName"))
                    UI.Type(again.txt_weight, "")
                    again.btn_Save.PerformClick()

@@ -26,6 +26,12 @@ Public Class ProcessTests
                    UI.Type(f.txt_weight, "50")
                    ' 2 × 100 × 50 × 10 / 100 for the dye; 3 × 50 × 10 for the auxiliary.
                    Assert.Equal({1000D, 1500D}, f.DyeDb.ProcStep12.Select("", "Step").Select(Function(r) CDec(r("ActualQyt"))).ToArray())
+                   ' The dye's proportion emptied (Ctrl+0 on Windows) gives no quantity once its cell is left.
+                   f.Grid1.CurrentCell = f.Grid1(6, 0)
+                   f.DyeDb.ProcStep12.Rows(0)("Proportion") = DBNull.Value
+                   GetType(DataGridView).GetMethod("OnCellValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, {New DataGridViewCellEventArgs(6, 0)})
+                   Assert.Equal(0D, CDec(f.DyeDb.ProcStep12.Rows(0)("ActualQyt")))
+                   f.DyeDb.ProcStep12.Rows(0)("Proportion") = 100
                    ' A step-0 line printed last and a step-3 line after step 2, each picked.
                    f.Step0Radio2.Checked = True
                    f.Step3Radio2.Checked = True
@@ -41,10 +47,10 @@ Public Class ProcessTests
                    Dim loadDeyCode = f.GetType().GetMethod("loadDeyCode")
                    Assert.Equal(1, loadDeyCode.Invoke(f, {"A03", 3}))
                    f.ProcStep3BindingSource.Current("ActualQyt") = 7
-                   f.btn_Save.PerformClick()
+                   UI.SaveSheetAgainAfterAFailure(f.btn_Save, f.ProcStep3BindingSource.Current, colorNo)
                    Assert.Equal(DialogResult.OK, f.DialogResult)
 
-                   Dim procid As Integer = UI.Scalar("select max(ProcID) from Process")
+                   Dim procid As Integer = UI.Scalar("select ProcID from Process where ColorNo = @p0", colorNo)
                    Assert.StartsWith("GY", CStr(UI.Scalar("select FormNo from Process where ProcID = @p0", procid)))
                    Assert.Equal(recid, UI.Scalar("select RecID from Process where ProcID = @p0", procid))
                    Assert.Equal(4L, UI.Scalar("select count(*) from ProcessDetail where ProcID = @p0", procid))
@@ -57,6 +63,8 @@ Public Class ProcessTests
                    Assert.Equal("A03", again.DyeDb.ProcStep3.Rows(0)("DyeCode"))
                    Assert.True(again.Step0Radio2.Checked)
                    Assert.True(again.Step3Radio2.Checked)
+                   ' A double-clicked row header opens nothing.
+                   UI.DoubleClickRowHeader(again, "Grid2", "Grid3")
                End Sub)
     End Sub
 

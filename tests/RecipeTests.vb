@@ -93,6 +93,7 @@ Public Class RecipeTests
                            UI.Type(f.txt_time2, "20")
                            f.btn_Cancel.PerformClick()
                        End Sub)
+                   UI.AnotherUserInsertsAfter("Recipe", colorNo.ToUpper, "insert into Recipe (ColorNo, CusID, MatID) values ('OTHER', 1, 1)")
                    list.btn_add.PerformClick()
                    Assert.Contains("配方已成功保存", UI.Messages)
                    Dim recid As Integer = UI.Scalar("select Recid from Recipe where ColorNo = @p0", colorNo.ToUpper)
@@ -187,6 +188,8 @@ Public Class RecipeTests
         UI.Run(Sub()
                    UI.SignIn()
                    Dim recid As Integer = UI.AddRecipe(UI.Unique("MD"))
+                   ' A "*" text line in step 2 needs no quantity.
+                   UI.Scalar("insert into RecipeDetail (RecID, Step, RowNo, DyeID) select @p0, 2, 2, DyeID from Dyestuff where DyeCode = '*'", recid)
                    Dim f As New Recipe_Add(recid)
                    f.Show()
                    Assert.Equal("修改配方", f.Text)
@@ -212,6 +215,8 @@ Public Class RecipeTests
                    UI.Scalar("insert into RecipeDetail (RecID, Step, RowNo, DyeID, BasicQyt, Proportion, ActualQyt) values (@p0, 1, 2, 2, 0.8, 90, 0.72), (@p0, 1, 3, 4, 1, 100, 1), (@p0, 1, 4, 3, 1, 100, 1)", recid)
                    Dim f As New Recipe_Add(recid)
                    f.Show()
+                   ' A double-clicked row header opens nothing.
+                   UI.DoubleClickRowHeader(f, "Grid1", "Grid2")
                    f.RecStep1BindingSource.Position = 2
                    f.Button1.PerformClick()
                    f.Button1.PerformClick()
@@ -275,6 +280,11 @@ Public Class RecipeTests
                    f.btn_Cancel.PerformClick()
                    Assert.StartsWith("配方保存失败", UI.Messages.Last())
                    Assert.Equal(0L, UI.Scalar("select count(*) from Recipe where ColorNo = @p0", colorNo))
+                   ' Saved again with the line mended, the recipe is written with its line.
+                   f.DyeDb.RecStep1.Rows(0)("DyeID") = 5
+                   f.btn_Cancel.PerformClick()
+                   Assert.Equal("配方已成功保存", UI.Messages.Last())
+                   Assert.Equal(1L, UI.Scalar("select count(*) from RecipeDetail d join Recipe r on r.Recid = d.RecID where r.ColorNo = @p0", colorNo))
                End Sub)
     End Sub
 

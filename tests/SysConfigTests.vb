@@ -24,10 +24,13 @@ Public Class SysConfigTests
 
                        f.TabControl1.SelectedIndex = 1
                        f.ComboBox1.Focus()
-                       f.ComboBox1.SelectedItem = "Report01.rdlc"
-                       GetType(ComboBox).GetMethod("OnDropDownClosed", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.ComboBox1, {EventArgs.Empty})
+                       ' Report07, on the paper of Report01, shows the size panel with its size.
+                       For Each report As String In {"Report07.rdlc", "Report01.rdlc"}
+                           f.ComboBox1.SelectedItem = report
+                           GetType(ComboBox).GetMethod("OnDropDownClosed", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.ComboBox1, {EventArgs.Empty})
+                           Assert.Equal({"21.5", "13.94", "True"}, {f.txt_PageWidth.Text, f.txt_PageHeight.Text, f.Panel1.Visible.ToString})
+                       Next
                        f.ComboBox1.DataBindings(0).WriteValue()
-                       Assert.Equal("21.5", f.txt_PageWidth.Text)
                        f.RadioButton1.Checked = True
                        f.check1.Checked = True
                        f.check1.DataBindings(0).WriteValue()

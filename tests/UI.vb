@@ -126,6 +126,41 @@ Public Module UI
         End Using
     End Function
 
+    ''' <summary>
+    ''' Another user saves at about the same time: just after each insert of the colour no into the
+    ''' table, a session of its own (through dblink) runs the insert given.
+    ''' </summary>
+    Public Sub AnotherUserInsertsAfter(ByVal table As String, ByVal colorNo As String, ByVal insert As String)
+        Scalar("create extension if not exists dblink")
+        Scalar("create or replace function another_user() returns trigger language plpgsql as $f$ begin " &
+               "perform dblink_exec('host=127.0.0.1 port=5433 user=postgres dbname=' || current_database(), tg_argv[0]); return null; end $f$")
+        Scalar(String.Format("create or replace trigger another_user after insert on {0} for each row when (new.ColorNo = '{1}') execute function another_user('{2}')", table, colorNo, insert.Replace("'", "''")))
+    End Sub
+
+    ''' <summary>
+    ''' Presses save with the line's dyestuff gone, so that the save fails after the sheet's header
+    ''' is written, then again with it back while another user saves a sheet.
+    ''' </summary>
+    Public Sub SaveSheetAgainAfterAFailure(ByVal save As Button, ByVal line As Object, ByVal colorNo As String)
+        Dim dyeId As Object = line("DyeID")
+        line("DyeID") = 99999
+        save.PerformClick()
+        Assert.StartsWith("保存失败", Messages.Last())
+        line("DyeID") = dyeId
+        AnotherUserInsertsAfter("Process", colorNo, "insert into Process (FormNo, FormCategory, ColorNo) values ('OTHER', 1, 'OTHER')")
+        save.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' A double-click on line 1's row header, as Windows reports it (column -1), to the form's
+    ''' handlers of the grids named; Mono reports none.
+    ''' </summary>
+    Public Sub DoubleClickRowHeader(ByVal f As Form, ParamArray grids() As String)
+        For Each g As String In grids
+            f.GetType().GetMethod(g & "_CellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, New DataGridViewCellEventArgs(-1, 0)})
+        Next
+    End Sub
+
     ''' <summary>A colour no of its own for this run.</summary>
     Public Function Unique(ByVal prefix As String) As String
         Return prefix & "-" & Now.Ticks Mod 10000000

@@ -28,7 +28,7 @@ Namespace DyeDbTableAdapters
             _adapter.SelectCommand = _select
             If saveTable = "" Then Exit Sub
             Dim cols() As String = columns.Split(","c)
-            _adapter.InsertCommand = New SqlCommand(String.Format("INSERT INTO {0} ({1}) VALUES (@{2})", saveTable, columns, String.Join(",@", cols)), _connection)
+            _adapter.InsertCommand = New SqlCommand(String.Format("INSERT INTO {0} ({1}) VALUES (@{2})", saveTable, columns, String.Join(",@", cols)), _connection) With {.UpdatedRowSource = UpdateRowSource.None}
             _adapter.UpdateCommand = New SqlCommand(String.Format("UPDATE {0} SET {1}", saveTable, String.Join(", ", cols.Select(Function(c) c & " = @" & c))), _connection)
             If key <> "" Then
                 _adapter.UpdateCommand.CommandText &= String.Format(" WHERE {0} = @Original_{0}", key)
@@ -83,6 +83,10 @@ Namespace DyeDbTableAdapters
                     If p.SourceColumn <> "" AndAlso p.SourceVersion = DataRowVersion.Current Then p.SqlDbType = SqlTypes(table.Columns(p.SourceColumn).DataType)
                 Next
             Next
+            ' In a transaction the caller accepts the rows once it commits (an inserted row takes
+            ' nothing back, so it is not accepted either), and a save tried again after a rollback
+            ' writes them all.
+            _adapter.AcceptChangesDuringUpdate = _transaction Is Nothing
             Return _adapter.Update(table)
         End Function
     End Class

@@ -239,13 +239,15 @@ Class Session
 
     ''' <summary>
     ''' Rewrites only what differs in syntax: "exec NAME args" becomes a select of the function, a
-    ''' delete without "from" gets one, and LIKE becomes ILIKE, as SQL Server's default collation
-    ''' matches text without regard to case.
+    ''' delete without "from" gets one, LIKE becomes ILIKE, as SQL Server's default collation
+    ''' matches text without regard to case, and @@IDENTITY, the last identity this session gave
+    ''' out, becomes lastval().
     ''' </summary>
     Public Shared Function Rewrite(sql As String) As String
         Dim m = Regex.Match(sql, "^\s*exec(?:ute)?\s+(\w+)\s*(.*?)\s*;?\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
         If m.Success Then Return "select " & m.Groups(1).Value & "(" & m.Groups(2).Value & ")"
         sql = Regex.Replace(sql, "\blike\b", "ilike", RegexOptions.IgnoreCase)
+        sql = Regex.Replace(sql, "@@identity\b", "lastval()", RegexOptions.IgnoreCase)
         Return Regex.Replace(sql, "\bdelete\s+(?!from\b)(\w+)", "delete from $1", RegexOptions.IgnoreCase)
     End Function
 
