@@ -1,4 +1,0 @@
-Partial Class Process_Add
-    Inherits System.Windows.Forms.Form
-
-End Class
