@@ -75,21 +75,21 @@ Partial Public Class Process_Add
         txt_ColorNo.Focus()
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Step0Radio1.CheckedChanged
+    Private Sub Step0Radio1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Step0Radio1.CheckedChanged
         If Me.Step0Radio1.Checked Then
             Me.Label15.Text = "前处理"
             Me.Label24.Text = "前处理 温度"
         End If
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Step0Radio2.CheckedChanged
+    Private Sub Step0Radio2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Step0Radio2.CheckedChanged
         If Me.Step0Radio2.Checked Then
             Me.Label15.Text = "后处理"
             Me.Label24.Text = "后处理 温度"
         End If
     End Sub
 
-    Private Sub Text2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_ColorNo.Enter
+    Private Sub txt_ColorNo_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_ColorNo.Enter
         OldValue = Me.txt_ColorNo.Text.Trim
     End Sub
     Private Sub btn_SearchColorNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_SearchColorNo.Click

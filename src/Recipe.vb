@@ -29,14 +29,14 @@ Public Class Recipe
         ' Single quotes are doubled, and the wildcards * and % and the brackets are each put in
         ' brackets, so the search text stays a plain literal. The same text is matched anywhere in
         ' colour number, customer or material name.
-        RecListBindingSource.Filter = String.Format(" ColorNo like '*{0}*' or cusName like '*{0}*' or Matname like '*{0}*'", System.Text.RegularExpressions.Regex.Replace(Text1.Text.ToString.Trim.Replace("'", "''"), "[*%\[\]]", "[$0]"))
+        RecListBindingSource.Filter = String.Format(" ColorNo like '*{0}*' or cusName like '*{0}*' or Matname like '*{0}*'", System.Text.RegularExpressions.Regex.Replace(Text1.Text.Trim.Replace("'", "''"), "[*%\[\]]", "[$0]"))
         RecListBindingSource.ResumeBinding()
         RecListBindingSource.ResetCurrentItem()
         ' With no rows left, details are refilled for recid 0 so the detail grid does not keep
         ' showing the previous recipe's steps.
         If Grid1.RowCount = 0 Then RecDetailTableAdapter.Fill(Me.DyeDb.RecDetail, 0)
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Refresh.Click
+    Private Sub btn_Refresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Refresh.Click
         startcx()
     End Sub
     Function startcx()
@@ -45,7 +45,6 @@ Public Class Recipe
         ' waits for the window to close.
         Dim tstart As ThreadStart = New ThreadStart(Sub() showprogressbar("正在处理数据，请稍候", False))
         Dim t As New System.Threading.Thread(tstart)
-        Dim result As Integer = 0
         waitfrm_exit = False
         t.Start()
         Threading.Thread.Sleep(0)
@@ -76,30 +75,30 @@ Public Class Recipe
     End Sub
 
     Private Sub btn_add_Click(sender As Object, e As EventArgs) Handles btn_add.Click
-        Dim isadd As Recipe_Add = New Recipe_Add(0)
-        isadd.ShowDialog()
-        If isadd.DialogResult = DialogResult.OK Then
+        Dim f As Recipe_Add = New Recipe_Add(0)
+        f.ShowDialog()
+        If f.DialogResult = DialogResult.OK Then
             btn_Refresh.PerformClick()
             ' The new recipe is located by ColorNo after the reload, because its RecID is not
             ' known here.
-            RecListBindingSource.Position = RecListBindingSource.Find("ColorNo", isadd.RecipeBindingSource.Current("ColorNo"))
+            RecListBindingSource.Position = RecListBindingSource.Find("ColorNo", f.RecipeBindingSource.Current("ColorNo"))
             Grid1.Focus()
         End If
-        isadd.Dispose()
+        f.Dispose()
     End Sub
 
     Private Sub btn_modify_Click(sender As Object, e As EventArgs) Handles btn_modify.Click
         If RecListBindingSource.Count = 0 Then Exit Sub
         Dim recid As Object = RecListBindingSource.Current("RecID")
-        Dim isadd As Recipe_Add = New Recipe_Add(CInt(recid))
-        isadd.ShowDialog()
-        If isadd.DialogResult = DialogResult.OK Then
+        Dim f As Recipe_Add = New Recipe_Add(CInt(recid))
+        f.ShowDialog()
+        If f.DialogResult = DialogResult.OK Then
             btn_Refresh.PerformClick()
             RecListBindingSource.Position = RecListBindingSource.Find("Recid", recid)
             Grid1.Focus()
         End If
 
-        isadd.Dispose()
+        f.Dispose()
     End Sub
 
     Private Sub btn_del_Click(sender As Object, e As EventArgs) Handles btn_del.Click
@@ -146,7 +145,7 @@ Public Class Recipe
     End Sub
 
 
-    Private Sub btn_Cancel_Click(sender As Object, e As EventArgs) Handles btn_prt.Click
+    Private Sub btn_prt_Click(sender As Object, e As EventArgs) Handles btn_prt.Click
         If Grid1.Rows.Count = 0 Then Exit Sub
         Dim printfrm As Prt_Rec = New Prt_Rec
         printfrm.recid = RecListBindingSource.Current("Recid")
@@ -156,10 +155,8 @@ Public Class Recipe
 
     Private Sub Grid2_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles Grid2.RowPostPaint
 
-        Dim mydg As DataGridView = Grid2
-
         If e.RowIndex >= 0 Then
-            Dim row As DataGridViewRow = mydg.Rows(e.RowIndex)
+            Dim row As DataGridViewRow = Grid2.Rows(e.RowIndex)
 
             If isnull(row.Cells("col_Step").Value, 0) = 1 Then
                 row.DefaultCellStyle.BackColor = Color.Ivory
@@ -168,7 +165,7 @@ Public Class Recipe
             End If
         End If
         If e.RowIndex >= 0 Then
-            Dim row As DataGridViewRow = mydg.Rows(e.RowIndex)
+            Dim row As DataGridViewRow = Grid2.Rows(e.RowIndex)
 
             If isnull(row.Cells("col_DyeCategory").Value, 0) = 1 Then
                 row.DefaultCellStyle.ForeColor = Color.FromArgb(0, 0, 255)

@@ -57,7 +57,7 @@ Partial Class Recipe_Add
         Me.Label14 = New System.Windows.Forms.Label()
         Me.btn_refresh = New System.Windows.Forms.Button()
         Me.Button5 = New System.Windows.Forms.Button()
-        Me.btn_Cancel = New System.Windows.Forms.Button()
+        Me.btn_Save = New System.Windows.Forms.Button()
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
         Me.Button6 = New System.Windows.Forms.Button()
         Me.Button9 = New System.Windows.Forms.Button()
@@ -409,15 +409,15 @@ Partial Class Recipe_Add
         Me.Button5.Text = "关闭(&Q)"
         Me.Button5.UseVisualStyleBackColor = True
         '
-        'btn_Cancel
+        'btn_Save
         '
-        Me.btn_Cancel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btn_Cancel.Location = New System.Drawing.Point(1096, 620)
-        Me.btn_Cancel.Name = "btn_Cancel"
-        Me.btn_Cancel.Size = New System.Drawing.Size(75, 32)
-        Me.btn_Cancel.TabIndex = 123
-        Me.btn_Cancel.Text = "提交(&T)"
-        Me.btn_Cancel.UseVisualStyleBackColor = True
+        Me.btn_Save.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btn_Save.Location = New System.Drawing.Point(1096, 620)
+        Me.btn_Save.Name = "btn_Save"
+        Me.btn_Save.Size = New System.Drawing.Size(75, 32)
+        Me.btn_Save.TabIndex = 123
+        Me.btn_Save.Text = "提交(&T)"
+        Me.btn_Save.UseVisualStyleBackColor = True
         '
         'SplitContainer1
         '
@@ -881,7 +881,7 @@ Partial Class Recipe_Add
         Me.Controls.Add(Me.SplitContainer1)
         Me.Controls.Add(Me.btn_refresh)
         Me.Controls.Add(Me.Button5)
-        Me.Controls.Add(Me.btn_Cancel)
+        Me.Controls.Add(Me.btn_Save)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Text2)
         Me.Controls.Add(Me.Label4)
@@ -941,7 +941,7 @@ Partial Class Recipe_Add
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents btn_refresh As System.Windows.Forms.Button
     Friend WithEvents Button5 As System.Windows.Forms.Button
-    Friend WithEvents btn_Cancel As System.Windows.Forms.Button
+    Friend WithEvents btn_Save As System.Windows.Forms.Button
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
     Friend WithEvents Button4 As System.Windows.Forms.Button
     Friend WithEvents Button8 As System.Windows.Forms.Button

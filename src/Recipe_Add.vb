@@ -476,7 +476,7 @@ Public Class Recipe_Add
 
     End Sub
 
-    Private Sub btn_Cancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Cancel.Click
+    Private Sub btn_Save_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Save.Click
         ' This drops the grids' blank entry row, so CheckData and the save never see it as a
         ' recipe line.
         Grid1.AllowUserToAddRows = False

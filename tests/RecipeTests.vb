@@ -91,7 +91,7 @@ Public Class RecipeTests
                            UI.Type(f.txt_time1, "40")
                            UI.Type(f.txt_temp2, "80")
                            UI.Type(f.txt_time2, "20")
-                           f.btn_Cancel.PerformClick()
+                           f.btn_Save.PerformClick()
                        End Sub)
                    UI.AnotherUserInsertsAfter("Recipe", colorNo.ToUpper, "insert into Recipe (ColorNo, CusID, MatID) values ('OTHER', 1, 1)")
                    list.btn_add.PerformClick()
@@ -158,7 +158,7 @@ Public Class RecipeTests
                    f.Show()
                    Dim save = Function() As String
                                   UI.Messages.Clear()
-                                  f.btn_Cancel.PerformClick()
+                                  f.btn_Save.PerformClick()
                                   Return UI.Messages.Single()
                               End Function
                    Assert.Equal("没有输入客户！", save())
@@ -200,7 +200,7 @@ Public Class RecipeTests
                    UI.TypeInCell(f.Grid1, 0, 5, "50")
                    UI.Type(f.txt_temp2, "70")
                    UI.Type(f.txt_time2, "30")
-                   f.btn_Cancel.PerformClick()
+                   f.btn_Save.PerformClick()
                    Assert.Equal(DialogResult.OK, f.DialogResult)
                    Assert.Equal(1D, CDec(UI.Scalar("select ActualQyt from RecipeDetail where RecID = @p0 and Step = 1", recid)))
                    Assert.Equal("admin", UI.Scalar("select ModifyUser from Recipe where Recid = @p0", recid))
@@ -231,7 +231,7 @@ Public Class RecipeTests
                    GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, {New DataGridViewCellEventArgs(0, row)})
                    UI.Type(f.txt_temp2, "70")
                    UI.Type(f.txt_time2, "30")
-                   f.btn_Cancel.PerformClick()
+                   f.btn_Save.PerformClick()
                    Assert.Equal("B01 1|R01 2|Y01 0.8", UI.Scalar("select string_agg(d.DyeCode || ' ' || round(r.ActualQyt, 3)::float8, '|' order by r.RowNo) from RecipeDetail r join Dyestuff d on d.DyeID = r.DyeID where r.RecID = @p0 and r.Step = 1", recid))
                End Sub)
     End Sub
@@ -277,12 +277,12 @@ Public Class RecipeTests
                    UI.Type(f.txt_time1, "40")
                    ' The line's dyestuff is gone by the time of the save: its insert fails after the recipe's.
                    f.DyeDb.RecStep1.Rows(0)("DyeID") = 99999
-                   f.btn_Cancel.PerformClick()
+                   f.btn_Save.PerformClick()
                    Assert.StartsWith("配方保存失败", UI.Messages.Last())
                    Assert.Equal(0L, UI.Scalar("select count(*) from Recipe where ColorNo = @p0", colorNo))
                    ' Saved again with the line mended, the recipe is written with its line.
                    f.DyeDb.RecStep1.Rows(0)("DyeID") = 5
-                   f.btn_Cancel.PerformClick()
+                   f.btn_Save.PerformClick()
                    Assert.Equal("配方已成功保存", UI.Messages.Last())
                    Assert.Equal(1L, UI.Scalar("select count(*) from RecipeDetail d join Recipe r on r.Recid = d.RecID where r.ColorNo = @p0", colorNo))
                End Sub)
@@ -330,7 +330,7 @@ Public Class RecipeTests
                    Assert.False(f.Grid1.IsCurrentCellInEditMode)
                    UI.Type(f.txt_temp2, "70")
                    UI.Type(f.txt_time2, "30")
-                   f.btn_Cancel.PerformClick()
+                   f.btn_Save.PerformClick()
                    Assert.Equal("R02", UI.Scalar("select d.DyeCode from RecipeDetail r join Dyestuff d on d.DyeID = r.DyeID where r.RecID = @p0 and r.Step = 1", recid))
                End Sub)
     End Sub
@@ -375,7 +375,7 @@ Public Class RecipeTests
                            f.Button8.PerformClick()
                            UI.Type(f.text_temp1, "60")
                            UI.Type(f.txt_time1, "40")
-                           f.btn_Cancel.PerformClick()
+                           f.btn_Save.PerformClick()
                        End Sub)
                    list.btn_add.PerformClick()
                    Assert.Contains("配方已成功保存", UI.Messages)

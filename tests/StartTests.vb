@@ -75,7 +75,7 @@ Public Class StartTests
                                                                                     c.btn_OK.PerformClick()
                                                                                 End Sub)
                                                               f.Button4.PerformClick()
-                                                              f.btn_Cancel.PerformClick()
+                                                              f.btn_Save.PerformClick()
                                                               f.Close()
                                                           End Sub)
                                  list.btn_add.PerformClick()
