@@ -52,7 +52,7 @@ Public Class Recipe_Add
     ''' anything else for step 2) has been filled.
     ''' </summary>
     Function loadDeyCode(ByVal Deycode As String, ByVal StepX As Integer)
-        Dim row1 As SqlDataReader
+        Dim reader As SqlDataReader
         If isnull(Deycode, "") = "" Then Return -1
         Dim rowCnt As Integer
         Dim DyeID As Integer = 0
@@ -61,26 +61,25 @@ Public Class Recipe_Add
             cmd1 As New SqlCommand("select * from Dyestuff where dyecode+dyename+isnull(dyemodel,'') like @cxstr ", cnn)
             cmd1.Parameters.AddWithValue("@cxstr", "%" & Deycode & "%")
             cnn.Open()
-            row1 = cmd1.ExecuteReader
+            reader = cmd1.ExecuteReader
             rowCnt = 0
-            While row1.Read
+            While reader.Read
                 rowCnt = rowCnt + 1
                 ' With one match this is the dye to use. With several, the picker result below
                 ' replaces it.
-                DyeID = CInt(row1.Item("dyeID"))
+                DyeID = CInt(reader.Item("dyeID"))
             End While
             If rowCnt = 1 Then
             Else
-                Dim fm4 As DyeStuff2
-                fm4 = New DyeStuff2
-                fm4.Text1.Text = Deycode
-                fm4.ShowDialog()
-                If fm4.DialogResult = DialogResult.OK Then
-                    DyeID = fm4.DyestuffBindingSource.Current("DyeID")
+                Dim f As New DyeStuff2
+                f.Text1.Text = Deycode
+                f.ShowDialog()
+                If f.DialogResult = DialogResult.OK Then
+                    DyeID = f.DyestuffBindingSource.Current("DyeID")
                 Else
                     DyeID = -1
                 End If
-                fm4.Dispose()
+                f.Dispose()
             End If
         End Using
 
@@ -89,35 +88,35 @@ Public Class Recipe_Add
             cmd1 As New SqlCommand("select * from Dyestuff where Dyeid=@Dyeid", cnn)
             cmd1.Parameters.AddWithValue("@Dyeid", DyeID)
             cnn.Open()
-            row1 = cmd1.ExecuteReader
-            If row1.HasRows Then
-                row1.Read()
+            reader = cmd1.ExecuteReader
+            If reader.HasRows Then
+                reader.Read()
                 If StepX = 1 Then
-                    Me.RecStep1BindingSource.Current("DyeID") = row1("DyeID")
-                    Me.RecStep1BindingSource.Current("DyeCode") = row1("DyeCode")
-                    Me.RecStep1BindingSource.Current("DyeModel") = row1("DyeModel")
-                    Me.RecStep1BindingSource.Current("DyeName") = row1("DyeName")
-                    Me.RecStep1BindingSource.Current("DyeUnits") = row1("DyeUnits")
-                    Me.RecStep1BindingSource.Current("DyeCategory") = row1("DyeCategory")
+                    Me.RecStep1BindingSource.Current("DyeID") = reader("DyeID")
+                    Me.RecStep1BindingSource.Current("DyeCode") = reader("DyeCode")
+                    Me.RecStep1BindingSource.Current("DyeModel") = reader("DyeModel")
+                    Me.RecStep1BindingSource.Current("DyeName") = reader("DyeName")
+                    Me.RecStep1BindingSource.Current("DyeUnits") = reader("DyeUnits")
+                    Me.RecStep1BindingSource.Current("DyeCategory") = reader("DyeCategory")
                     ' RowNo is set only on a row that has none yet, using its position + 1, so
                     ' rows that already exist keep their order.
                     If IsDBNull(Me.RecStep1BindingSource.Current("RowNo")) Then Me.RecStep1BindingSource.Current("RowNo") = Me.RecStep1BindingSource.Position + 1
                     ' Category 1 rows carry no base or actual quantity. Grid1_CellEnter locks
                     ' their base quantity unless option o1 is set.
-                    If row1.Item("DyeCategory") = 1 Then
+                    If reader.Item("DyeCategory") = 1 Then
                         Me.RecStep1BindingSource.Current("BasicQyt") = DBNull.Value
                         Me.RecStep1BindingSource.Current("ActualQyt") = DBNull.Value
                     End If
 
                 Else
-                    Me.RecStep2BindingSource.Current("DyeID") = row1("DyeID")
-                    Me.RecStep2BindingSource.Current("DyeCode") = row1("DyeCode")
-                    Me.RecStep2BindingSource.Current("DyeModel") = row1("DyeModel")
-                    Me.RecStep2BindingSource.Current("DyeName") = row1("DyeName")
-                    Me.RecStep2BindingSource.Current("DyeUnits") = row1("DyeUnits")
-                    Me.RecStep2BindingSource.Current("DyeCategory") = row1("DyeCategory")
+                    Me.RecStep2BindingSource.Current("DyeID") = reader("DyeID")
+                    Me.RecStep2BindingSource.Current("DyeCode") = reader("DyeCode")
+                    Me.RecStep2BindingSource.Current("DyeModel") = reader("DyeModel")
+                    Me.RecStep2BindingSource.Current("DyeName") = reader("DyeName")
+                    Me.RecStep2BindingSource.Current("DyeUnits") = reader("DyeUnits")
+                    Me.RecStep2BindingSource.Current("DyeCategory") = reader("DyeCategory")
                     If IsDBNull(Me.RecStep2BindingSource.Current("RowNo")) Then Me.RecStep2BindingSource.Current("RowNo") = Me.RecStep2BindingSource.Position + 1
-                    If row1.Item("DyeCategory") = 1 Then
+                    If reader.Item("DyeCategory") = 1 Then
                         Me.RecStep2BindingSource.Current("BasicQyt") = DBNull.Value
                         Me.RecStep2BindingSource.Current("ActualQyt") = DBNull.Value
                     End If
@@ -178,29 +177,28 @@ Public Class Recipe_Add
     Private Sub Grid1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid1.CellEnter
         ' Captured on entry so CellValidated can tell whether the dye code changed.
         OldValue = Convert.ToString(Grid1.CurrentCell.Value)
-        ' Columns 4 and 5 are base quantity and proportion, by their position in the designer's
-        ' column list. Reordering the columns breaks these indexes. ReadOnly applies to the whole
-        ' column, so it is set again each time a cell is entered.
+        ' ReadOnly applies to the whole base quantity and proportion columns, so it is set again
+        ' each time a cell is entered.
         If isnull(Grid1.CurrentRow.Cells("col_code1").Value, "") = "*" Then
-            Grid1.Columns(4).ReadOnly = True
-            Grid1.Columns(5).ReadOnly = True
+            col_BasicQyt1.ReadOnly = True
+            col_Prop1.ReadOnly = True
         Else
-            If Grid1.CurrentCell.ColumnIndex = 4 Or Grid1.CurrentCell.ColumnIndex = 5 Then
+            If Grid1.CurrentCell.ColumnIndex = col_BasicQyt1.Index Or Grid1.CurrentCell.ColumnIndex = col_Prop1.Index Then
                 If isnull(Grid1.CurrentRow.Cells("col_code1").Value, "") = "" Then
-                    Grid1.Columns(4).ReadOnly = True
-                    Grid1.Columns(5).ReadOnly = True
+                    col_BasicQyt1.ReadOnly = True
+                    col_Prop1.ReadOnly = True
                 Else
-                    Grid1.Columns(4).ReadOnly = False
-                    Grid1.Columns(5).ReadOnly = False
+                    col_BasicQyt1.ReadOnly = False
+                    col_Prop1.ReadOnly = False
                 End If
             End If
 
             ' With option o1 off, a category 1 row cannot take a base quantity. This matches
             ' CheckData, which then does not require an actual quantity for such rows.
-            If Grid1.CurrentCell.ColumnIndex = 4 _
+            If Grid1.CurrentCell.ColumnIndex = col_BasicQyt1.Index _
             And isnull(Grid1.CurrentRow.Cells("col_DyeCategory1").Value, 0) = 1 _
             AndAlso isnull(SysOptionTB.Rows(0)("o1"), False) = False Then
-                Grid1.Columns(4).ReadOnly = True
+                col_BasicQyt1.ReadOnly = True
             End If
         End If
     End Sub
@@ -361,22 +359,22 @@ Public Class Recipe_Add
     Private Sub Grid2_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid2.CellEnter
         OldValue = Convert.ToString(Grid2.CurrentCell.Value)
         If isnull(Grid2.CurrentRow.Cells("col_code2").Value, "") = "*" Then
-            Grid2.Columns(4).ReadOnly = True
-            Grid2.Columns(5).ReadOnly = True
+            col_BasicQyt2.ReadOnly = True
+            col_Prop2.ReadOnly = True
         Else
-            If Grid2.CurrentCell.ColumnIndex = 4 Or Grid2.CurrentCell.ColumnIndex = 5 Then
+            If Grid2.CurrentCell.ColumnIndex = col_BasicQyt2.Index Or Grid2.CurrentCell.ColumnIndex = col_Prop2.Index Then
                 If isnull(Grid2.CurrentRow.Cells("col_code2").Value, "") = "" Then
-                    Grid2.Columns(4).ReadOnly = True
-                    Grid2.Columns(5).ReadOnly = True
+                    col_BasicQyt2.ReadOnly = True
+                    col_Prop2.ReadOnly = True
                 Else
-                    Grid2.Columns(4).ReadOnly = False
-                    Grid2.Columns(5).ReadOnly = False
+                    col_BasicQyt2.ReadOnly = False
+                    col_Prop2.ReadOnly = False
                 End If
             End If
-            If Grid2.CurrentCell.ColumnIndex = 4 _
+            If Grid2.CurrentCell.ColumnIndex = col_BasicQyt2.Index _
             And isnull(Grid2.CurrentRow.Cells("col_DyeCategory2").Value, 0) = 1 _
             AndAlso isnull(SysOptionTB.Rows(0)("o1"), False) = False Then
-                Grid2.Columns(4).ReadOnly = True
+                col_BasicQyt2.ReadOnly = True
             End If
 
         End If
@@ -400,22 +398,22 @@ Public Class Recipe_Add
             If isnull(Grid2.CurrentRow.Cells("col_Prop2").Value, "0") = "0" And isnull(Grid2.CurrentRow.Cells("col_BasicQyt2").Value, "0") = "0" Then Exit Sub
             If isnull(Grid2.CurrentRow.Cells("col_Prop2").Value, "0") = "0" And isnull(Grid2.CurrentRow.Cells("col_code2").Value, "") <> "*" Then Grid2.CurrentRow.Cells("col_Prop2").Value = "100"
 
-            Dim basicqyt1 As Object = isnull(Grid2.CurrentRow.Cells("col_BasicQyt2").Value, "0")
-            Dim Prop1 As Object = isnull(Grid2.CurrentRow.Cells("col_Prop2").Value, "0")
+            Dim basicqyt2 As Object = isnull(Grid2.CurrentRow.Cells("col_BasicQyt2").Value, "0")
+            Dim Prop2 As Object = isnull(Grid2.CurrentRow.Cells("col_Prop2").Value, "0")
             Dim tmpdecimal As Decimal
 
-            If Decimal.TryParse(basicqyt1, tmpdecimal) = False Then
+            If Decimal.TryParse(basicqyt2, tmpdecimal) = False Then
                 MsgBox("基本用量输入有误，必须输入数字", MsgBoxStyle.Exclamation, "提示")
                 Grid2.CurrentRow.Cells("col_ActualQyt2").Value = ""
                 Exit Sub
             End If
-            If Decimal.TryParse(Prop1, tmpdecimal) = False Then
+            If Decimal.TryParse(Prop2, tmpdecimal) = False Then
                 MsgBox("比例输入有误，必须输入数字", MsgBoxStyle.Exclamation, "提示")
                 Grid2.CurrentRow.Cells("col_ActualQyt2").Value = ""
                 Exit Sub
             End If
 
-            Grid2.CurrentRow.Cells("col_ActualQyt2").Value = Convert.ToDecimal(basicqyt1) * Convert.ToDecimal(Prop1) / 100
+            Grid2.CurrentRow.Cells("col_ActualQyt2").Value = Convert.ToDecimal(basicqyt2) * Convert.ToDecimal(Prop2) / 100
         End If
 
     End Sub
