@@ -111,8 +111,8 @@ Public Class Corrective_add
 
 
         Me.ProcessTableAdapter.FillByProcID(Me.DyeDb.Process, ProcID)
-        Me.ProcStep0TableAdapter.FillStep0(Me.DyeDb.ProcStep0, ProcID)
-        Me.ProcStep12TableAdapter.FillStep0(Me.DyeDb.ProcStep12, ProcID)
+        Me.ProcStep0TableAdapter.FillByProcID(Me.DyeDb.ProcStep0, ProcID)
+        Me.ProcStep12TableAdapter.FillByProcID(Me.DyeDb.ProcStep12, ProcID)
         ' StepName is made writable because this form writes it below and in CheckData.
         Me.DyeDb.ProcStep12.Columns("StepName").ReadOnly = False
         If ProcID = 0 Then

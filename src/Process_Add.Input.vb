@@ -52,9 +52,9 @@ Partial Public Class Process_Add
         ' new process, so a blank row is added.
         If isnull(txt_ColorNo.Text, "") = "" Then
             Me.ProcessTableAdapter.FillByProcID(Me.DyeDb.Process, ProcID)
-            Me.ProcStep0TableAdapter.FillStep0(Me.DyeDb.ProcStep0, ProcID)
-            Me.ProcStep12TableAdapter.FillStep0(Me.DyeDb.ProcStep12, ProcID)
-            Me.ProcStep3TableAdapter.FillStep0(Me.DyeDb.ProcStep3, ProcID)
+            Me.ProcStep0TableAdapter.FillByProcID(Me.DyeDb.ProcStep0, ProcID)
+            Me.ProcStep12TableAdapter.FillByProcID(Me.DyeDb.ProcStep12, ProcID)
+            Me.ProcStep3TableAdapter.FillByProcID(Me.DyeDb.ProcStep3, ProcID)
             If ProcID = 0 Then
                 ProcessBindingSource.AddNew()
             End If

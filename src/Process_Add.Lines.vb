@@ -38,7 +38,7 @@ Partial Public Class Process_Add
             ' The clone gives the fill a table with the same schema, so the earlier batch's rows
             ' never land directly in DyeDb.ProcStep0.
             dt = DyeDb.ProcStep0.Clone
-            .FillStep0(dt, ProcID)
+            .FillByProcID(dt, ProcID)
             DyeDb.ProcStep0.Clear()
             For Each r As DataRow In dt.Rows
                 ' The rows are copied as new Added rows with Procid reset to 0, so they are not
@@ -56,7 +56,7 @@ Partial Public Class Process_Add
             .Connection.ConnectionString = cnnstr
             Dim dt As New DataTable
             dt = DyeDb.ProcStep3.Clone
-            .FillStep0(dt, ProcID)
+            .FillByProcID(dt, ProcID)
             DyeDb.ProcStep3.Clear()
             For Each r As DataRow In dt.Rows
                 r("Procid") = 0

@@ -22,10 +22,10 @@ Partial Public Class Process_Add
         Me.ProcStep0TableAdapter.Connection.ConnectionString = cnnstr
         Me.ProcStep3TableAdapter.Connection.ConnectionString = cnnstr
         Me.ProcessTableAdapter.FillByProcID(Me.DyeDb.Process, ProcID)
-        Me.ProcStep0TableAdapter.FillStep0(Me.DyeDb.ProcStep0, ProcID)
+        Me.ProcStep0TableAdapter.FillByProcID(Me.DyeDb.ProcStep0, ProcID)
 
-        Me.ProcStep12TableAdapter.FillStep0(Me.DyeDb.ProcStep12, ProcID)
-        Me.ProcStep3TableAdapter.FillStep0(Me.DyeDb.ProcStep3, ProcID)
+        Me.ProcStep12TableAdapter.FillByProcID(Me.DyeDb.ProcStep12, ProcID)
+        Me.ProcStep3TableAdapter.FillByProcID(Me.DyeDb.ProcStep3, ProcID)
         ' StepName is made writable because the loop below and loadRecipe both assign it.
         Me.DyeDb.ProcStep12.Columns("StepName").ReadOnly = False
 

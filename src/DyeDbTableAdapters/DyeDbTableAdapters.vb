@@ -113,7 +113,7 @@ Namespace DyeDbTableAdapters
             MyBase.New("SELECT * " & stepSql & " ORDER BY Step, RowNo", "ProcessDetail", "ProcDetailID",
                        "ProcID,Step,RowNo,PrtNo,DyeID,DyeCode,DyeModel,DyeName,DyeUnits,DyeCategory,BasicQyt,Proportion,ActualQyt")
         End Sub
-        Public Function FillStep0(ByVal table As DataTable, ByVal procid As Integer) As Integer
+        Public Function FillByProcID(ByVal table As DataTable, ByVal procid As Integer) As Integer
             Return FillWith(table, procid)
         End Function
     End Class
