@@ -31,13 +31,12 @@ Partial Public Class Process_Add
         End Using
 
         '*************** 加载首 次加料 *****************
-        Dim DT0 As New DyeDbTableAdapters.ProcStep0TableAdapter
-        With DT0
+        Dim step0Adapter As New DyeDbTableAdapters.ProcStep0TableAdapter
+        With step0Adapter
             .Connection.ConnectionString = cnnstr
-            Dim dt As New DataTable
             ' The clone gives the fill a table with the same schema, so the earlier batch's rows
             ' never land directly in DyeDb.ProcStep0.
-            dt = DyeDb.ProcStep0.Clone
+            Dim dt As DataTable = DyeDb.ProcStep0.Clone
             .FillByProcID(dt, ProcID)
             DyeDb.ProcStep0.Clear()
             For Each r As DataRow In dt.Rows
@@ -51,11 +50,10 @@ Partial Public Class Process_Add
         End With
         '*************** 加载 加料*****************
 
-        Dim DT3 As New DyeDbTableAdapters.ProcStep3TableAdapter
-        With DT3
+        Dim step3Adapter As New DyeDbTableAdapters.ProcStep3TableAdapter
+        With step3Adapter
             .Connection.ConnectionString = cnnstr
-            Dim dt As New DataTable
-            dt = DyeDb.ProcStep3.Clone
+            Dim dt As DataTable = DyeDb.ProcStep3.Clone
             .FillByProcID(dt, ProcID)
             DyeDb.ProcStep3.Clear()
             For Each r As DataRow In dt.Rows
