@@ -1,6 +1,5 @@
 Imports System.Data.SqlClient
 Public Class Corrective_add
-    Dim check2_status = 0
     ''' <summary>
     ''' 0 means a new order; any other value loads that order for editing.
     ''' </summary>
@@ -38,25 +37,25 @@ Public Class Corrective_add
                         cmd.CommandText = "select * from ProcessDetail where procid=@procid order by procdetailID"
                         cmd.Parameters.AddWithValue("procid", f.ProcessBindingSource.Current("procid"))
                         cnn.Open()
-                        Dim dt As SqlDataReader = cmd.ExecuteReader()
+                        Dim reader As SqlDataReader = cmd.ExecuteReader()
                         ' Header fields are already copied and the grids already cleared; this
                         ' exit also skips CalculateQty and SetEditModal.
-                        If dt.HasRows = False Then
+                        If reader.HasRows = False Then
                             MsgBox("工艺单没有内容", vbExclamation + vbOKOnly, "提示")
                             f.Dispose()
                             Exit Sub
                         End If
-                        Do While dt.Read
+                        Do While reader.Read
                             ' Steps 1 and 2 go to the recipe grid and step 0 to the treatment
                             ' grid.
-                            If dt("step") = 1 Or dt("step") = 2 Then
+                            If reader("step") = 1 Or reader("step") = 2 Then
                                 ProcStep12BindingSource.AddNew()
                                 ProcStep12BindingSource.Position = ProcStep12BindingSource.Count - 1
                                 For Each col As DataColumn In DyeDb.ProcStep12.Columns
 
                                     If col.ColumnName.ToUpper = "STEPNAME" Then
                                     Else
-                                        ProcStep12BindingSource.Current(col.ColumnName) = dt(col.ColumnName)
+                                        ProcStep12BindingSource.Current(col.ColumnName) = reader(col.ColumnName)
                                     End If
 
                                 Next
@@ -64,7 +63,7 @@ Public Class Corrective_add
                                 ' format.
                                 ProcStep12BindingSource.Current("BasicQyt") = round(isnull(ProcStep12BindingSource.Current("BasicQyt"), 0), 6)
                             End If
-                            If dt("step") = 0 Then
+                            If reader("step") = 0 Then
                                 ProcStep0BindingSource.AddNew()
                                 ProcStep0BindingSource.Position = ProcStep0BindingSource.Count - 1
                                 ' Columns are taken from ProcStep12, so each of its columns,
@@ -72,7 +71,7 @@ Public Class Corrective_add
                                 For Each col As DataColumn In DyeDb.ProcStep12.Columns
                                     If col.ColumnName.ToUpper = "STEPNAME" Then
                                     Else
-                                        ProcStep0BindingSource.Current(col.ColumnName) = dt(col.ColumnName)
+                                        ProcStep0BindingSource.Current(col.ColumnName) = reader(col.ColumnName)
                                     End If
 
                                 Next
@@ -530,12 +529,9 @@ Public Class Corrective_add
         If CheckData() = -1 Then
             Exit Sub
         End If
-        Dim ProcStep12 As DataTable
-
         ' Clone copies the schema only; the preview table is filled in print order: front
         ' treatment, step 1, step 2, back treatment.
-        ProcStep12 = DyeDb.ProcStep12.Clone()
-        ProcStep12.Clear()
+        Dim lines As DataTable = DyeDb.ProcStep12.Clone()
         If Step0Radio1.Checked Then
 
             For Each r As DataRow In DyeDb.ProcStep0.Rows
@@ -544,21 +540,18 @@ Public Class Corrective_add
                 ' added to the preview table.
                 r("step") = 0
                 r("Prtno") = 0
-                ProcStep12.Rows.Add(r.ItemArray)
+                lines.Rows.Add(r.ItemArray)
 
             Next
         End If
-        Dim ProcDr, ProcDr2 As DataRow()
         ' Select leaves out deleted rows by default.
-        ProcDr = DyeDb.ProcStep12.Select("step=1")
-        For Each r As DataRow In ProcDr
-            ProcStep12.Rows.Add(r.ItemArray)
+        For Each r As DataRow In DyeDb.ProcStep12.Select("step=1")
+            lines.Rows.Add(r.ItemArray)
         Next
 
 
-        ProcDr2 = DyeDb.ProcStep12.Select("step=2")
-        For Each r As DataRow In ProcDr2
-            ProcStep12.Rows.Add(r.ItemArray)
+        For Each r As DataRow In DyeDb.ProcStep12.Select("step=2")
+            lines.Rows.Add(r.ItemArray)
         Next
 
         If Step0Radio2.Checked Then
@@ -567,14 +560,14 @@ Public Class Corrective_add
                 If r.RowState = DataRowState.Deleted Then Continue For
                 r("step") = 0
                 r("Prtno") = 3
-                ProcStep12.Rows.Add(r.ItemArray)
+                lines.Rows.Add(r.ItemArray)
 
             Next
         End If
 
         Dim f As New Prt_Proc()
         f.ProcTitle = DyeDb.Process
-        f.ProcDetail = ProcStep12
+        f.ProcDetail = lines
         f.procid = 0
         f.ShowDialog()
         f.Dispose()
@@ -590,12 +583,11 @@ Public Class Corrective_add
         ' One connection and one transaction are shared by all three adapters, so the header and
         ' details commit or roll back together.
         Dim cnn As New SqlConnection(cnnstr)
-        Dim ntxid As Integer
+        Dim savedProcID As Integer
         cnn.Open()
         Dim trx As SqlTransaction
         trx = cnn.BeginTransaction()
         Dim cmd As New SqlCommand("", cnn, trx)
-        Dim ProcID As Integer = 0
         ProcessTableAdapter.Connection = cnn
 
         ProcStep0TableAdapter.Connection = cnn
@@ -632,14 +624,14 @@ Public Class Corrective_add
             If Me.ProcID = 0 Then
                 '新增
                 cmd.CommandText = "select @@IDENTITY "
-                ntxid = cmd.ExecuteScalar() ''获得新的单号ID
-                If Not ntxid > 0 Then
+                savedProcID = cmd.ExecuteScalar() ''获得新的单号ID
+                If Not savedProcID > 0 Then
                     trx.Rollback()
                     MsgBox("保存时发生异常，没有获取到新的ID", vbExclamation + vbOKOnly, "提示")
                     Exit Sub
                 End If
             Else
-                ntxid = Me.ProcID
+                savedProcID = Me.ProcID
             End If
 
 
@@ -647,19 +639,19 @@ Public Class Corrective_add
             For Each r As DataRow In DyeDb.ProcStep0.Rows
                 If r.RowState = DataRowState.Deleted Then
                 Else
-                    r("ProcID") = ntxid
+                    r("ProcID") = savedProcID
                 End If
             Next
             For Each r As DataRow In DyeDb.ProcStep12.Rows
                 If r.RowState = DataRowState.Deleted Then
                 Else
-                    r("ProcID") = ntxid
+                    r("ProcID") = savedProcID
                 End If
             Next
             For Each r As DataRow In DyeDb.ProcStep3.Rows
                 If r.RowState = DataRowState.Deleted Then
                 Else
-                    r("ProcID") = ntxid
+                    r("ProcID") = savedProcID
                 End If
             Next
             ProcStep0BindingSource.EndEdit()
@@ -683,7 +675,7 @@ Public Class Corrective_add
         If CheckBox1.Checked Then
             '打印
             Dim f As New Prt_Proc()
-            f.procid = ntxid
+            f.procid = savedProcID
             f.ShowDialog()
             f.Dispose()
         End If

@@ -341,7 +341,7 @@ Partial Public Class Process_Add
         If CheckData() = -1 Then Exit Sub
         ' The header and the lines of all steps commit or roll back together.
         Dim cnn As New SqlConnection(cnnstr)
-        Dim ntxid As Integer
+        Dim savedProcID As Integer
         cnn.Open()
         Dim trx As SqlTransaction = cnn.BeginTransaction()
         Dim cmd As New SqlCommand("", cnn, trx)
@@ -368,13 +368,13 @@ Partial Public Class Process_Add
             ProcessTableAdapter.Update(DyeDb.Process)
             If ProcID = 0 Then
                 cmd.CommandText = "select @@IDENTITY"
-                ntxid = cmd.ExecuteScalar()
+                savedProcID = cmd.ExecuteScalar()
             Else
-                ntxid = ProcID
+                savedProcID = ProcID
             End If
             For Each table As DataTable In {DyeDb.ProcStep0, DyeDb.ProcStep12, DyeDb.ProcStep3}
                 For Each r As DataRow In table.Select()
-                    r("ProcID") = ntxid
+                    r("ProcID") = savedProcID
                 Next
             Next
             ProcStep0BindingSource.EndEdit()
@@ -396,7 +396,7 @@ Partial Public Class Process_Add
 
         If CheckBox1.Checked Then
             Dim f As New Prt_Proc()
-            f.procid = ntxid
+            f.procid = savedProcID
             f.ShowDialog()
             f.Dispose()
         End If
