@@ -77,7 +77,7 @@ Public Class SysConfig
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim sqlstr As String
+        Dim logText As String
         If isnull(txt_printerName.Text, "") = "" Then
             MsgBox("请选择打印机", vbExclamation + vbOKOnly, "提示")
             Exit Sub
@@ -120,28 +120,28 @@ Public Class SysConfig
         End Using
 
         '记入日志
-        sqlstr = ""
+        logText = ""
         ' Log text lists the checked option numbers, then the printer and report. Example: checks
         ' 1 and 3, printer P1, Report02 gives "1,3,P1,Report02.rdlc". The text starts with a comma
         ' when check1 is off.
         If check1.Checked = True Then
-            sqlstr = sqlstr & "1"
+            logText = logText & "1"
         End If
         If check2.Checked = True Then
-            sqlstr = sqlstr & ",2"
+            logText = logText & ",2"
         End If
         If check3.Checked = True Then
-            sqlstr = sqlstr & ",3"
+            logText = logText & ",3"
         End If
         If check4.Checked = True Then
-            sqlstr = sqlstr & ",4"
+            logText = logText & ",4"
         End If
         If check5.Checked = True Then
-            sqlstr = sqlstr & ",5"
+            logText = logText & ",5"
         End If
-        sqlstr = sqlstr & "," & txt_printerName.Text
-        sqlstr = sqlstr + ("," + ComboBox1.SelectedItem)
-        addlog(Me.Text, "保存", sqlstr)
+        logText = logText & "," & txt_printerName.Text
+        logText = logText + ("," + ComboBox1.SelectedItem)
+        addlog(Me.Text, "保存", logText)
         Me.Close()
     End Sub
 
