@@ -92,6 +92,7 @@ Partial Public Class Process_Add
             txt_DyeLotNo.Enabled = True
         End If
         SetEditModal()
+        CalculateQty()
 
         txt_weight.Focus()
     End Sub

@@ -82,6 +82,11 @@ Public Class SysConfig
             MsgBox("请选择打印机", vbExclamation + vbOKOnly, "提示")
             Exit Sub
         End If
+        ' Under Mono a quick second click ticks a box without giving it the focus, so its binding
+        ' is never validated: each box's value goes to the row here, as Windows does on a click.
+        For Each box As CheckBox In {CheckBox1, check1, check2, check3, check4, check5}
+            box.DataBindings(0).WriteValue()
+        Next
         ' Pressing No returns before anything is saved, including the printer setting, and the
         ' form stays open.
         If OldOption_o1 <> isnull(Me.SysConfigBindingSource.Current("o1"), False) Then

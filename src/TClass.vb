@@ -223,13 +223,20 @@ Namespace Global.TClass
             If addedRow >= 0 AndAlso addedRow < Manager.Count Then
                 Dim row As DataRowView = TryCast(Manager.List(addedRow), DataRowView)
                 If row IsNot Nothing AndAlso row.IsNew Then
-                    ' A row whose first value was put back (its picker cancelled) is blank too.
-                    If IsBlank(addedRow) OrElse Convert.ToString(Me(addedColumn, addedRow).Value) = "" Then row.CancelEdit() Else row.EndEdit()
+                    If IsDropped() Then row.CancelEdit() Else row.EndEdit()
                 End If
             End If
             addedRow = -1
             MyBase.AllowUserToAddRows = _allowUserToAddRows
         End Sub
+
+        ''' <summary>
+        ''' The added row is dropped when it is still blank; a row whose first value was put back
+        ''' (its picker cancelled) is blank too.
+        ''' </summary>
+        Private Function IsDropped() As Boolean
+            Return IsBlank(addedRow) OrElse Convert.ToString(Me(addedColumn, addedRow).Value) = ""
+        End Function
 
         Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
             If AddEntryRow() Then
@@ -356,9 +363,10 @@ Namespace Global.TClass
                     EndBusy()
                 End Try
             End If
-            ' Within a move of the current cell, the row is done with once the move is.
+            ' Within a move of the current cell, the row is done with once the move is; a row to be
+            ' dropped once Mono's EndEdit, which goes on with its cell, is done.
             If addedRow >= 0 AndAlso e.RowIndex = addedRow Then
-                If busy > 0 Then Later(AddressOf EndAddedRow) Else EndAddedRow()
+                If busy > 0 OrElse IsDropped() Then Later(AddressOf EndAddedRow) Else EndAddedRow()
             End If
         End Sub
 

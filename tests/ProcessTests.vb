@@ -177,6 +177,35 @@ Public Class ProcessTests
     End Sub
 
     <Fact>
+    Public Sub ColourNoTypedAgainAfterTheWeightGivesItsRecipesQuantitiesAndSavesAllItsLines()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim first As String = UI.Unique("CA")
+                   UI.AddRecipe(first)
+                   Dim second As String = UI.Unique("CB")
+                   Dim recid As Integer = UI.AddRecipe(second)
+                   UI.Scalar("insert into RecipeDetail (RecID, Step, RowNo, DyeID, BasicQyt, Proportion, ActualQyt) values (@p0, 1, 2, 2, 1, 100, 1)", recid)
+                   Dim f As New Process_Add
+                   f.Show()
+                   Dim typeAndTab = Sub(box As TextBox, value As String)
+                                        box.Focus()
+                                        box.Text = value
+                                        f.SelectNextControl(box, True, True, True, True)
+                                    End Sub
+                   typeAndTab(f.txt_ColorNo, first)
+                   typeAndTab(f.txt_weight, "10")
+                   typeAndTab(f.txt_ColorNo, second)
+                   Assert.Equal("10", f.txt_weight.Text)
+                   Assert.Equal({200D, 100D, 300D}, f.DyeDb.ProcStep12.Select("", "Step, RowNo").Select(Function(r) CDec(r("ActualQyt"))).ToArray())
+                   f.btn_Save.PerformClick()
+                   Assert.Equal(DialogResult.OK, f.DialogResult)
+                   Dim procid As Integer = UI.Scalar("select ProcID from Process where ColorNo = @p0", second)
+                   Assert.Equal(recid, UI.Scalar("select RecID from Process where ProcID = @p0", procid))
+                   Assert.Equal(3L, UI.Scalar("select count(*) from ProcessDetail where ProcID = @p0", procid))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub NewLineOnASavedSheetIsANewLineAndACancelledPickerAddsNone()
         UI.Run(Sub()
                    UI.SignIn()

@@ -336,6 +336,25 @@ Public Class RecipeTests
     End Sub
 
     <Fact>
+    Public Sub EntryLineLeftWithAnEmptyEditAddsNoLine()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim f As New Recipe_Add(0)
+                   f.Show()
+                   ' Under Mono a click of the current cell begins an edit; the focus then goes to the colour no box.
+                   f.Grid1.Focus()
+                   f.Grid1.CurrentCell = f.Grid1(0, f.Grid1.RowCount - 1)
+                   f.Grid1.BeginEdit(True)
+                   f.Text2.Focus()
+                   Application.DoEvents()
+                   Assert.True(f.Visible)
+                   Assert.Equal({0, 1}, {f.RecStep1BindingSource.Count, f.Grid1.RowCount})
+                   UI.TypeInCell(f.Grid1, f.Grid1.RowCount - 1, 0, "R01")
+                   Assert.Equal("R01", f.DyeDb.RecStep1.Rows(0)("DyeCode"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CancelledPickerOnATabbedEntryLineKeepsTheFormAndItsLines()
         UI.Run(Sub()
                    UI.SignIn()

@@ -34,12 +34,16 @@ Public Class SysConfigTests
                        f.RadioButton1.Checked = True
                        f.check1.Checked = True
                        f.check1.DataBindings(0).WriteValue()
+                       ' A box ticked without ever getting the focus, as a quick second click leaves it under Mono.
+                       f.check3.Checked = True
                        f.Button2.PerformClick()
+                       Assert.Equal(True, UI.Scalar("select AutoPrint from SysConfig"))
+                       Assert.Equal("1,3,PDF,Report01.rdlc", UI.Scalar("select Content from OperationLog where FormName = '系统选项' and Action = '保存' order by LogID desc limit 1"))
                        Assert.Equal({"Custom", "True", "True", "Report01.rdlc"}, {SysOptionTB.Rows(0)("PageName"), SysOptionTB.Rows(0)("Landscape"), SysOptionTB.Rows(0)("MustProdColor"), SysOptionTB.Rows(0)("ReportName")}.Select(Function(v) v.ToString))
                        Assert.Equal(21.5D, CDec(UI.Scalar("select PageWidth from SysConfig")))
                        Assert.Equal("PDF", Global.dyeing.My.MySettings.Default.PrintName)
                    Finally
-                       UI.Scalar("update SysConfig set MustProdColor = false, Landscape = false, ReportName = 'Report04.rdlc', PageName = 'A4', PageWidth = 21, PageHeight = 29.7")
+                       UI.Scalar("update SysConfig set MustProdColor = false, AutoPrint = false, Landscape = false, ReportName = 'Report04.rdlc', PageName = 'A4', PageWidth = 21, PageHeight = 29.7")
                    End Try
                End Sub)
     End Sub
