@@ -169,6 +169,8 @@ Namespace Global.TClass
         ' Moves of the current cell and validations of its value under way, and the queued work
         ' that waits for them to end.
         Private busy As Integer
+        ' The row that the current cell moves to, while it moves.
+        Private movingTo As Integer
         Private ReadOnly afterBusy As New List(Of MethodInvoker)
 
         ''' <summary>
@@ -268,10 +270,14 @@ Namespace Global.TClass
         ''' </summary>
         Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
             If Manager IsNot Nothing AndAlso Manager.Count > 0 AndAlso rowIndex = Manager.Count AndAlso rowIndex = NewRowIndex Then Manager.Position = Manager.Count - 1
+            Dim outerMove As Integer = movingTo
+            movingTo = rowIndex
             busy += 1
             Try
+                If columnIndex <> CurrentCellAddress.X OrElse rowIndex <> CurrentCellAddress.Y Then EndEmptyEdit()
                 Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
             Finally
+                movingTo = outerMove
                 EndBusy()
             End Try
         End Function
@@ -295,6 +301,7 @@ Namespace Global.TClass
 
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             lastMouseDown = Now
+            EndEmptyEdit()
             MyBase.OnMouseDown(e)
         End Sub
 
@@ -370,13 +377,45 @@ Namespace Global.TClass
             End If
         End Sub
 
+        ''' <summary>
+        ''' A row to be dropped is dropped as the current cell leaves it for another line, before
+        ''' the list's position follows and commits it.
+        ''' </summary>
+        Protected Overrides Sub OnRowLeave(ByVal e As DataGridViewCellEventArgs)
+            MyBase.OnRowLeave(e)
+            If addedRow >= 0 AndAlso e.RowIndex = addedRow AndAlso movingTo <> addedRow AndAlso addedRow < Manager.Count AndAlso IsDropped() Then EndAddedRow()
+        End Sub
+
         Protected Overrides Sub OnRowEnter(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnRowEnter(e)
             If addedRow >= 0 AndAlso e.RowIndex <> addedRow Then Later(AddressOf EndAddedRow)
         End Sub
 
-        ''' <summary>The current row is kept when the grid is left, as on Windows.</summary>
+        ''' <summary>
+        ''' Mono cannot read an empty edit as a number: its EndEdit then fails, keeps the row and the focus
+        ''' in the editing box. An edit left empty over no value changes nothing, as on Windows, so it is
+        ''' cancelled and ended as EndEdit ends an edit.
+        ''' </summary>
+        Private Function EndEmptyEdit() As Boolean
+            If Not IsCurrentCellInEditMode OrElse Convert.ToString(CurrentCell.EditedFormattedValue) <> "" OrElse Not IsDBNull(CurrentCell.Value) Then Return False
+            CancelCellEdit()
+            Focus()
+            Return True
+        End Function
+
+        ''' <summary>Cancels the edit and tells of its end, as Windows does and Mono's CancelEdit does not.</summary>
+        Private Function CancelCellEdit() As Boolean
+            CancelEdit()
+            OnCellEndEdit(New DataGridViewCellEventArgs(CurrentCellAddress.X, CurrentCellAddress.Y))
+            Return True
+        End Function
+
+        ''' <summary>
+        ''' The current row is kept when the grid is left, as on Windows; a row left blank is dropped before
+        ''' the click that left it acts.
+        ''' </summary>
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            If EndEmptyEdit() Then EndAddedRow()
             EndEdit()
             If addedRow >= 0 AndAlso addedRow < Manager.Count AndAlso Not IsBlank(addedRow) Then EndAddedRow()
             MyBase.OnLeave(e)
@@ -419,6 +458,8 @@ Namespace Global.TClass
         End Function
 
         Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+            If e.KeyData = Keys.Escape AndAlso IsCurrentCellInEditMode Then Return CancelCellEdit()
+            If e.KeyCode = Keys.Enter Then EndEmptyEdit()
             If PassEnterToNextCol AndAlso e.KeyData = Keys.Enter Then
                 MoveToNextCol()
                 Return True

@@ -1,6 +1,20 @@
 ''' <summary>The corrective sheet: made from a process sheet, saved, printed and edited.</summary>
 Public Class CorrectiveTests
 
+    ''' <summary>A new corrective sheet from the process sheet, its lines copied, picked through the search dialog.</summary>
+    Private Shared Function NewFromSheet(ByVal sheetNo As String) As Corrective_add
+        Dim f As New Corrective_add
+        f.Show()
+        f.btn_SearchColorNo.Focus()
+        UI.Answer(Of Corrective_add_search)(Sub(s)
+                                                s.Text1.Text = sheetNo
+                                                s.CheckBox1.Checked = True
+                                                s.btn_OK.PerformClick()
+                                            End Sub)
+        f.btn_SearchColorNo.PerformClick()
+        Return f
+    End Function
+
     <Fact>
     Public Sub CorrectiveFromSheetSavesItsOwnNumberPrintsAndReopens()
         UI.Run(Sub()
@@ -10,15 +24,7 @@ Public Class CorrectiveTests
                    Dim sheet As Integer = UI.Scalar("insert into Process (FormNo, FormCategory, ProcDate, ColorNo, CusID, MatID, Weight, Temp0, Time0, Temp1, Time1) values (@p0, 1, GETDATE(), @p1, 1, 1, 20, '80', '20', '60', '40'); select IDENT_CURRENT('Process')", sheetNo, colorNo)
                    UI.Scalar("insert into ProcessDetail (ProcID, Step, RowNo, PrtNo, DyeID, DyeCode, DyeName, DyeCategory, BasicQyt, Proportion, ActualQyt) values (@p0, 1, 1, 1, 1, 'R01', '活性红', 0, 2, 100, 400)", sheet)
                    UI.Scalar("insert into ProcessDetail (ProcID, Step, RowNo, PrtNo, DyeID, DyeCode, DyeName, DyeCategory, BasicQyt, Proportion, ActualQyt) values (@p0, 0, 1, 3, 6, 'A02', '元明粉', 1, null, null, 5)", sheet)
-                   Dim f As New Corrective_add
-                   f.Show()
-                   f.btn_SearchColorNo.Focus()
-                   UI.Answer(Of Corrective_add_search)(Sub(s)
-                                                           s.Text1.Text = sheetNo
-                                                           s.CheckBox1.Checked = True
-                                                           s.btn_OK.PerformClick()
-                                                       End Sub)
-                   f.btn_SearchColorNo.PerformClick()
+                   Dim f As Corrective_add = NewFromSheet(sheetNo)
                    Assert.Equal(colorNo, f.txt_ColorNo.Text)
                    Assert.Equal(1, f.DyeDb.ProcStep12.Rows.Count)
                    Assert.Equal(1, f.DyeDb.ProcStep0.Rows.Count)
@@ -54,6 +60,36 @@ Public Class CorrectiveTests
                    UI.Type(again.txt_weight, "")
                    again.btn_Save.PerformClick()
                    Assert.Equal("没有输入重量", UI.Messages.Last())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EntryLineLeftWithAnEmptyOrCancelledQuantityAddsNoLine()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim sheetNo As String = UI.Unique("GYQ")
+                   Dim sheet As Integer = UI.Scalar("insert into Process (FormNo, FormCategory, ProcDate, ColorNo, CusID, MatID, Weight) values (@p0, 1, GETDATE(), 'QL', 1, 1, 20); select IDENT_CURRENT('Process')", sheetNo)
+                   UI.Scalar("insert into ProcessDetail (ProcID, Step, RowNo, PrtNo, DyeID, DyeCode, DyeName, DyeCategory, BasicQyt, Proportion, ActualQyt) values (@p0, 1, 1, 1, 1, 'R01', '活性红', 0, 2, 100, 400)", sheet)
+                   Dim f As Corrective_add = NewFromSheet(sheetNo)
+                   Dim beginQuantity = Sub(typed As String)
+                                           f.Button2.PerformClick()
+                                           Application.DoEvents()
+                                           f.Grid1.CurrentCell = f.Grid1(4, f.Grid1.RowCount - 1)
+                                           f.Grid1.BeginEdit(True)
+                                           f.Grid1.EditingControl.Text = typed
+                                       End Sub
+                   ' An edit begun in the entry line's base quantity and cancelled with Esc, then the machine no box.
+                   beginQuantity("5")
+                   GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, {New KeyEventArgs(Keys.Escape)})
+                   f.txt_MachineNo.Focus()
+                   Application.DoEvents()
+                   Assert.Equal({1, 1}, {f.ProcStep12BindingSource.Count, f.DyeDb.ProcStep12.Rows.Count})
+                   Assert.True(f.Grid1.Rows(f.Grid1.RowCount - 1).IsNewRow)
+                   ' An edit left empty for 提交: the line is gone before the sheet is saved.
+                   beginQuantity("")
+                   f.btn_Save.Focus()
+                   f.btn_Save.PerformClick()
+                   Assert.Equal(1L, UI.Scalar("select count(*) from ProcessDetail d join Process p on p.ProcID = d.ProcID where p.ProcFormNo = @p0", sheetNo))
                End Sub)
     End Sub
 End Class

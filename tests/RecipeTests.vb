@@ -351,6 +351,25 @@ Public Class RecipeTests
                    Assert.Equal({0, 1}, {f.RecStep1BindingSource.Count, f.Grid1.RowCount})
                    UI.TypeInCell(f.Grid1, f.Grid1.RowCount - 1, 0, "R01")
                    Assert.Equal("R01", f.DyeDb.RecStep1.Rows(0)("DyeCode"))
+
+                   ' With lines filled, the entry cell is made current and left, clicked again (an edit
+                   ' begins), then a filled line's cell is clicked.
+                   UI.TypeInCell(f.Grid1, f.Grid1.RowCount - 1, 0, "Y01")
+                   Dim press = Sub(column As Integer, row As Integer)
+                                   Dim cell As Rectangle = f.Grid1.GetCellDisplayRectangle(column, row, False)
+                                   GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, {New MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0)})
+                               End Sub
+                   f.Grid1.CurrentCell = f.Grid1(0, 2)
+                   f.Text2.Focus()
+                   f.Grid1.Focus()
+                   press(0, 2)
+                   Assert.True(f.Grid1.IsCurrentCellInEditMode)
+                   press(1, 0)
+                   Application.DoEvents()
+                   Assert.True(f.Visible)
+                   Assert.Equal({2, 3}, {f.RecStep1BindingSource.Count, f.Grid1.RowCount})
+                   Assert.True(f.Grid1.Rows(2).IsNewRow)
+                   Assert.Equal(New Point(1, 0), f.Grid1.CurrentCellAddress)
                End Sub)
     End Sub
 
