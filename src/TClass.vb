@@ -404,11 +404,10 @@ Namespace Global.TClass
         End Function
 
         ''' <summary>Cancels the edit and tells of its end, as Windows does and Mono's CancelEdit does not.</summary>
-        Private Function CancelCellEdit() As Boolean
+        Private Sub CancelCellEdit()
             CancelEdit()
             OnCellEndEdit(New DataGridViewCellEventArgs(CurrentCellAddress.X, CurrentCellAddress.Y))
-            Return True
-        End Function
+        End Sub
 
         ''' <summary>
         ''' The current row is kept when the grid is left, as on Windows; a row left blank is dropped before
@@ -458,7 +457,10 @@ Namespace Global.TClass
         End Function
 
         Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
-            If e.KeyData = Keys.Escape AndAlso IsCurrentCellInEditMode Then Return CancelCellEdit()
+            If e.KeyData = Keys.Escape AndAlso IsCurrentCellInEditMode Then
+                CancelCellEdit()
+                Return True
+            End If
             If e.KeyCode = Keys.Enter Then EndEmptyEdit()
             If PassEnterToNextCol AndAlso e.KeyData = Keys.Enter Then
                 MoveToNextCol()
