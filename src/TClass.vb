@@ -399,14 +399,17 @@ Namespace Global.TClass
         Private Function EndEmptyEdit() As Boolean
             If Not IsCurrentCellInEditMode OrElse Convert.ToString(CurrentCell.EditedFormattedValue) <> "" OrElse Not IsDBNull(CurrentCell.Value) Then Return False
             CancelCellEdit()
-            Focus()
             Return True
         End Function
 
-        ''' <summary>Cancels the edit and tells of its end, as Windows does and Mono's CancelEdit does not.</summary>
+        ''' <summary>
+        ''' Cancels the edit, tells of its end and takes the focus back from the editing box, as Windows does
+        ''' and Mono's CancelEdit does not.
+        ''' </summary>
         Private Sub CancelCellEdit()
             CancelEdit()
             OnCellEndEdit(New DataGridViewCellEventArgs(CurrentCellAddress.X, CurrentCellAddress.Y))
+            Focus()
         End Sub
 
         ''' <summary>

@@ -78,9 +78,12 @@ Public Class CorrectiveTests
                                            f.Grid1.BeginEdit(True)
                                            f.Grid1.EditingControl.Text = typed
                                        End Sub
-                   ' An edit begun in the entry line's base quantity and cancelled with Esc, then the machine no box.
+                   ' An edit begun in the entry line's base quantity and cancelled with Esc: the grid takes the keys
+                   ' again; then the machine no box.
                    beginQuantity("5")
                    GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, {New KeyEventArgs(Keys.Escape)})
+                   Application.DoEvents()
+                   Assert.True(f.Grid1.Focused)
                    f.txt_MachineNo.Focus()
                    Application.DoEvents()
                    Assert.Equal({1, 1}, {f.ProcStep12BindingSource.Count, f.DyeDb.ProcStep12.Rows.Count})
