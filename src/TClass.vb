@@ -57,6 +57,23 @@ Namespace Global.TClass
             MyBase.OnEnter(e)
         End Sub
 
+        ''' <summary>
+        ''' A button's shortcut (Alt and its letter) acts as a click of the button, which on Windows first
+        ''' validates the box with the focus, or, when the box causes no validation, leaves it: the typed value
+        ''' is in its row before the click acts. Mono clicks at once.
+        ''' </summary>
+        Protected Overrides Function ProcessDialogChar(ByVal charCode As Char) As Boolean
+            If CausesValidation Then
+                Dim validating As New System.ComponentModel.CancelEventArgs
+                OnValidating(validating)
+                If validating.Cancel Then Return True
+                OnValidated(EventArgs.Empty)
+            Else
+                PushChangedValue()
+            End If
+            Return MyBase.ProcessDialogChar(charCode)
+        End Function
+
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             Dim d As Decimal
             If p_RemoveZeros AndAlso Not Focused AndAlso Regex.IsMatch(Text, "\.\d*0$") AndAlso Decimal.TryParse(Text, d) Then
@@ -222,14 +239,23 @@ Namespace Global.TClass
         ''' entry line shown again when wanted.
         ''' </summary>
         Private Sub EndAddedRow()
+            ' A row dropped while its line is current and no move of the current cell is under way leaves the
+            ' current cell on the entry line, as on Windows, not on the line above where Mono puts it.
+            Dim entryColumn As Integer = -1
             If addedRow >= 0 AndAlso addedRow < Manager.Count Then
                 Dim row As DataRowView = TryCast(Manager.List(addedRow), DataRowView)
                 If row IsNot Nothing AndAlso row.IsNew Then
-                    If IsDropped() Then row.CancelEdit() Else row.EndEdit()
+                    If IsDropped() Then
+                        If busy = 0 AndAlso CurrentCellAddress.Y = addedRow Then entryColumn = CurrentCellAddress.X
+                        row.CancelEdit()
+                    Else
+                        row.EndEdit()
+                    End If
                 End If
             End If
             addedRow = -1
             MyBase.AllowUserToAddRows = _allowUserToAddRows
+            If entryColumn >= 0 AndAlso NewRowIndex >= 0 Then CurrentCell = Me(entryColumn, NewRowIndex)
         End Sub
 
         ''' <summary>
@@ -345,7 +371,11 @@ Namespace Global.TClass
         ''' are laid out again from the list.
         ''' </summary>
         Private Sub CheckRows()
-            If Not IsDisposed AndAlso RowCount - If(MyBase.AllowUserToAddRows, 1, 0) <> managerWatched.Count Then managerWatched.Refresh()
+            If IsDisposed OrElse RowCount - If(MyBase.AllowUserToAddRows, 1, 0) = managerWatched.Count Then Exit Sub
+            ' The current cell stays where it was; Mono puts it back on the first column.
+            Dim cell As Point = CurrentCellAddress
+            managerWatched.Refresh()
+            If cell.Y >= 0 AndAlso cell.Y < RowCount AndAlso CurrentCellAddress <> cell Then CurrentCell = Me(cell.X, cell.Y)
         End Sub
 
         Protected Overrides Sub OnCellValidated(ByVal e As DataGridViewCellEventArgs)
@@ -396,29 +426,40 @@ Namespace Global.TClass
         ''' in the editing box. An edit left empty over no value changes nothing, as on Windows, so it is
         ''' cancelled and ended as EndEdit ends an edit.
         ''' </summary>
-        Private Function EndEmptyEdit() As Boolean
+        Private Function EndEmptyEdit(Optional ByVal keepFocus As Boolean = True) As Boolean
             If Not IsCurrentCellInEditMode OrElse Convert.ToString(CurrentCell.EditedFormattedValue) <> "" OrElse Not IsDBNull(CurrentCell.Value) Then Return False
-            CancelCellEdit()
+            CancelCellEdit(keepFocus)
             Return True
         End Function
 
         ''' <summary>
-        ''' Cancels the edit, tells of its end and takes the focus back from the editing box, as Windows does
-        ''' and Mono's CancelEdit does not.
+        ''' Cancels the edit, tells of its end and, unless the grid is being left, takes the focus back from the
+        ''' editing box, as Windows does and Mono's CancelEdit does not.
         ''' </summary>
-        Private Sub CancelCellEdit()
+        Private Sub CancelCellEdit(Optional ByVal keepFocus As Boolean = True)
             CancelEdit()
             OnCellEndEdit(New DataGridViewCellEventArgs(CurrentCellAddress.X, CurrentCellAddress.Y))
-            Focus()
+            If keepFocus Then Focus()
         End Sub
 
         ''' <summary>
         ''' The current row is kept when the grid is left, as on Windows; a row left blank is dropped before
-        ''' the click that left it acts.
+        ''' the click that left it acts. Mono takes the editing box away with the edit while the box still has
+        ''' the focus and is still its container's active control: the focus would then go nowhere, and the
+        ''' container would select another control in the middle of this change of focus. So the container is
+        ''' done with the box and the focus is on the grid first, as the change of focus goes on to make them,
+        ''' and the edit ends without taking the focus back.
         ''' </summary>
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
-            If EndEmptyEdit() Then EndAddedRow()
-            EndEdit()
+            If EditingControl IsNot Nothing AndAlso EditingControl.Focused Then
+                Dim container As ContainerControl = TryCast(GetContainerControl(), ContainerControl)
+                If container IsNot Nothing AndAlso container.ActiveControl Is EditingControl Then
+                    GetType(ContainerControl).GetField("active_control", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.SetValue(container, Nothing)
+                End If
+                GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")?.GetMethod("SetFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.Invoke(Nothing, {Handle})
+            End If
+            If EndEmptyEdit(False) Then EndAddedRow()
+            EndEdit(DataGridViewDataErrorContexts.LeaveControl)
             If addedRow >= 0 AndAlso addedRow < Manager.Count AndAlso Not IsBlank(addedRow) Then EndAddedRow()
             MyBase.OnLeave(e)
         End Sub

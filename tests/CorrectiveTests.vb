@@ -88,6 +88,14 @@ Public Class CorrectiveTests
                    Application.DoEvents()
                    Assert.Equal({1, 1}, {f.ProcStep12BindingSource.Count, f.DyeDb.ProcStep12.Rows.Count})
                    Assert.True(f.Grid1.Rows(f.Grid1.RowCount - 1).IsNewRow)
+                   ' An edit begun in the entry line's code, then the focus taken by the form itself, as a click
+                   ' on a greyed box or the background takes it under Mono: no line is added and the quantities stay.
+                   f.Button2.PerformClick()
+                   f.Grid1.BeginEdit(True)
+                   GetType(Control).GetMethod("Select", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(Boolean), GetType(Boolean)}, Nothing).Invoke(f, {True, True})
+                   Application.DoEvents()
+                   Assert.Equal({1, 1}, {f.ProcStep12BindingSource.Count, f.DyeDb.ProcStep12.Rows.Count})
+                   Assert.Equal(400D, CDec(f.DyeDb.ProcStep12.Rows(0)("ActualQyt")))
                    ' An edit left empty for 提交: the line is gone before the sheet is saved.
                    beginQuantity("")
                    f.btn_Save.Focus()

@@ -153,7 +153,7 @@ Public Class ProcessTests
     End Sub
 
     <Fact>
-    Public Sub WeightTypedBeforeBoxesThatCauseNoValidationIsKept()
+    Public Sub WeightTypedBeforeBoxesThatCauseNoValidationIsKeptAndTheSaveShortcutTakesTheLastBox()
         UI.Run(Sub()
                    UI.SignIn()
                    Dim colorNo As String = UI.Unique("PT")
@@ -166,8 +166,9 @@ Public Class ProcessTests
                    f.txt_MachineNo.Focus()
                    f.txt_MachineNo.Text = "M3"
                    Assert.Equal("40", f.txt_weight.Text)
-                   f.Grid1.Focus()
-                   f.btn_Save.PerformClick()
+                   ' 提交's Alt+T with the focus still in the machine no, as the message loop hands it to the box.
+                   Dim altT As Message = Message.Create(f.txt_MachineNo.Handle, &H106, New IntPtr(AscW("t"c)), IntPtr.Zero)
+                   f.txt_MachineNo.PreProcessMessage(altT)
                    Assert.Equal(DialogResult.OK, f.DialogResult)
                    Dim procid As Integer = UI.Scalar("select max(ProcID) from Process")
                    Assert.Equal(40D, CDec(UI.Scalar("select Weight from Process where ProcID = @p0", procid)))

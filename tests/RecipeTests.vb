@@ -370,6 +370,36 @@ Public Class RecipeTests
                    Assert.Equal({2, 3}, {f.RecStep1BindingSource.Count, f.Grid1.RowCount})
                    Assert.True(f.Grid1.Rows(2).IsNewRow)
                    Assert.Equal(New Point(1, 0), f.Grid1.CurrentCellAddress)
+
+                   ' A code taken with Tab: the current cell is that line's next cell, not its code again.
+                   Dim key As Reflection.MethodInfo = GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   Dim typeInEntryLine = Sub(g As DataGridView, code As String, pressed As Keys)
+                                             g.CurrentCell = g(0, g.RowCount - 1)
+                                             g.BeginEdit(True)
+                                             g.EditingControl.Text = code
+                                             key.Invoke(g, {New KeyEventArgs(pressed)})
+                                             Application.DoEvents()
+                                         End Sub
+                   typeInEntryLine(f.Grid1, "b01", Keys.Tab)
+                   Assert.Equal("B01", f.DyeDb.RecStep1.Rows(2)("DyeCode"))
+                   Assert.Equal(New Point(1, 2), f.Grid1.CurrentCellAddress)
+                   ' Escape over a code typed in the entry line: the current cell stays on the entry line.
+                   typeInEntryLine(f.Grid1, "r0", Keys.Escape)
+                   Assert.Equal(3, f.RecStep1BindingSource.Count)
+                   Assert.True(f.Grid1.Rows(f.Grid1.CurrentCellAddress.Y).IsNewRow)
+                   ' An edit in step 1, then a click on a cell of step 2 (the focus, then the mouse-down, as under
+                   ' Mono): the keys go to step 2.
+                   typeInEntryLine(f.Grid2, "a01", Keys.Tab)
+                   f.Grid1.CurrentCell = f.Grid1(4, 0)
+                   f.Grid1.BeginEdit(True)
+                   f.Grid1.EditingControl.Text = "5"
+                   GetType(Control).GetMethod("Select", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(Boolean), GetType(Boolean)}, Nothing).Invoke(f.Grid2, {True, True})
+                   Dim target As Rectangle = f.Grid2.GetCellDisplayRectangle(5, 0, False)
+                   GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid2, {New MouseEventArgs(MouseButtons.Left, 1, target.X + 5, target.Y + 5, 0)})
+                   Application.DoEvents()
+                   Assert.Equal(5D, CDec(f.DyeDb.RecStep1.Rows(0)("BasicQyt")))
+                   Assert.True(f.Grid2.Focused)
+                   Assert.Equal(New Point(5, 0), f.Grid2.CurrentCellAddress)
                End Sub)
     End Sub
 
