@@ -479,7 +479,7 @@ Public Class Corrective_add
             ' Auxiliary: BasicQyt × Proportion × weight × 10 / 100; e.g. 2 × 100 × 50 × 10 / 100 =
             ' 1000. Dye ignores BasicQyt: Proportion × weight × 10; e.g. 0.5 × 50 × 10 = 250. Both
             ' round to 3 places.
-            If row("DyeCategory") = 0 Then
+            If isnull(row("DyeCategory"), 0) = 0 Then
                 '如果是助剂
                 row("ActualQyt") = round(isnull(row("BasicQyt"), 0) * isnull(row("Proportion"), 0) * isnull(txt_weight.Text, 0) * 10 / 100, 3)
             Else

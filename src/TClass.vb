@@ -22,6 +22,11 @@ Namespace Global.TClass
         ' A value typed into the box that has not reached the bound row yet.
         Private typed As Boolean
 
+        ' Once, for every form that holds these boxes.
+        Shared Sub New()
+            Application.AddMessageFilter(New FormClick)
+        End Sub
+
         ''' <summary>
         ''' Whether the text would still be a valid value of P_ValueType once typing is done.
         ''' </summary>
@@ -325,7 +330,16 @@ Namespace Global.TClass
             Array.ForEach(work, AddressOf Later)
         End Sub
 
+        ''' <summary>
+        ''' Mono's editing box is smaller than its cell: a press on the edited cell beside the box is a press
+        ''' in the box, as on Windows, where the box fills the cell; a second one is the grid's double-click.
+        ''' </summary>
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            Dim hit As HitTestInfo = HitTest(e.X, e.Y)
+            If IsCurrentCellInEditMode AndAlso New Point(hit.ColumnIndex, hit.RowIndex) = CurrentCellAddress Then
+                If e.Clicks = 1 Then EditingControlMouseDown(EditingControl, e)
+                Exit Sub
+            End If
             lastMouseDown = Now
             EndEmptyEdit()
             MyBase.OnMouseDown(e)
@@ -372,9 +386,11 @@ Namespace Global.TClass
         ''' </summary>
         Private Sub CheckRows()
             If IsDisposed OrElse RowCount - If(MyBase.AllowUserToAddRows, 1, 0) = managerWatched.Count Then Exit Sub
-            ' The current cell stays where it was; Mono puts it back on the first column.
+            ' The current cell stays where it was, on the entry line if it was there; Mono puts it back on the first column.
             Dim cell As Point = CurrentCellAddress
+            Dim onEntryLine As Boolean = cell.Y >= 0 AndAlso cell.Y = NewRowIndex
             managerWatched.Refresh()
+            If onEntryLine Then cell.Y = NewRowIndex
             If cell.Y >= 0 AndAlso cell.Y < RowCount AndAlso CurrentCellAddress <> cell Then CurrentCell = Me(cell.X, cell.Y)
         End Sub
 
@@ -510,7 +526,24 @@ Namespace Global.TClass
                 MoveToNextCol()
                 Return True
             End If
+            ' Enter on the added row goes down to the entry line once it is shown again below, as on Windows;
+            ' Mono, with the entry line hidden, finds no line below and stays.
+            If e.KeyData = Keys.Enter AndAlso addedRow >= 0 AndAlso CurrentCellAddress.Y = addedRow AndAlso MyBase.ProcessDataGridViewKey(e) Then
+                If addedRow < 0 AndAlso NewRowIndex >= 0 Then CurrentCell = Me(CurrentCellAddress.X, NewRowIndex)
+                Return True
+            End If
             Return MyBase.ProcessDataGridViewKey(e)
+        End Function
+
+        ''' <summary>
+        ''' A button's shortcut (Alt and its letter) acts as a click of the button, which on Windows first
+        ''' validates the grid: an edit is ended and its value committed before the click acts, and where it
+        ''' can't be committed the shortcut does nothing. Mono clicks at once.
+        ''' </summary>
+        Protected Overrides Function ProcessDialogChar(ByVal charCode As Char) As Boolean
+            If EndEmptyEdit() Then EndAddedRow()
+            If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Return True
+            Return MyBase.ProcessDialogChar(charCode)
         End Function
 
         ''' <summary>
@@ -546,6 +579,19 @@ Namespace Global.TClass
                     RowHeadersDefaultCellStyle.ForeColor, TextFormatFlags.Right Or TextFormatFlags.VerticalCenter)
             End If
         End Sub
+    End Class
+
+    ''' <summary>
+    ''' A click on a form's background, or on a greyed box, which Mono hands to the form beneath it, leaves the
+    ''' focus and an open edit where they were, as on Windows; Mono's form selects its first control. A click on a
+    ''' form without the focus goes on, as it activates the form.
+    ''' </summary>
+    Friend Class FormClick
+        Implements IMessageFilter
+
+        Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+            Return m.Msg = &H201 AndAlso TypeOf Control.FromHandle(m.HWnd) Is Form AndAlso Control.FromHandle(m.HWnd).ContainsFocus
+        End Function
     End Class
 
     ''' <summary>A horizontal rule line.</summary>

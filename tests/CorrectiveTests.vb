@@ -78,10 +78,18 @@ Public Class CorrectiveTests
                                            f.Grid1.BeginEdit(True)
                                            f.Grid1.EditingControl.Text = typed
                                        End Sub
+                   Dim processKey As Reflection.MethodInfo = GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   ' A base quantity typed on the entry line before a code, then Tab: the line keeps it and the other
+                   ' line's quantity stays; the line is then deleted.
+                   beginQuantity("5")
+                   processKey.Invoke(f.Grid1, {New KeyEventArgs(Keys.Tab)})
+                   Application.DoEvents()
+                   Assert.Equal({400D, 5D}, {CDec(f.DyeDb.ProcStep12.Rows(0)("ActualQyt")), CDec(f.DyeDb.ProcStep12.Rows(1)("BasicQyt"))})
+                   f.Button4.PerformClick()
                    ' An edit begun in the entry line's base quantity and cancelled with Esc: the grid takes the keys
                    ' again; then the machine no box.
                    beginQuantity("5")
-                   GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, {New KeyEventArgs(Keys.Escape)})
+                   processKey.Invoke(f.Grid1, {New KeyEventArgs(Keys.Escape)})
                    Application.DoEvents()
                    Assert.True(f.Grid1.Focused)
                    f.txt_MachineNo.Focus()

@@ -122,9 +122,16 @@ Public Class ProcessTests
                                          End Sub)
                    f.btn_ProdName.PerformClick()
                    Assert.Equal("衬衫面料", f.txt_ProdName.Text)
-                   f.btn_Save.PerformClick()
+                   ' A04's quantity typed with its edit still open, then 提交's Alt+T handed to the editing box as the
+                   ' message loop hands it: the typed quantity is saved.
+                   f.Grid3.CurrentCell = f.Grid3(4, 0)
+                   f.Grid3.BeginEdit(True)
+                   f.Grid3.EditingControl.Text = "4.5"
+                   Dim altT As Message = Message.Create(f.Grid3.EditingControl.Handle, &H106, New IntPtr(AscW("t"c)), IntPtr.Zero)
+                   f.Grid3.EditingControl.PreProcessMessage(altT)
                    Assert.Equal(DialogResult.OK, f.DialogResult)
                    Assert.Equal(2, UI.Scalar("select ProdID from Process where ColorNo = @p0", colorNo))
+                   Assert.Equal(4.5D, CDec(UI.Scalar("select d.ActualQyt from ProcessDetail d join Process p on p.ProcID = d.ProcID where p.ColorNo = @p0 and d.Step = 3", colorNo)))
                End Sub)
     End Sub
 

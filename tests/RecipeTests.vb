@@ -400,6 +400,27 @@ Public Class RecipeTests
                    Assert.Equal(5D, CDec(f.DyeDb.RecStep1.Rows(0)("BasicQyt")))
                    Assert.True(f.Grid2.Focused)
                    Assert.Equal(New Point(5, 0), f.Grid2.CurrentCellAddress)
+                   ' A click on the greyed customer box, which Mono hands to the form: the focus stays in step 2.
+                   UI.Click(f, f.txt_cuscode.Location + New Size(5, 5))
+                   Assert.True(f.Grid2.Focused)
+                   ' Codes taken with Enter: each makes a line of its own, and the current cell goes down to the entry line.
+                   typeInEntryLine(f.Grid2, "r01", Keys.Enter)
+                   f.Grid2.BeginEdit(True)
+                   f.Grid2.EditingControl.Text = "y01"
+                   key.Invoke(f.Grid2, {New KeyEventArgs(Keys.Enter)})
+                   Application.DoEvents()
+                   Assert.Equal({"A01", "R01", "Y01"}, f.DyeDb.RecStep2.Rows.Cast(Of DataRow).Select(Function(r) r("DyeCode")))
+                   Assert.True(f.Grid2.Rows(f.Grid2.CurrentCellAddress.Y).IsNewRow)
+                   ' 新增行, a click in the middle of the entry line's code cell, another later near its top edge, beside
+                   ' Mono's editing box, then the focus to a box: the program runs on and no blank line is left.
+                   f.Button6.PerformClick()
+                   Dim entry As Rectangle = f.Grid1.GetCellDisplayRectangle(0, f.Grid1.RowCount - 1, False)
+                   UI.Click(f.Grid1, New Point(entry.X + 20, entry.Y + entry.Height \ 2))
+                   Threading.Thread.Sleep(SystemInformation.DoubleClickTime + 100)
+                   UI.Click(f.Grid1, New Point(entry.X + 20, entry.Y + 1))
+                   f.text_temp1.Focus()
+                   Application.DoEvents()
+                   Assert.Equal({3, 4}, {f.RecStep1BindingSource.Count, f.Grid1.RowCount})
                End Sub)
     End Sub
 

@@ -24,13 +24,17 @@ Public Module UI
             Sub()
                 Dim timer As New Timer With {.Interval = 40}
                 AddHandler timer.Tick, AddressOf Tick
+                ' An exception in a form's message handling fails the test, where the program would end.
+                Dim thrown As Threading.ThreadExceptionEventHandler = Sub(s, e) failure = If(failure, e.Exception)
+                AddHandler Application.ThreadException, thrown
                 timer.Start()
                 Try
                     body()
                 Catch ex As Exception
-                    failure = ex
+                    failure = If(failure, ex)
                 End Try
                 timer.Stop()
+                RemoveHandler Application.ThreadException, thrown
                 For Each f As Form In Application.OpenForms.Cast(Of Form).Concat(seen).ToList()
                     f.Dispose()
                 Next
@@ -106,6 +110,16 @@ Public Module UI
         g.BeginEdit(True)
         g.EditingControl.Text = value
         g.CurrentCell = g(If(column = 0, 1, 0), g.CurrentCellAddress.Y)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A left-button click at the point of the control's window, as the message loop delivers it.</summary>
+    Public Sub Click(ByVal window As Control, ByVal at As Point)
+        Dim xplatUI As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
+        Dim msg As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.Msg")
+        Dim post As MethodInfo = xplatUI.GetMethod("PostMessage", BindingFlags.NonPublic Or BindingFlags.Static, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing)
+        post.Invoke(Nothing, {window.Handle, [Enum].ToObject(msg, &H201), New IntPtr(1), New IntPtr(at.Y << 16 Or at.X)})
+        post.Invoke(Nothing, {window.Handle, [Enum].ToObject(msg, &H202), IntPtr.Zero, New IntPtr(at.Y << 16 Or at.X)})
         Application.DoEvents()
     End Sub
 
