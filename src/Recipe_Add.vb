@@ -732,7 +732,7 @@ Public Class Recipe_Add
         ElseIf e.ColumnIndex >= 0 AndAlso Grid1.Columns(e.ColumnIndex).Name = "col_BasicQyt1" Then
 
             If Grid1(e.ColumnIndex, e.RowIndex).ReadOnly = True _
-            And Grid1.Rows(e.RowIndex).Cells("col_DyeCategory1").Value = 1 Then
+            And isnull(Grid1.Rows(e.RowIndex).Cells("col_DyeCategory1").Value, 0) = 1 Then
                 MsgBox("系统设置了助剂只按配方计算，不用输入基本用量。" & vbCr & vbCr & _
                        "如果您需要将助剂设置和染料一样，按基本用量和百份比计算，" & vbCr & vbCr & _
                        "请打开系统左上角的菜单：系统设置-系统选项 勾选以下选项:"" 配方内的助剂和染料一样， 按基本用量、比较计算""", MsgBoxStyle.Exclamation, "提示")

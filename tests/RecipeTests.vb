@@ -421,6 +421,11 @@ Public Class RecipeTests
                    f.text_temp1.Focus()
                    Application.DoEvents()
                    Assert.Equal({3, 4}, {f.RecStep1BindingSource.Count, f.Grid1.RowCount})
+                   ' A double-click on the entry line's base quantity, with no code yet: the picker is cancelled, no line.
+                   f.Grid1.CurrentCell = f.Grid1(4, f.Grid1.RowCount - 1)
+                   GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, {New DataGridViewCellEventArgs(4, f.Grid1.RowCount - 1)})
+                   Application.DoEvents()
+                   Assert.Equal({3, 4}, {f.RecStep1BindingSource.Count, f.Grid1.RowCount})
                End Sub)
     End Sub
 
