@@ -22,7 +22,7 @@ Namespace Global.TClass
         ' A value typed into the box that has not reached the bound row yet.
         Private typed As Boolean
 
-        ' Once, for every form that holds these boxes.
+        ' Installed once, with the first box, for every form: see FormClick.
         Shared Sub New()
             Application.AddMessageFilter(New FormClick)
         End Sub
