@@ -199,7 +199,8 @@ Namespace Global.TClass
         ''' The entry line at the end of the grid. Mono adds a bound grid's row twice when the entry
         ''' line is entered, and also when the grid is only filled, so a bound grid adds that row
         ''' itself when the user starts on the entry line (AddEntryRow), and shows the entry line
-        ''' again once the row has a value or is left.
+        ''' again once the row has a value or is left. Once set, the grid's rows are the list's, a row
+        ''' just committed no longer shown twice (CheckRows), for the caller that reads them next.
         ''' </summary>
         Public Shadows Property AllowUserToAddRows As Boolean
             Get
@@ -208,6 +209,7 @@ Namespace Global.TClass
             Set(ByVal value As Boolean)
                 _allowUserToAddRows = value
                 EndAddedRow()
+                If managerWatched IsNot Nothing Then CheckRows()
             End Set
         End Property
 
@@ -290,17 +292,19 @@ Namespace Global.TClass
             If IsCurrentCellInEditMode Then CancelEdit()
             If AddEntryRow() Then e = New DataGridViewCellEventArgs(e.ColumnIndex, addedRow)
             MyBase.OnCellDoubleClick(e)
-            ' A row that the handler left blank (its picker cancelled) is dropped, as on Windows.
-            If addedRow >= 0 AndAlso addedRow < Manager.Count AndAlso IsBlank(addedRow) Then EndAddedRow()
+            ' The added row is done with once the handler is, as on Windows: dropped when left blank (its picker
+            ' cancelled), else kept with the entry line shown again below it.
+            If addedRow >= 0 AndAlso addedRow < Manager.Count Then EndAddedRow()
         End Sub
 
         ''' <summary>
         ''' Mono moves the list's position with the current cell, onto the last row for the entry
         ''' line, and the current cell follows a position that changes; so the position is on the
-        ''' last row before the entry line is entered.
+        ''' last row before the entry line is entered, also while a row just committed is still shown
+        ''' twice and the entry line is one row further down.
         ''' </summary>
         Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
-            If Manager IsNot Nothing AndAlso Manager.Count > 0 AndAlso rowIndex = Manager.Count AndAlso rowIndex = NewRowIndex Then Manager.Position = Manager.Count - 1
+            If Manager IsNot Nothing AndAlso Manager.Count > 0 AndAlso rowIndex >= Manager.Count AndAlso rowIndex = NewRowIndex Then Manager.Position = Manager.Count - 1
             Dim outerMove As Integer = movingTo
             movingTo = rowIndex
             busy += 1

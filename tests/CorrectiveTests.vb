@@ -104,11 +104,22 @@ Public Class CorrectiveTests
                    Application.DoEvents()
                    Assert.Equal({1, 1}, {f.ProcStep12BindingSource.Count, f.DyeDb.ProcStep12.Rows.Count})
                    Assert.Equal(400D, CDec(f.DyeDb.ProcStep12.Rows(0)("ActualQyt")))
+                   ' An auxiliary's code with Enter, then a dye's, each as the message loop hands the key to the editing box:
+                   ' each makes a line of its own, and the auxiliary's quantity (100 × 20 × 10) stays.
+                   f.Button2.PerformClick()
+                   For Each code As String In {"a04", "r01"}
+                       f.Grid1.BeginEdit(True)
+                       f.Grid1.EditingControl.Text = code
+                       f.Grid1.EditingControl.PreProcessMessage(Message.Create(f.Grid1.EditingControl.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero))
+                       Application.DoEvents()
+                   Next
+                   Assert.Equal({"R01", "A04", "R01"}, f.DyeDb.ProcStep12.Rows.Cast(Of DataRow).Select(Function(r) r("DyeCode")))
+                   Assert.Equal(20000D, CDec(f.DyeDb.ProcStep12.Rows(1)("ActualQyt")))
                    ' An edit left empty for 提交: the line is gone before the sheet is saved.
                    beginQuantity("")
                    f.btn_Save.Focus()
                    f.btn_Save.PerformClick()
-                   Assert.Equal(1L, UI.Scalar("select count(*) from ProcessDetail d join Process p on p.ProcID = d.ProcID where p.ProcFormNo = @p0", sheetNo))
+                   Assert.Equal(3L, UI.Scalar("select count(*) from ProcessDetail d join Process p on p.ProcID = d.ProcID where p.ProcFormNo = @p0", sheetNo))
                End Sub)
     End Sub
 End Class

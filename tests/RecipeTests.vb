@@ -237,6 +237,25 @@ Public Class RecipeTests
     End Sub
 
     <Fact>
+    Public Sub CodeStillTypedOnAnEntryLineIsSavedWithTheRecipe()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim recid As Integer = UI.AddRecipe(UI.Unique("TS"))
+                   Dim f As New Recipe_Add(recid)
+                   f.Show()
+                   UI.Type(f.txt_temp2, "70")
+                   UI.Type(f.txt_time2, "30")
+                   ' 新增行, a code typed into the entry line's editing box, then a click on 提交.
+                   f.Button6.PerformClick()
+                   f.Grid1.BeginEdit(True)
+                   f.Grid1.EditingControl.Text = "a03"
+                   UI.Click(f.btn_Save, New Point(5, 5))
+                   Assert.Equal(DialogResult.OK, f.DialogResult)
+                   Assert.Equal("R01|A03", UI.Scalar("select string_agg(d.DyeCode, '|' order by r.RowNo) from RecipeDetail r join Dyestuff d on d.DyeID = r.DyeID where r.RecID = @p0 and r.Step = 1", recid))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RecipeInUseIsKeptAndAnotherIsDeletedWithItsLines()
         UI.Run(Sub()
                    UI.SignIn()
@@ -422,10 +441,18 @@ Public Class RecipeTests
                    Application.DoEvents()
                    Assert.Equal({3, 4}, {f.RecStep1BindingSource.Count, f.Grid1.RowCount})
                    ' A double-click on the entry line's base quantity, with no code yet: the picker is cancelled, no line.
-                   f.Grid1.CurrentCell = f.Grid1(4, f.Grid1.RowCount - 1)
-                   GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, {New DataGridViewCellEventArgs(4, f.Grid1.RowCount - 1)})
-                   Application.DoEvents()
+                   Dim doubleClick = Sub(column As Integer)
+                                         f.Grid1.CurrentCell = f.Grid1(column, f.Grid1.RowCount - 1)
+                                         GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, {New DataGridViewCellEventArgs(column, f.Grid1.RowCount - 1)})
+                                         Application.DoEvents()
+                                     End Sub
+                   doubleClick(4)
                    Assert.Equal({3, 4}, {f.RecStep1BindingSource.Count, f.Grid1.RowCount})
+                   ' A double-click on the entry line's code with a dyestuff picked: its line, and the entry line again below.
+                   UI.Answer(Of DyeStuff2)(Sub(d) d.btn_OK.PerformClick())
+                   doubleClick(0)
+                   Assert.Equal({4, 5}, {f.RecStep1BindingSource.Count, f.Grid1.RowCount})
+                   Assert.True(f.Grid1.Rows(4).IsNewRow)
                End Sub)
     End Sub
 
