@@ -64,8 +64,9 @@ Namespace Global.TClass
 
         ''' <summary>
         ''' A button's shortcut (Alt and its letter) acts as a click of the button, which on Windows first
-        ''' validates the box with the focus, or, when the box causes no validation, leaves it: the typed value
-        ''' is in its row before the click acts. Mono clicks at once.
+        ''' validates the box with the focus, or, when the box causes no validation, leaves it and validates the
+        ''' boxes left for it before: the typed values are in their rows, and a colour no typed has loaded its
+        ''' recipe, before the click acts. Mono clicks at once.
         ''' </summary>
         Protected Overrides Function ProcessDialogChar(ByVal charCode As Char) As Boolean
             If CausesValidation Then
@@ -75,6 +76,9 @@ Namespace Global.TClass
                 OnValidated(EventArgs.Empty)
             Else
                 PushChangedValue()
+                ' Mono holds the validation of the boxes left for this one back until a control that causes it is entered.
+                Dim form As Form = FindForm()
+                If form IsNot Nothing AndAlso GetType(ContainerControl).GetMethod("PerformValidation", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.Invoke(form, {form, False, New ArrayList, Nothing}) IsNot Nothing Then Return True
             End If
             Return MyBase.ProcessDialogChar(charCode)
         End Function
@@ -146,7 +150,8 @@ Namespace Global.TClass
         End Sub
 
         Private Sub BoundListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
-            If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemChanged OrElse Focused OrElse IsDisposed Then Exit Sub
+            ' The box with the focus shows the row's new value too, as on Windows, unless a value is being typed into it.
+            If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemChanged OrElse (Focused AndAlso typed) OrElse IsDisposed Then Exit Sub
             ' A row in edit tells of its change when the edit ends, as on Windows.
             Dim row As DataRowView = TryCast(DirectCast(sender, BindingSource).Current, DataRowView)
             If row IsNot Nothing AndAlso row.IsEdit Then Exit Sub
@@ -159,6 +164,8 @@ Namespace Global.TClass
             For Each b As Binding In DataBindings
                 If b.IsBinding Then b.ReadValue()
             Next
+            ' What the box now shows is the row's, not typed.
+            typed = False
         End Sub
 
         Protected Overrides Sub OnEnabledChanged(ByVal e As EventArgs)
@@ -439,6 +446,19 @@ Namespace Global.TClass
         Protected Overrides Sub OnRowEnter(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnRowEnter(e)
             If addedRow >= 0 AndAlso e.RowIndex <> addedRow Then Later(AddressOf EndAddedRow)
+        End Sub
+
+        ''' <summary>
+        ''' Mono moves the current cell off a row that the list has removed to the row below while the grid
+        ''' still shows it, and puts the list's position on that row's index, one row too far down in the list;
+        ''' once the grid's rows are the list's again the position is the current row's, as on Windows.
+        ''' </summary>
+        Protected Overrides Sub OnRowsRemoved(ByVal e As DataGridViewRowsRemovedEventArgs)
+            MyBase.OnRowsRemoved(e)
+            If Manager Is Nothing OrElse CurrentRow Is Nothing OrElse CurrentRow.Index >= Manager.Count OrElse RowCount - If(MyBase.AllowUserToAddRows, 1, 0) <> Manager.Count Then Exit Sub
+            Manager.Position = CurrentRow.Index
+            ' Mono's current cell address stays on the row's old index until the cell is set again.
+            If CurrentCellAddress.Y <> CurrentRow.Index Then CurrentCell = CurrentCell
         End Sub
 
         ''' <summary>

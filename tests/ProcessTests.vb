@@ -214,6 +214,34 @@ Public Class ProcessTests
     End Sub
 
     <Fact>
+    Public Sub SaveShortcutInABoxThatCausesNoValidationFirstLoadsTheColourNoTypedBeforeIt()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim first As String = UI.Unique("VA")
+                   UI.AddRecipe(first)
+                   Dim second As String = UI.Unique("VB")
+                   Dim recid As Integer = UI.AddRecipe(second)
+                   UI.Scalar("insert into RecipeDetail (RecID, Step, RowNo, DyeID, BasicQyt, Proportion, ActualQyt) values (@p0, 1, 2, 2, 1, 100, 1)", recid)
+                   UI.Scalar("update Recipe set RecRemarks = '第二个' where Recid = @p0", recid)
+                   For Each box As Func(Of Process_Add, TextBox) In New Func(Of Process_Add, TextBox)() {Function(s) s.txt_MachineNo, Function(s) s.txt_remarks}
+                       Dim f As Process_Add = NewSheet(first)
+                       UI.Type(f.txt_weight, "10")
+                       ' The other colour no typed, a click in the box, then 提交's Alt+T handed to that box.
+                       f.txt_ColorNo.Focus()
+                       f.txt_ColorNo.Text = second
+                       Dim clicked As TextBox = box(f)
+                       UI.Click(clicked, New Point(5, 5))
+                       Dim altT As Message = Message.Create(clicked.Handle, &H106, New IntPtr(AscW("t"c)), IntPtr.Zero)
+                       clicked.PreProcessMessage(altT)
+                       Assert.Equal(DialogResult.OK, f.DialogResult)
+                       Dim procid As Integer = UI.Scalar("select max(ProcID) from Process where ColorNo = @p0", second)
+                       Assert.Equal(recid & "|第二个", UI.Scalar("select concat_ws('|', RecID, Remarks) from Process where ProcID = @p0", procid))
+                       Assert.Equal(3L, UI.Scalar("select count(*) from ProcessDetail where ProcID = @p0", procid))
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub NewLineOnASavedSheetIsANewLineAndACancelledPickerAddsNone()
         UI.Run(Sub()
                    UI.SignIn()

@@ -503,4 +503,22 @@ Public Class RecipeTests
                    Assert.Equal("R01 1|A01 2", UI.Scalar("select string_agg(d.DyeCode || ' ' || r.RowNo, '|' order by r.RowNo) from RecipeDetail r join Recipe c on c.Recid = r.RecID join Dyestuff d on d.DyeID = r.DyeID where c.ColorNo = @p0", colorNo.ToUpper))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub DeleteLineTwiceDeletesTheLineShownCurrentEachTime()
+        UI.Run(Sub()
+                   UI.SignIn()
+                   Dim f As New Recipe_Add(0)
+                   f.Show()
+                   For Each code As String In {"R01", "Y01", "B01", "A01"}
+                       UI.TypeInCell(f.Grid1, f.Grid1.RowCount - 1, 0, code)
+                   Next
+                   ' A click on the second line's name, then 删除一行 twice: each deletes the line shown current.
+                   Dim cell As Rectangle = f.Grid1.GetCellDisplayRectangle(1, 1, False)
+                   UI.Click(f.Grid1, cell.Location + New Size(5, 5))
+                   f.Button9.PerformClick()
+                   f.Button9.PerformClick()
+                   Assert.Equal({"R01", "A01"}, f.DyeDb.RecStep1.Select("", "RowNo").Select(Function(r) r("DyeCode")))
+               End Sub)
+    End Sub
 End Class
